@@ -1,0 +1,6 @@
+Namespace QC3x
+Partial Class Start
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class
+End Namespace

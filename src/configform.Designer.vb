@@ -1,0 +1,70 @@
+Namespace QC3x
+Partial Class Configform
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents ComboBoxEdit9 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ComboBoxEdit10 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents XtraTabPage11 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents Label34 As Label
+    Friend WithEvents Label35 As Label
+    Friend WithEvents TextEdit16 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label36 As Label
+    Friend WithEvents TextEdit17 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label37 As Label
+    Friend WithEvents TextEdit18 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label38 As Label
+    Friend WithEvents PanelControl6 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents CheckEdit16 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ButtonEdit9 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents CheckEdit17 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ComboBoxEdit11 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ComboBoxEdit12 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents XtraTabPage12 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents Label39 As Label
+    Friend WithEvents Label40 As Label
+    Friend WithEvents TextEdit19 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label41 As Label
+    Friend WithEvents TextEdit20 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label42 As Label
+    Friend WithEvents TextEdit21 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label43 As Label
+    Friend WithEvents PanelControl7 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents CheckEdit18 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ButtonEdit10 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents CheckEdit19 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ComboBoxEdit13 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ComboBoxEdit14 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents XtraTabPage13 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents Label44 As Label
+    Friend WithEvents Label45 As Label
+    Friend WithEvents TextEdit22 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label46 As Label
+    Friend WithEvents TextEdit23 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label47 As Label
+    Friend WithEvents TextEdit24 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label48 As Label
+    Friend WithEvents PanelControl8 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents CheckEdit20 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ButtonEdit11 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents CheckEdit21 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ComboBoxEdit15 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ComboBoxEdit16 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents RadioGroup2 As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents RadioGroup3 As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents Label49 As Label
+    Friend WithEvents RichTextBox3 As RichTextBox
+    Friend WithEvents XtraTabControl4 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents XtraTabPage14 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraTabPage15 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraTabPage16 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraTabPage17 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents Label50 As Label
+    Friend WithEvents TextEdit25 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label51 As Label
+    Friend WithEvents ComboBoxEdit17 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Label52 As Label
+    Friend WithEvents Label53 As Label
+    Friend WithEvents Label54 As Label
+    Friend WithEvents TextEdit26 As DevExpress.XtraEditors.TextEdit
+End Class
+End Namespace
