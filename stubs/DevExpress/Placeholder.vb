@@ -1,0 +1,2 @@
+Namespace DevExpress.XtraEditors
+End Namespace
