@@ -15,7 +15,7 @@ Partial Public Class Configform
 
     Private Function moveDB(ByVal Von As String, ByVal Nach As String) As Boolean
         ' Connects to master because the target database is offline for most of the move.
-        Dim conn As New SqlConnection("Data Source=" & Instance & ";Initial Catalog=master;Integrated Security=True;Connect Timeout=60;User instance=False")
+        Dim conn As New SqlConnection(SqlLogin("Data Source=" & Instance & ";Initial Catalog=master;Integrated Security=True;Connect Timeout=60;User instance=False"))
         Dim comm As New SqlCommand("", conn)
         ' Doubling "]" keeps the name a valid bracketed identifier; the log's logical name is
         ' taken as the database name plus "_log".

@@ -212,12 +212,12 @@ Partial Public Class Start
         colDiv.AbsoluteIndex = 66
         colDivYield.AbsoluteIndex = 67
 
-        Instance = "(LocalDB)\MSSQLLocalDB"
+        Instance = If(Environment.GetEnvironmentVariable("QC_SQLSERVER"), "(LocalDB)\MSSQLLocalDB")
         Get_FilePath()
         ' The string copies Instance, file_DB and DB as they are now, so it has to come after
         ' Get_FilePath, and later changes to those variables do not reach it. The connect timeout
         ' of 90 is in seconds.
-        connectionString = "Data Source=" & Instance & ";AttachDbFilename=" & file_DB & ";Database=" & DB & "; Integrated Security=True;Connect Timeout=90;User Instance=False"
+        connectionString = SqlLogin("Data Source=" & Instance & ";AttachDbFilename=" & file_DB & ";Database=" & DB & "; Integrated Security=True;Connect Timeout=90;User Instance=False")
 
         Log("Application path: " & Application.StartupPath & "\")
         ' Set_Language runs only after q is sized, and the q-based defaults below come after it.

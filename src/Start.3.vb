@@ -458,7 +458,7 @@ Partial Public Class Start
         ' This must run before DBok, which opens its own connection with this string. Integrated
         ' Security uses the current Windows account, and the 90 s timeout allows for a slow attach
         ' of the database file.
-        connectionString = "Data Source=" & Instance & ";AttachDbFilename=" & file_DB & ";Database=" & DB & "; Integrated Security=True;Connect Timeout=90;User instance=False"
+        connectionString = SqlLogin("Data Source=" & Instance & ";AttachDbFilename=" & file_DB & ";Database=" & DB & "; Integrated Security=True;Connect Timeout=90;User instance=False")
 
         ' Every table adapter must be pointed here; an adapter left out keeps its designer
         ' connection and reads another database.

@@ -33,7 +33,7 @@ Partial Public Class Start
 
     Private Sub CreateDB_File()
 
-        Dim DBcon = New SqlClient.SqlConnection("Data Source=" & Instance & ";Initial Catalog=master;Integrated Security=True;Connect Timeout=90;User instance=False")
+        Dim DBcon = New SqlClient.SqlConnection(SqlLogin("Data Source=" & Instance & ";Initial Catalog=master;Integrated Security=True;Connect Timeout=90;User instance=False"))
         Try
 
             ' Brackets quote the name as an identifier and any ] inside it is doubled. For

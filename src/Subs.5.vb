@@ -148,7 +148,7 @@ Partial Module Subs
 
     Public Sub QCbackup()
         Dim DBConn As New SqlConnection(connectionString)
-        Dim DBConstr = "Data Source=" & Instance & ";Initial Catalog=master;Integrated Security=True;Connect Timeout=60;User instance=False"
+        Dim DBConstr = SqlLogin("Data Source=" & Instance & ";Initial Catalog=master;Integrated Security=True;Connect Timeout=60;User instance=False")
         Dim DBConnMaster As New SqlConnection(DBConstr)
         Dim cmd As New SqlCommand("", DBConn)
         Dim BackupFile As String
@@ -184,7 +184,7 @@ Partial Module Subs
     Public Sub QCrestore()
         ' Restore works through master because the target database cannot be in use during the
         ' restore. The timeout is longer than for backup.
-        Dim DBstr = "Data Source=" & Instance & ";Initial Catalog=master;Integrated Security=True;Connect Timeout=240;User instance=False"
+        Dim DBstr = SqlLogin("Data Source=" & Instance & ";Initial Catalog=master;Integrated Security=True;Connect Timeout=240;User instance=False")
         Dim DBConnMaster As New SqlConnection(DBstr)
         Dim cmd As New SqlCommand("", DBConnMaster)
         KeyClick()

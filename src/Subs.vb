@@ -6,7 +6,7 @@ Partial Module Subs
 	Private Declare Ansi Function APIBeep Lib "kernel32" Alias "Beep" (ByVal dwFreq As Integer, ByVal dwDuration As Integer) As Integer
 
 	Public Sub List_DBs()
-		Dim Conn As SqlConnection = New SqlConnection("Data Source=" & Instance & ";Initial Catalog=master;Integrated Security=True;Connect Timeout=90;User instance=False")
+		Dim Conn As SqlConnection = New SqlConnection(SqlLogin("Data Source=" & Instance & ";Initial Catalog=master;Integrated Security=True;Connect Timeout=90;User instance=False"))
 		Dim SQ As SqlCommand = New SqlCommand("", Conn)
 		Try
 			Conn.Open()
