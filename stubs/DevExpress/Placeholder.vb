@@ -1,2 +1,0 @@
-Namespace DevExpress.XtraEditors
-End Namespace
