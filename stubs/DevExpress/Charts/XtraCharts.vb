@@ -182,6 +182,15 @@ Namespace DevExpress.XtraCharts
         End Sub
     End Class
 
+    ' Chart elements the designer code brackets with BeginInit/EndInit.
+    Public MustInherit Class ChartElement
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
     Public Class SeriesPoint
         Public Sub New()
         End Sub
@@ -214,6 +223,7 @@ Namespace DevExpress.XtraCharts
     End Class
 
     Public Class Series
+        Inherits ChartElement
         Private _visible As Boolean = True, _checked As Boolean = True, _view As SeriesViewBase = New SideBySideBarSeriesView
         Public Sub New()
         End Sub
@@ -341,6 +351,7 @@ Namespace DevExpress.XtraCharts
     End Class
 
     Public MustInherit Class SeriesViewBase
+        Inherits ChartElement
         Public Property Color As Color = Color.Empty
     End Class
 
@@ -490,6 +501,7 @@ Namespace DevExpress.XtraCharts
     End Class
 
     Public Class Axis2D
+        Inherits ChartElement
         Public Property Name As String = ""
         Public Property AxisID As Integer
         Public Property Alignment As AxisAlignment
@@ -543,6 +555,7 @@ Namespace DevExpress.XtraCharts
     End Class
 
     Public Class XYDiagramPane
+        Inherits ChartElement
         Public Property Name As String = ""
         Public Property PaneID As Integer
         Public Property Weight As Double = 1
@@ -560,6 +573,7 @@ Namespace DevExpress.XtraCharts
     End Class
 
     Public MustInherit Class Diagram
+        Inherits ChartElement
         Friend Owner As ChartControl
     End Class
 
