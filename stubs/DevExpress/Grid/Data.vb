@@ -38,11 +38,9 @@ Namespace DevExpress.Data
         Inherits EventArgs
         Public Property SummaryProcess As CustomSummaryProcess
         Public Property TotalValue As Object
-        Public Property TotalValueReady As Boolean
         Public Property FieldValue As Object
         Public Property RowHandle As Integer
         Public Property GroupRowHandle As Integer
-        Public Property GroupLevel As Integer
         Public Property Item As Object
         Public ReadOnly Property IsTotalSummary As Boolean
             Get

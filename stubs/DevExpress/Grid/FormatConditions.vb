@@ -37,9 +37,8 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property Appearance As New Global.DevExpress.Utils.AppearanceObject
         Public Property Condition As FormatCondition
         Public Property Value1 As Object
-        Public Property Value2 As Object
         Friend Overrides Sub Apply(view As Global.DevExpress.XtraGrid.Views.Grid.GridView, col As Global.DevExpress.XtraGrid.Columns.GridColumn, value As Object, cell As Global.DevExpress.XtraGrid.CellPaint)
-            If Global.DevExpress.XtraGrid.GridUtil.Matches(CInt(Condition), value, Value1, Value2) Then cell.Merge(Appearance)
+            If Global.DevExpress.XtraGrid.GridUtil.Matches(CInt(Condition), value, Value1, Nothing) Then cell.Merge(Appearance)
         End Sub
     End Class
 
@@ -120,20 +119,18 @@ Namespace DevExpress.XtraGrid
 
     ' A rule tested on Column's value and shown in ColumnApplyTo (Column when not set).
     Public Class GridFormatRule
-        Public Property Name As String
         Public Property Column As Global.DevExpress.XtraGrid.Columns.GridColumn
         Public Property ColumnApplyTo As Global.DevExpress.XtraGrid.Columns.GridColumn
         Public Property Rule As Global.DevExpress.XtraEditors.FormatConditionRuleBase
     End Class
 
-    ' The older conditional appearance: merged into the cells of Column (or the whole row with ApplyToRow).
+    ' The older conditional appearance: merged into the cells of Column.
     Public Class StyleFormatCondition
         Public ReadOnly Property Appearance As New Global.DevExpress.Utils.AppearanceObject
         Public Property Column As Global.DevExpress.XtraGrid.Columns.GridColumn
         Public Property Condition As FormatConditionEnum
         Public Property Value1 As Object
         Public Property Value2 As Object
-        Public Property ApplyToRow As Boolean
     End Class
 
 End Namespace

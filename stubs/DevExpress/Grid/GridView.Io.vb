@@ -119,7 +119,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim hh = h
                 sb.AppendLine("<tr>" & String.Concat(cols.Select(Function(c) "<td" & al(c) & ">" & enc(GetRowCellDisplayText(hh, c)) & "</td>")) & "</tr>")
             Next
-            If OptionsView.ShowFooter Then sb.AppendLine("<tr>" & String.Concat(cols.Select(Function(c) "<td" & al(c) & "><b>" & enc(c.SummaryItem.Text(Summary(c.SummaryItem, c, 0, _rows.Count - 1, 0, 0))) & "</b></td>")) & "</tr>")
+            If OptionsView.ShowFooter Then sb.AppendLine("<tr>" & String.Concat(cols.Select(Function(c) "<td" & al(c) & "><b>" & enc(c.SummaryItem.Text(Summary(c.SummaryItem, c, 0, _rows.Count - 1, 0))) & "</b></td>")) & "</tr>")
             sb.AppendLine("</table></body></html>")
             IO.File.WriteAllText(filePath, sb.ToString, Text.Encoding.UTF8)
         End Sub

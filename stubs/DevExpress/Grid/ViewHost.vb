@@ -310,7 +310,7 @@ Namespace DevExpress.XtraGrid
                 For Each t In _cols
                     Dim si = t.Item1.SummaryItem
                     If si.SummaryType = SummaryItemType.None Then Continue For
-                    Dim txt = si.Text(v.Summary(si, t.Item1, 0, v.DataRowCount - 1, 0, 0))
+                    Dim txt = si.Text(v.Summary(si, t.Item1, 0, v.DataRowCount - 1, 0))
                     Dim r As New Rectangle(t.Item2 + 2, fy + 2, t.Item3 - 4, _footH - 4)
                     ControlPaint.DrawBorder3D(g, r, Border3DStyle.SunkenOuter)
                     TextRenderer.DrawText(g, txt, v.Appearance.FooterPanel.Font, r, If(v.Appearance.FooterPanel.ForeColor.IsEmpty, SystemColors.ControlText, v.Appearance.FooterPanel.ForeColor), TextFormatFlags.Right Or TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.SingleLine)
@@ -413,20 +413,19 @@ Namespace DevExpress.XtraGrid
             cp.Merge(c.AppearanceCell)
             If focusedRow OrElse (v.OptionsSelection.MultiSelect AndAlso v.IsRowSelected(h)) Then cp.BackColor = back
             For Each fc In v.FormatConditions
-                If (fc.Column Is c OrElse fc.ApplyToRow) AndAlso GridUtil.Matches(CInt(fc.Condition), v.RowValue(o, If(fc.Column, c)), fc.Value1, fc.Value2) Then cp.Merge(fc.Appearance)
+                If fc.Column Is c AndAlso GridUtil.Matches(CInt(fc.Condition), v.RowValue(o, c), fc.Value1, fc.Value2) Then cp.Merge(fc.Appearance)
             Next
             For Each fr In v.FormatRules
                 If fr.Rule IsNot Nothing AndAlso If(fr.ColumnApplyTo, fr.Column) Is c Then fr.Rule.Apply(v, fr.Column, v.RowValue(o, fr.Column), cp)
             Next
             Dim a As New AppearanceObject With {.BackColor = cp.BackColor, .ForeColor = cp.ForeColor, .Font = cp.Font}
             a.TextOptions.HAlignment = cp.Align
-            v.RaiseRowCellStyle(New RowCellStyleEventArgs(h, c, value, a))
+            v.RaiseRowCellStyle(New RowCellStyleEventArgs(h, c, a))
             cp.BackColor = If(a.BackColor.IsEmpty OrElse a.BackColor.A = 0, rowBack, a.BackColor)
             cp.ForeColor = If(a.ForeColor.IsEmpty, fore, a.ForeColor)
             cp.Font = If(a.Font, cp.Font)
             cp.Align = a.TextOptions.HAlignment
             Dim text = v.DisplayText(c, value)
-            If v.RaiseCustomDrawCell(New RowCellCustomDrawEventArgs(g, r, a, h, c, value, text)) Then Exit Sub
             Using b As New SolidBrush(cp.BackColor)
                 g.FillRectangle(b, r)
             End Using
@@ -525,7 +524,7 @@ Namespace DevExpress.XtraGrid
             g.DrawLine(Pens.Black, br.X + 2, br.Y + 4, br.X + 7, br.Y + 4)
             If Not v.GetRowExpanded(gi.Handle) Then g.DrawLine(Pens.Black, br.X + 4, br.Y + 2, br.X + 4, br.Y + 7)
             Dim text = gi.Column.HeaderText & ": " & v.DisplayText(gi.Column, gi.Value)
-            Dim sums = v.GroupSummary.Where(Function(s) s.ShowInGroupColumnFooter Is Nothing).Select(Function(s) s.Text(v.Summary(s, Nothing, gi.First, gi.Last, gi.Handle, gi.Level))).Where(Function(s) s <> "").ToList
+            Dim sums = v.GroupSummary.Where(Function(s) s.ShowInGroupColumnFooter Is Nothing).Select(Function(s) s.Text(v.Summary(s, Nothing, gi.First, gi.Last, gi.Handle))).Where(Function(s) s <> "").ToList
             If sums.Count > 0 Then text &= " (" & String.Join(", ", sums) & ")"
             TextRenderer.DrawText(g, text, If(a.Font IsNot Control.DefaultFont, a.Font, New Font(v.Appearance.Row.Font, FontStyle.Bold)), New Rectangle(x + Indent, y, cw - x - Indent, _rowH), If(a.ForeColor.IsEmpty, fore, a.ForeColor), TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.SingleLine Or TextFormatFlags.NoPrefix)
             g.DrawLine(lineC, x, y + _rowH - 1, cw, y + _rowH - 1)
@@ -538,7 +537,7 @@ Namespace DevExpress.XtraGrid
             For Each s In v.GroupSummary.Where(Function(k) k.ShowInGroupColumnFooter IsNot Nothing)
                 Dim r = ColRect(s.ShowInGroupColumnFooter, y, _rowH)
                 If r.IsEmpty Then Continue For
-                TextRenderer.DrawText(g, s.Text(v.Summary(s, s.ShowInGroupColumnFooter, gi.First, gi.Last, gi.Handle, gi.Level)), a.Font, New Rectangle(r.X + 2, r.Y, r.Width - 5, r.Height), If(a.ForeColor.IsEmpty, SystemColors.ControlText, a.ForeColor), TextFormatFlags.Right Or TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine Or TextFormatFlags.EndEllipsis)
+                TextRenderer.DrawText(g, s.Text(v.Summary(s, s.ShowInGroupColumnFooter, gi.First, gi.Last, gi.Handle)), a.Font, New Rectangle(r.X + 2, r.Y, r.Width - 5, r.Height), If(a.ForeColor.IsEmpty, SystemColors.ControlText, a.ForeColor), TextFormatFlags.Right Or TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine Or TextFormatFlags.EndEllipsis)
             Next
             g.DrawLine(lineC, IndW, y + _rowH - 1, cw, y + _rowH - 1)
         End Sub
@@ -569,7 +568,7 @@ Namespace DevExpress.XtraGrid
             Dim area = HitTest(e.Location, c, h)
             If e.Button = MouseButtons.Right Then
                 If area = HitArea.Header OrElse area = HitArea.HeaderFilter OrElse area = HitArea.HeaderEdge Then HeaderMenu(c, e.Location)
-                If area = HitArea.Row OrElse area = HitArea.RowCheck OrElse area = HitArea.GroupExpand OrElse area = HitArea.None Then _view.RaisePopupMenu(PointToScreen(e.Location), h)
+                If area = HitArea.Row OrElse area = HitArea.RowCheck OrElse area = HitArea.GroupExpand OrElse area = HitArea.None Then _view.RaisePopupMenu()
                 Exit Sub
             End If
             If e.Button <> MouseButtons.Left Then Exit Sub
@@ -604,7 +603,10 @@ Namespace DevExpress.XtraGrid
                     End If
                 Case HitArea.Row
                     Dim wasFocused = h = _view.FocusedRowHandle AndAlso c IsNot Nothing AndAlso c Is _view.FocusedColumn
-                    If Not _view.SetFocusedRow(h) Then Exit Sub
+                    _view.HostSelects = True
+                    Dim moved = _view.SetFocusedRow(h)
+                    _view.HostSelects = False
+                    If Not moved Then Exit Sub
                     If c IsNot Nothing AndAlso c.OptionsColumn.AllowFocus Then _view.FocusedColumn = c
                     If _view.OptionsSelection.MultiSelect AndAlso Not _view.CheckBoxSelect Then
                         If (ModifierKeys And Keys.Control) <> 0 Then
@@ -706,7 +708,7 @@ Namespace DevExpress.XtraGrid
                         c.VisibleIndex = If(shown Is Nothing, 0, _view.VisibleColumns.IndexOf(shown) + If(_view.VisibleColumns.IndexOf(shown) < c.VisibleIndex OrElse c.VisibleIndex < 0, 1, 0))
                     End If
                 End If
-            ElseIf c IsNot Nothing AndAlso _view.OptionsCustomization.AllowSort Then
+            ElseIf c IsNot Nothing Then
                 Dim o = If(c.SortOrder = ColumnSortOrder.Ascending, ColumnSortOrder.Descending, ColumnSortOrder.Ascending)
                 If Not _dragFromPanel AndAlso (ModifierKeys And Keys.Shift) = 0 Then
                     For Each k In _view.Columns.L.Where(Function(x) x IsNot c AndAlso x.GroupIndex < 0)
@@ -806,7 +808,10 @@ Namespace DevExpress.XtraGrid
             If _view.FocusedRowHandle = GridControl.NewItemRowHandle Then i = If(delta < 0, n, -1)
             i = Math.Max(0, Math.Min(n - 1, i + delta))
             Dim h = _view.GetVisibleRowHandle(i)
-            If _view.SetFocusedRow(h) AndAlso _view.OptionsSelection.MultiSelect AndAlso Not _view.CheckBoxSelect Then
+            _view.HostSelects = True
+            Dim moved = _view.SetFocusedRow(h)
+            _view.HostSelects = False
+            If moved AndAlso _view.OptionsSelection.MultiSelect AndAlso Not _view.CheckBoxSelect Then
                 If (ModifierKeys And Keys.Shift) <> 0 Then
                     SelectRange(h)
                 Else
@@ -947,10 +952,9 @@ Namespace DevExpress.XtraGrid
                 End Try
             End If
             Editor = Nothing
-            Dim hadFocus = ed.ContainsFocus
-            If hadFocus Then Focus()
-            Controls.Remove(ed)
-            ed.Dispose()
+            If ed.ContainsFocus Then Focus()
+            ed.Visible = False
+            If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf ed.Dispose)) Else ed.Dispose()
             Invalidate()
             Return True
         End Function
@@ -960,7 +964,7 @@ Namespace DevExpress.XtraGrid
         Private Sub HeaderMenu(c As GridColumn, p As Point)
             Dim v = _view, oc = v.OptionsCustomization
             Dim m As New ContextMenuStrip
-            If c IsNot Nothing AndAlso oc.AllowSort Then
+            If c IsNot Nothing Then
                 m.Items.Add("Sort Ascending", Nothing, Sub() c.SortOrder = ColumnSortOrder.Ascending)
                 m.Items.Add("Sort Descending", Nothing, Sub() c.SortOrder = ColumnSortOrder.Descending)
                 m.Items.Add("Clear Sorting", Nothing, Sub() v.ClearSorting())

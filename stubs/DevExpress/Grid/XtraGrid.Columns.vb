@@ -40,13 +40,11 @@ Namespace DevExpress.XtraGrid.Columns
 
     ' A column filter: criteria text such as "[CurID] > 0", or equality of the column with a value.
     Public Class ColumnFilterInfo
-        Public ReadOnly Property FilterString As String
-        Public ReadOnly Property Value As Object
+        Friend ReadOnly FilterString As String
         Public Sub New(filterString As String)
             Me.FilterString = If(filterString, "")
         End Sub
         Public Sub New(column As GridColumn, value As Object)
-            Me.Value = value
             FilterString = If(GridUtil.IsNull(value), "[" & column.FieldName & "] Is Null", "[" & column.FieldName & "] = " & GridUtil.Literal(value))
         End Sub
     End Class
@@ -63,7 +61,6 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property Fixed As FixedStyle
         Public Property UnboundDataType As Type
         Public Property UnboundType As UnboundColumnType
-        Public Property Tag As Object
         Public ReadOnly Property DisplayFormat As New FormatInfo
         Public ReadOnly Property AppearanceCell As New AppearanceObject
         Public ReadOnly Property AppearanceHeader As New AppearanceObject
@@ -167,7 +164,7 @@ Namespace DevExpress.XtraGrid.Columns
             If _group < 0 Then GroupIndex = If(View Is Nothing, 0, View.Columns.L.Max(Function(c) c._group) + 1)
         End Sub
 
-        Public Sub UnGroup()
+        Friend Sub UnGroup()
             GroupIndex = -1
         End Sub
 
@@ -225,7 +222,7 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
         End Property
 
-        Public Function ColumnByFieldName(fieldName As String) As GridColumn
+        Friend Function ColumnByFieldName(fieldName As String) As GridColumn
             Return L.FirstOrDefault(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
         End Function
 
@@ -244,14 +241,6 @@ Namespace DevExpress.XtraGrid.Columns
             For Each c In columns
                 Add(c)
             Next
-        End Sub
-
-        Public Sub Clear()
-            For Each c In L.ToArray
-                c.View = Nothing
-            Next
-            L.Clear()
-            _view.DataChanged()
         End Sub
 
         Public Function GetEnumerator() As IEnumerator(Of GridColumn) Implements IEnumerable(Of GridColumn).GetEnumerator

@@ -12,7 +12,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Implements Global.System.ComponentModel.ISupportInitialize
         Public Property Name As String = ""
         Public Property ViewCaption As String = ""
-        Public Property Tag As Object
         Public Property GridControl As Global.DevExpress.XtraGrid.GridControl
         Friend Initializing As Boolean
 
@@ -64,7 +63,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Class CustomDrawEventArgs
         Inherits Global.System.EventArgs
-        Public Property Handled As Boolean
         Public ReadOnly Property Graphics As Graphics
         Public ReadOnly Property Bounds As Rectangle
         Public ReadOnly Property Appearance As Global.DevExpress.Utils.AppearanceObject
@@ -76,18 +74,7 @@ Namespace DevExpress.XtraGrid.Views.Base
     End Class
 
     Public Class RowCellCustomDrawEventArgs
-        Inherits CustomDrawEventArgs
-        Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Column As Global.DevExpress.XtraGrid.Columns.GridColumn
-        Public ReadOnly Property CellValue As Object
-        Public Property DisplayText As String
-        Public Sub New(graphics As Graphics, bounds As Rectangle, appearance As Global.DevExpress.Utils.AppearanceObject, rowHandle As Integer, column As Global.DevExpress.XtraGrid.Columns.GridColumn, cellValue As Object, displayText As String)
-            MyBase.New(graphics, bounds, appearance)
-            Me.RowHandle = rowHandle
-            Me.Column = column
-            Me.CellValue = cellValue
-            Me.DisplayText = displayText
-        End Sub
+        Inherits Global.System.EventArgs
     End Class
 
     ' FilterControl is the filter editor's text box (its criteria text).
@@ -125,8 +112,6 @@ Namespace DevExpress.XtraGrid.Views.Base
     Public Delegate Sub ValidateRowEventHandler(sender As Object, e As ValidateRowEventArgs)
 
     Public Delegate Sub CustomDrawEventHandler(sender As Object, e As CustomDrawEventArgs)
-
-    Public Delegate Sub RowCellCustomDrawEventHandler(sender As Object, e As RowCellCustomDrawEventArgs)
 
     Public Delegate Sub FilterControlEventHandler(sender As Object, e As FilterControlEventArgs)
 

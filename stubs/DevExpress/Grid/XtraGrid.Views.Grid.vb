@@ -60,7 +60,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Public Class GridOptionsCustomization
         Public Property AllowFilter As Boolean = True
         Public Property AllowGroup As Boolean = True
-        Public Property AllowSort As Boolean = True
         Public Property AllowColumnMoving As Boolean = True
     End Class
 
@@ -110,12 +109,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Inherits EventArgs
         Public ReadOnly Property RowHandle As Integer
         Public ReadOnly Property Column As GridColumn
-        Public ReadOnly Property CellValue As Object
         Public ReadOnly Property Appearance As AppearanceObject
-        Public Sub New(rowHandle As Integer, column As GridColumn, cellValue As Object, appearance As AppearanceObject)
+        Public Sub New(rowHandle As Integer, column As GridColumn, appearance As AppearanceObject)
             Me.RowHandle = rowHandle
             Me.Column = column
-            Me.CellValue = cellValue
             Me.Appearance = appearance
         End Sub
     End Class
@@ -130,13 +127,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
     Public Class PopupMenuShowingEventArgs
         Inherits EventArgs
-        Public Property Allow As Boolean = True
-        Public ReadOnly Property Point As Point
-        Public ReadOnly Property RowHandle As Integer
-        Public Sub New(point As Point, rowHandle As Integer)
-            Me.Point = point
-            Me.RowHandle = rowHandle
-        End Sub
     End Class
 
     Public Delegate Sub InitNewRowEventHandler(sender As Object, e As InitNewRowEventArgs)
@@ -166,7 +156,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event RowUpdated As RowObjectEventHandler
         Public Event ValidateRow As ValidateRowEventHandler
         Public Event CustomDrawEmptyForeground As CustomDrawEventHandler
-        Public Event CustomDrawCell As RowCellCustomDrawEventHandler
         Public Event RowCellStyle As RowCellStyleEventHandler
         Public Event PopupMenuShowing As PopupMenuShowingEventHandler
         Public Event ShowCustomizationForm As EventHandler
@@ -220,20 +209,24 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If TypeOf DataList Is IBindingList Then RemoveHandler DirectCast(DataList, IBindingList).ListChanged, AddressOf OnListChanged
             DataList = list
             If TypeOf list Is IBindingList Then AddHandler DirectCast(list, IBindingList).ListChanged, AddressOf OnListChanged
-            _props = If(list Is Nothing, Nothing, ListBindingHelper.GetListItemProperties(list))
+            _focused = GridControl.InvalidRowHandle
+            ReadFields()
+        End Sub
+
+        ' Fields of the source; a view without columns gets one visible column per field.
+        Private Sub ReadFields()
+            _props = If(DataList Is Nothing, Nothing, ListBindingHelper.GetListItemProperties(DataList))
             If Columns.Count = 0 AndAlso _props IsNot Nothing Then
                 For Each pd As PropertyDescriptor In _props
                     If GetType(IList).IsAssignableFrom(pd.PropertyType) Then Continue For
                     Columns.Add(New GridColumn With {.FieldName = pd.Name, .Name = "col" & pd.Name, .Visible = True})
                 Next
             End If
-            _focused = GridControl.InvalidRowHandle
             DataChanged()
         End Sub
 
         Private Sub OnListChanged(sender As Object, e As ListChangedEventArgs)
-            If e.ListChangedType = ListChangedType.PropertyDescriptorAdded OrElse e.ListChangedType = ListChangedType.PropertyDescriptorDeleted OrElse e.ListChangedType = ListChangedType.PropertyDescriptorChanged Then _props = ListBindingHelper.GetListItemProperties(DataList)
-            DataChanged()
+            If e.ListChangedType = ListChangedType.Reset OrElse e.ListChangedType = ListChangedType.PropertyDescriptorAdded OrElse e.ListChangedType = ListChangedType.PropertyDescriptorDeleted OrElse e.ListChangedType = ListChangedType.PropertyDescriptorChanged Then ReadFields() Else DataChanged()
         End Sub
 
         Friend Function SourceTable() As DataTable
@@ -356,7 +349,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 _focused = If(_rows.Count = 0, GridControl.InvalidRowHandle, 0)
             End If
             _focusedKey = If(_focused >= 0, KeyOf(_rows(_focused)), Nothing)
-            If prev <> _focused OrElse prevKey IsNot _focusedKey Then FocusMoved(prev)
+            If prev <> _focused OrElse prevKey IsNot _focusedKey Then FocusMoved(prev, prevKey IsNot _focusedKey)
         End Sub
 
         Private Function BuildGroups(level As Integer, first As Integer, last As Integer, gcols As List(Of GridColumn), parentKey As String) As List(Of GroupInfo)
@@ -431,7 +424,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Get
         End Property
 
-        Public Sub SetRowExpanded(rowHandle As Integer, expanded As Boolean)
+        Friend Sub SetRowExpanded(rowHandle As Integer, expanded As Boolean)
             Dim g = Group(rowHandle)
             If g Is Nothing Then Exit Sub
             _expanded(g.Key) = expanded
@@ -450,7 +443,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Flatten(_groups.Where(Function(x) x.Level = 0).ToList)
         End Sub
 
-        Public Function GetRowExpanded(rowHandle As Integer) As Boolean
+        Friend Function GetRowExpanded(rowHandle As Integer) As Boolean
             Dim g = Group(rowHandle)
             Return g IsNot Nothing AndAlso IsExpanded(g)
         End Function
@@ -474,7 +467,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return If(rowVisibleIndex >= 0 AndAlso rowVisibleIndex < Lines.Count, Lines(rowVisibleIndex), GridControl.InvalidRowHandle)
         End Function
 
-        Public Function GetVisibleIndex(rowHandle As Integer) As Integer
+        Friend Function GetVisibleIndex(rowHandle As Integer) As Integer
             EnsureRows()
             Return Lines.IndexOf(rowHandle)
         End Function
@@ -488,10 +481,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return rowHandle >= 0 AndAlso rowHandle < _rows.Count
         End Function
 
-        Public Function IsNewItemRow(rowHandle As Integer) As Boolean
-            Return rowHandle = GridControl.NewItemRowHandle
-        End Function
-
         Public Function GetRow(rowHandle As Integer) As Object
             EnsureRows()
             If rowHandle = GridControl.NewItemRowHandle Then Return NewRow
@@ -500,10 +489,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Function GetDataRow(rowHandle As Integer) As DataRow
             Return TryCast(GetRow(rowHandle), DataRowView)?.Row
-        End Function
-
-        Public Function GetFocusedRow() As Object
-            Return GetRow(FocusedRowHandle)
         End Function
 
         Public Function GetFocusedDataRow() As DataRow
@@ -647,8 +632,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ' Leaves the current row (committing its edits); False when its validation keeps the focus there.
         Friend Function SetFocusedRow(h As Integer) As Boolean
             EnsureRows()
-            If h >= 0 Then h = If(_rows.Count = 0, GridControl.InvalidRowHandle, Math.Min(h, _rows.Count - 1))
-            If h < 0 AndAlso h <> GridControl.NewItemRowHandle AndAlso Group(h) Is Nothing Then h = GridControl.InvalidRowHandle
+            If h >= _rows.Count OrElse (h < 0 AndAlso h <> GridControl.NewItemRowHandle AndAlso Group(h) Is Nothing) Then Return True
             If h = _focused Then Return True
             Dim target = If(h >= 0, _rows(h), Nothing)
             If Not UpdateCurrentRow() Then Return False
@@ -658,11 +642,21 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim prev = _focused
             _focused = h
             _focusedKey = If(h >= 0, KeyOf(_rows(h)), Nothing)
-            FocusMoved(prev)
+            For Each g In _groups.Where(Function(x) h >= x.First AndAlso h <= x.Last AndAlso Not IsExpanded(x))
+                _expanded(g.Key) = True
+            Next
+            If h >= 0 Then Flatten(_groups.Where(Function(x) x.Level = 0).ToList)
+            FocusMoved(prev, True)
             Return True
         End Function
 
-        Private Sub FocusMoved(prev As Integer)
+        Friend HostSelects As Boolean
+
+        Private Sub FocusMoved(prev As Integer, otherRow As Boolean)
+            If otherRow AndAlso OptionsSelection.MultiSelect AndAlso Not CheckBoxSelect AndAlso Not HostSelects Then
+                _sel.Clear()
+                If _focusedKey IsNot Nothing Then _sel.Add(_focusedKey)
+            End If
             Host?.MakeVisible(_focused)
             Host?.Changed()
             RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, _focused))
@@ -717,7 +711,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Host?.Changed()
         End Sub
 
-        Public Sub UnselectRow(rowHandle As Integer)
+        Friend Sub UnselectRow(rowHandle As Integer)
             Dim o = GetRow(rowHandle)
             If o IsNot Nothing Then _sel.Remove(KeyOf(o))
             Host?.Changed()
@@ -728,7 +722,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Host?.Changed()
         End Sub
 
-        Public Function IsRowSelected(rowHandle As Integer) As Boolean
+        Friend Function IsRowSelected(rowHandle As Integer) As Boolean
             If Not OptionsSelection.MultiSelect Then Return rowHandle = FocusedRowHandle
             Dim o = GetRow(rowHandle)
             Return o IsNot Nothing AndAlso _sel.Contains(KeyOf(o))
@@ -753,18 +747,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Return Host IsNot Nothing AndAlso Host.Editor IsNot Nothing
             End Get
         End Property
-
-        Public Sub ShowEditor()
-            Host?.ShowEditor()
-        End Sub
-
-        Public Sub CloseEditor()
-            Host?.CloseEditor(True)
-        End Sub
-
-        Public Sub HideEditor()
-            Host?.CloseEditor(False)
-        End Sub
 
         Friend Function RaiseShowingEditor() As Boolean
             Dim e As New CancelEventArgs
@@ -824,13 +806,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim prev = _focused
                 _focused = h
                 _focusedKey = KeyOf(row)
-                FocusMoved(prev)
+                FocusMoved(prev, True)
             End If
             RaiseEvent RowUpdated(Me, New RowObjectEventArgs(h, row))
             Return True
         End Function
 
-        Public Sub CancelUpdateCurrentRow()
+        Friend Sub CancelUpdateCurrentRow()
             Host?.CloseEditor(False)
             CancelRowEdit()
         End Sub
@@ -901,12 +883,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Property
 
         Public Sub RefreshData()
-            If DataList IsNot Nothing Then _props = ListBindingHelper.GetListItemProperties(DataList)
-            DataChanged()
+            ReadFields()
         End Sub
 
         ' Value of a summary over data handles first..last (a group's rows or, with group 0, all rows).
-        Friend Function Summary(item As GridSummaryItem, col As GridColumn, first As Integer, last As Integer, groupHandle As Integer, level As Integer) As Object
+        Friend Function Summary(item As GridSummaryItem, col As GridColumn, first As Integer, last As Integer, groupHandle As Integer) As Object
             Dim key = Tuple.Create(item, groupHandle)
             Dim res As Object = Nothing
             If _cache.TryGetValue(key, res) Then Return res
@@ -916,7 +897,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Case SummaryItemType.Count
                     res = last - first + 1
                 Case SummaryItemType.Custom
-                    Dim e As New CustomSummaryEventArgs With {.Item = item, .GroupRowHandle = groupHandle, .GroupLevel = level}
+                    Dim e As New CustomSummaryEventArgs With {.Item = item, .GroupRowHandle = groupHandle}
                     RaiseEvent CustomSummaryCalculate(Me, e)
                     e.SummaryProcess = CustomSummaryProcess.Calculate
                     For h = first To last
@@ -1000,28 +981,21 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RaiseEvent LostFocus(Me, EventArgs.Empty)
         End Sub
 
-        Friend Sub RaisePopupMenu(p As Point, h As Integer)
-            RaiseEvent PopupMenuShowing(Me, New PopupMenuShowingEventArgs(p, h))
+        Friend Sub RaisePopupMenu()
+            RaiseEvent PopupMenuShowing(Me, New PopupMenuShowingEventArgs)
         End Sub
 
         Friend Sub RaiseFilterEditorCreated(c As Object)
             RaiseEvent FilterEditorCreated(Me, New FilterControlEventArgs(c))
         End Sub
 
-        Friend Function RaiseEmptyForeground(g As Graphics, r As Rectangle, a As AppearanceObject) As Boolean
-            Dim e As New CustomDrawEventArgs(g, r, a)
-            RaiseEvent CustomDrawEmptyForeground(Me, e)
-            Return e.Handled
-        End Function
+        Friend Sub RaiseEmptyForeground(g As Graphics, r As Rectangle, a As AppearanceObject)
+            RaiseEvent CustomDrawEmptyForeground(Me, New CustomDrawEventArgs(g, r, a))
+        End Sub
 
         Friend Sub RaiseRowCellStyle(e As RowCellStyleEventArgs)
             RaiseEvent RowCellStyle(Me, e)
         End Sub
-
-        Friend Function RaiseCustomDrawCell(e As RowCellCustomDrawEventArgs) As Boolean
-            RaiseEvent CustomDrawCell(Me, e)
-            Return e.Handled
-        End Function
     End Class
 
 End Namespace

@@ -122,7 +122,8 @@ Namespace DevExpress.XtraGrid
             Dim list As IList = Nothing
             Try
                 Dim drv = TryCast(master.GetRow(master.FocusedRowHandle), DataRowView)
-                If drv IsNot Nothing AndAlso Not drv.IsNew Then list = drv.CreateChildView(_level.RelationName)
+                Dim rels = drv?.Row.Table.ChildRelations
+                If drv IsNot Nothing AndAlso Not drv.IsNew Then list = drv.CreateChildView(If(rels.Contains(_level.RelationName), rels(_level.RelationName), rels(LevelTree.Nodes.IndexOf(_level))))
             Catch
             End Try
             _detailHost.View.SetList(list)
@@ -169,7 +170,6 @@ Namespace DevExpress.XtraGrid
         Public Property FieldName As String = ""
         Public Property SummaryType As Global.DevExpress.Data.SummaryItemType = Global.DevExpress.Data.SummaryItemType.None
         Public Property DisplayFormat As String = ""
-        Public Property Tag As Object
         Friend Function Text(v As Object) As String
             If SummaryType = Global.DevExpress.Data.SummaryItemType.None OrElse GridUtil.IsNull(v) Then Return ""
             Try
