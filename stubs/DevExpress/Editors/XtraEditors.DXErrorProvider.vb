@@ -2,7 +2,15 @@
 Namespace DevExpress.XtraEditors.DXErrorProvider
 
     Public Class DXErrorProvider
-        Inherits Global.System.ComponentModel.Component
+        Inherits Global.System.Windows.Forms.ErrorProvider
+        Public Sub New()
+        End Sub
+        Public Sub New(container As Global.System.ComponentModel.IContainer)
+            MyBase.New(container)
+        End Sub
+        Public Sub ClearErrors()
+            Clear()
+        End Sub
     End Class
 
 End Namespace

@@ -1,5 +1,30 @@
 ' Stand-in for the DevExpress WinForms suite (DevExpress.XtraEditors): only what QC's code uses, over WinForms.
+' Each editor is a Control that hosts a WinForms control (text box, combo box, date picker, ...),
+' keeps the value in EditValue and takes its settings from Properties (a repository item).
+Imports System.ComponentModel
+Imports DevExpress.XtraEditors.Controls
+Imports DevExpress.XtraEditors.Repository
+Imports DevExpress.Utils
+
 Namespace DevExpress.XtraEditors
+
+    Public Enum ImageLocation
+        [Default] = 0
+        TopCenter = 1
+        TopLeft = 2
+        TopRight = 3
+        MiddleCenter = 4
+        MiddleLeft = 5
+        MiddleRight = 6
+        BottomCenter = 7
+        BottomLeft = 8
+        BottomRight = 9
+    End Enum
+
+    Friend Module Shared_
+        Friend ReadOnly Tips As New ToolTip
+        Friend ReadOnly Errors As New ErrorProvider With {.BlinkStyle = ErrorBlinkStyle.NeverBlink}
+    End Module
 
     Public Class XtraForm
         Inherits Global.System.Windows.Forms.Form
@@ -7,124 +32,1277 @@ Namespace DevExpress.XtraEditors
 
     Public Class LabelControl
         Inherits Global.System.Windows.Forms.Label
+        Public Sub New()
+            AutoSize = True
+            AddHandler Appearance.Changed, Sub() Appearance.ApplyTo(Me)
+        End Sub
+        Public ReadOnly Property Appearance As New AppearanceObject
+        Public Property ToolTip As String
+            Get
+                Return Tips.GetToolTip(Me)
+            End Get
+            Set(value As String)
+                Tips.SetToolTip(Me, value)
+            End Set
+        End Property
     End Class
 
     Public Class BaseEdit
         Inherits Global.System.Windows.Forms.Control
+        Protected Friend ReadOnly Props As RepositoryItem
+        Protected Friend ReadOnly Inner As Control
+        Private _value As Object
+        Protected Friend Pushing As Boolean
+
+        Public Sub New()
+            Me.New(New RepositoryItem, Nothing)
+        End Sub
+        Friend Sub New(props As RepositoryItem, inner As Control)
+            Me.Props = props
+            Me.Inner = inner
+            TabStop = False
+            If inner IsNot Nothing Then
+                inner.Dock = DockStyle.Fill
+                Controls.Add(inner)
+                AddHandler inner.Click, Sub(s, e) OnClick(e)
+                AddHandler inner.DoubleClick, Sub(s, e) OnDoubleClick(e)
+                AddHandler inner.MouseUp, Sub(s, e) OnMouseUp(e)
+                AddHandler inner.KeyDown, Sub(s, e) OnKeyDown(e)
+                AddHandler inner.TextChanged, Sub(s, e) OnTextChanged(e)
+                AddHandler inner.GotFocus, AddressOf InnerGotFocus
+                AddHandler inner.LostFocus, AddressOf InnerLostFocus
+            End If
+            AddHandler props.Changed, AddressOf PropsChanged
+        End Sub
+
+        ' Loose equality for keys: 5 (Integer) matches 5 (Short or Decimal).
+        Friend Shared Function Same(a As Object, b As Object) As Boolean
+            If Object.Equals(a, b) Then Return True
+            If a Is Nothing OrElse b Is Nothing OrElse IsDBNull(a) OrElse IsDBNull(b) Then Return False
+            If IsNumeric(a) AndAlso IsNumeric(b) AndAlso Not TypeOf a Is String AndAlso Not TypeOf b Is String Then Return CDec(a) = CDec(b)
+            Return False
+        End Function
+        Friend Shared Function IsNull(v As Object) As Boolean
+            Return v Is Nothing OrElse IsDBNull(v)
+        End Function
+
+        Public ReadOnly Property Properties As RepositoryItem
+            Get
+                Return Props
+            End Get
+        End Property
+
         ' Contract used by grid cells and bar items: the value the editor shows and edits.
         Public Overridable Property EditValue As Object
+            Get
+                Return _value
+            End Get
+            Set(value As Object)
+                If Object.Equals(_value, value) Then Return
+                _value = value
+                ShowValue()
+                OnEditValueChanged()
+            End Set
+        End Property
+
+        ' The user changed the value in the hosted control.
+        Friend Sub ViewEdited(v As Object)
+            If Pushing OrElse Object.Equals(_value, v) Then Return
+            _value = v
+            OnEditValueChanged()
+        End Sub
+        Friend Sub ShowValue()
+            Pushing = True
+            Try
+                PushValue()
+            Finally
+                Pushing = False
+            End Try
+        End Sub
+        ' Shows EditValue in the hosted control.
+        Protected Friend Overridable Sub PushValue()
+        End Sub
+        ' Applies the settings of Properties to the hosted control.
+        Protected Friend Overridable Sub Sync()
+            ShowValue()
+        End Sub
+        Private Sub PropsChanged(sender As Object, e As EventArgs)
+            If Not IsDisposed Then Sync()
+        End Sub
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            Sync()
+        End Sub
+        ' Mono's docking leaves a multi-line text box one line high; give it the full height.
+        Protected Overrides Sub OnLayout(e As LayoutEventArgs)
+            MyBase.OnLayout(e)
+            If Inner IsNot Nothing AndAlso Inner.Dock = DockStyle.Fill Then Inner.Height = ClientSize.Height
+        End Sub
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            RemoveHandler Props.Changed, AddressOf PropsChanged
+            MyBase.Dispose(disposing)
+        End Sub
+
+        Protected Overridable Sub OnEditValueChanged()
+            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+            Props.RaiseEditValueChanged(Me)
+        End Sub
+
+        ' The text shown for the value; while editing, the EditFormat text.
+        Friend Function ShownText(editing As Boolean) As String
+            If Not editing Then Return Props.DisplayText(_value)
+            If Props.EditFormat.FormatType <> FormatType.None Then Return Props.EditFormat.Format(_value)
+            Return If(IsNull(_value), "", Convert.ToString(_value))
+        End Function
+
+        Public Overrides Property Text As String
+            Get
+                Return If(Inner Is Nothing, MyBase.Text, Inner.Text)
+            End Get
+            Set(value As String)
+                If Inner Is Nothing Then MyBase.Text = value Else Inner.Text = value
+            End Set
+        End Property
+        ' Colours set on the editor go to the hosted control; Transparent gives back the default.
+        Public Overrides Property BackColor As Color
+            Get
+                Return MyBase.BackColor
+            End Get
+            Set(value As Color)
+                If value = Color.Transparent Then value = Color.Empty
+                MyBase.BackColor = value
+                If Inner IsNot Nothing Then Inner.BackColor = value
+            End Set
+        End Property
+        Public Overrides Property ForeColor As Color
+            Get
+                Return MyBase.ForeColor
+            End Get
+            Set(value As Color)
+                MyBase.ForeColor = value
+                If Inner IsNot Nothing Then Inner.ForeColor = value
+            End Set
+        End Property
+
+        Protected Overrides Sub OnGotFocus(e As EventArgs)
+            If Inner IsNot Nothing AndAlso Inner.CanFocus Then Inner.Focus() Else MyBase.OnGotFocus(e)
+        End Sub
+        Protected Overrides Sub OnLostFocus(e As EventArgs)
+            If Inner Is Nothing Then MyBase.OnLostFocus(e)
+        End Sub
+        Private Sub InnerGotFocus(sender As Object, e As EventArgs)
+            MyBase.OnGotFocus(e)
+        End Sub
+        Private Sub InnerLostFocus(sender As Object, e As EventArgs)
+            MyBase.OnLostFocus(e)
+        End Sub
+
+        ' A cancelled validation raises InvalidValue, which decides what the user sees.
+        Protected Overrides Sub OnValidating(e As CancelEventArgs)
+            MyBase.OnValidating(e)
+            Props.RaiseValidating(Me, e)
+            If Not e.Cancel Then
+                Errors.SetError(Me, "")
+                Return
+            End If
+            Dim a As New InvalidValueExceptionEventArgs("Invalid Value", EditValue)
+            RaiseEvent InvalidValue(Me, a)
+            Select Case a.ExceptionMode
+                Case ExceptionMode.DisplayError : Errors.SetError(Me, a.ErrorText)
+                Case ExceptionMode.ThrowException : Throw New WarningException(a.ErrorText)
+                Case ExceptionMode.Ignore : e.Cancel = False
+            End Select
+        End Sub
+
         Public Event EditValueChanged As EventHandler
-        Public Event InvalidValue As Global.DevExpress.XtraEditors.Controls.InvalidValueExceptionEventHandler
-        Public Event CustomDisplayText As Global.DevExpress.XtraEditors.Controls.CustomDisplayTextEventHandler
+        Public Event InvalidValue As InvalidValueExceptionEventHandler
+        Public Event CustomDisplayText As CustomDisplayTextEventHandler
+        Friend Function RaiseCustomDisplayText(text As String) As String
+            Dim a As New CustomDisplayTextEventArgs(EditValue, text)
+            RaiseEvent CustomDisplayText(Me, a)
+            Return a.DisplayText
+        End Function
     End Class
 
     Public Class TextEdit
         Inherits BaseEdit
-    End Class
-
-    Public Class ButtonEdit
-        Inherits TextEdit
-        Public Event ButtonClick As Global.DevExpress.XtraEditors.Controls.ButtonPressedEventHandler
-    End Class
-
-    Public Class PopupBaseEdit
-        Inherits ButtonEdit
-    End Class
-
-    Public Class ComboBoxEdit
-        Inherits PopupBaseEdit
-        Public Event SelectedIndexChanged As EventHandler
-    End Class
-
-    Public Class ImageComboBoxEdit
-        Inherits ComboBoxEdit
-    End Class
-
-    Public Class LookUpEdit
-        Inherits PopupBaseEdit
-    End Class
-
-    Public Class DateEdit
-        Inherits PopupBaseEdit
-    End Class
-
-    Public Class TimeEdit
-        Inherits ButtonEdit
-    End Class
-
-    Public Class SpinEdit
-        Inherits ButtonEdit
-    End Class
-
-    Public Class ColorEdit
-        Inherits PopupBaseEdit
+        Friend ReadOnly Box As TextBox
+        Public Sub New()
+            Me.New(New RepositoryItemTextEdit)
+        End Sub
+        Friend Sub New(p As RepositoryItemTextEdit)
+            Me.New(p, New TextBox)
+        End Sub
+        Friend Sub New(p As RepositoryItem, inner As Control)
+            MyBase.New(p, inner)
+            Size = New Size(100, 20)
+            Box = TryCast(inner, TextBox)
+            If Box Is Nothing Then Return
+            AddHandler Box.TextChanged, Sub() ViewEdited(Box.Text)
+            AddHandler Box.Enter, Sub() Editing(True)
+            AddHandler Box.Leave, Sub() Editing(False)
+        End Sub
+        ' Focused, the text box shows the EditFormat text; otherwise the DisplayFormat text.
+        Private InEdit As Boolean
+        Private Sub Editing(focused As Boolean)
+            InEdit = focused
+            ShowValue()
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemTextEdit
+            Get
+                Return DirectCast(Props, RepositoryItemTextEdit)
+            End Get
+        End Property
+        Public Property SelectionStart As Integer
+            Get
+                Return If(Box Is Nothing, 0, Box.SelectionStart)
+            End Get
+            Set(value As Integer)
+                If Box IsNot Nothing Then Box.SelectionStart = value
+            End Set
+        End Property
+        Protected Friend Overrides Sub PushValue()
+            If Box IsNot Nothing Then Box.Text = ShownText(InEdit)
+        End Sub
+        Protected Friend Overrides Sub Sync()
+            If Box IsNot Nothing Then
+                Dim b = TryCast(Props, RepositoryItemButtonEdit)
+                Box.ReadOnly = Props.ReadOnly OrElse b IsNot Nothing AndAlso b.TextEditStyle <> TextEditStyles.Standard
+                Box.HideSelection = Properties.HideSelection
+                Dim h = Props.Appearance.TextOptions.HAlignment
+                Box.TextAlign = If(h = HorzAlignment.Far, HorizontalAlignment.Right, If(h = HorzAlignment.Center, HorizontalAlignment.Center, HorizontalAlignment.Left))
+                Props.Appearance.ApplyTo(Box)
+            End If
+            MyBase.Sync()
+        End Sub
     End Class
 
     Public Class MemoEdit
         Inherits TextEdit
+        Public Sub New()
+            Me.New(New RepositoryItemMemoEdit)
+        End Sub
+        Friend Sub New(p As RepositoryItemMemoEdit)
+            MyBase.New(p, New TextBox With {.Multiline = True, .AutoSize = False, .ScrollBars = ScrollBars.Vertical, .AcceptsReturn = True})
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemMemoEdit
+            Get
+                Return DirectCast(Props, RepositoryItemMemoEdit)
+            End Get
+        End Property
+        Protected Friend Overrides Sub Sync()
+            Box.AcceptsTab = Properties.AcceptsTab
+            MyBase.Sync()
+        End Sub
     End Class
 
-    Public Class MemoExEdit
-        Inherits PopupBaseEdit
+    ' A text box with the buttons of Properties.Buttons on its right.
+    Public Class ButtonEdit
+        Inherits TextEdit
+        Private ReadOnly Shown As New List(Of Control)
+        Private Building As Boolean
+        Public Sub New()
+            Me.New(New RepositoryItemButtonEdit)
+        End Sub
+        Friend Sub New(p As RepositoryItemButtonEdit)
+            Me.New(p, New TextBox)
+        End Sub
+        Friend Sub New(p As RepositoryItem, inner As Control)
+            MyBase.New(p, inner)
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemButtonEdit
+            Get
+                Return DirectCast(Props, RepositoryItemButtonEdit)
+            End Get
+        End Property
+        Public Event ButtonClick As ButtonPressedEventHandler
+        Protected Friend Overridable Sub OnButtonClick(b As EditorButton)
+            Dim a As New ButtonPressedEventArgs(b)
+            RaiseEvent ButtonClick(Me, a)
+            Properties.RaiseButtonClick(Me, a)
+        End Sub
+        Private Shared Function Glyph(b As EditorButton) As String
+            If b.Caption <> "" Then Return b.Caption
+            Select Case b.Kind
+                Case ButtonPredefines.Combo, ButtonPredefines.Down, ButtonPredefines.DropDown : Return "▼"
+                Case ButtonPredefines.Up : Return "▲"
+                Case ButtonPredefines.Plus : Return "+"
+                Case ButtonPredefines.Minus : Return "-"
+                Case ButtonPredefines.Delete, ButtonPredefines.Close, ButtonPredefines.Clear : Return "×"
+                Case ButtonPredefines.OK : Return "OK"
+                Case ButtonPredefines.Glyph : Return ""
+                Case Else : Return "..."
+            End Select
+        End Function
+        ' Editors hosting a combo box or picker show their own drop-down arrow; the others get buttons.
+        Protected Friend Overrides Sub Sync()
+            MyBase.Sync()
+            If Box Is Nothing OrElse Building Then Return
+            Building = True
+            Try
+                For Each c In Shown
+                    Controls.Remove(c) : c.Dispose()
+                Next
+                Shown.Clear()
+                Dim hide = Properties.TextEditStyle = TextEditStyles.HideTextEditor
+                Box.Visible = Not hide
+                For Each b In Properties.Buttons
+                    If Not b.Visible Then Continue For
+                    Properties.RaiseCustomDrawButton(Me, New CustomDrawButtonEventArgs(b))
+                    Dim eb = b
+                    Dim c As New Button With {.Width = 20, .TabStop = False, .Enabled = b.Enabled,
+                        .Dock = If(hide AndAlso Shown.Count = 0, DockStyle.Fill, DockStyle.Right),
+                        .Image = If(b.ImageOptions.Image, ImageCollection.ImageOf(b.ImageOptions.ImageList, b.ImageOptions.ImageIndex))}
+                    Dim g = If(c.Image Is Nothing, Glyph(b), b.Caption)
+                    AddHandler c.Paint, Sub(s, e) TextRenderer.DrawText(e.Graphics, g, c.Font, c.ClientRectangle, If(c.Enabled, c.ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+                    If b.ToolTip <> "" Then Tips.SetToolTip(c, b.ToolTip)
+                    AddHandler c.Click, Sub() OnButtonClick(eb)
+                    Controls.Add(c)
+                    Shown.Add(c)
+                Next
+            Finally
+                Building = False
+            End Try
+        End Sub
+    End Class
+
+    ' A button edit with a drop-down window; the Combo button opens it.
+    Public Class PopupBaseEdit
+        Inherits ButtonEdit
+        Private Pop As Form
+        Public Sub New()
+            Me.New(New RepositoryItemPopupBase, New TextBox)
+        End Sub
+        Friend Sub New(p As RepositoryItem, inner As Control)
+            MyBase.New(p, inner)
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemPopupBase
+            Get
+                Return DirectCast(Props, RepositoryItemPopupBase)
+            End Get
+        End Property
+        Protected Friend Overrides Sub OnButtonClick(b As EditorButton)
+            If b.Kind = ButtonPredefines.Combo OrElse b.Kind = ButtonPredefines.DropDown Then
+                If IsPopupOpen Then ClosePopup() Else ShowPopup()
+            Else
+                MyBase.OnButtonClick(b)
+            End If
+        End Sub
+        ' The control shown in the drop-down window, and the value it gives back when it closes.
+        Protected Friend Overridable Function PopupContent() As Control
+            Return Nothing
+        End Function
+        Protected Friend Overridable Function PopupResult() As Object
+            Return EditValue
+        End Function
+        Public ReadOnly Property IsPopupOpen As Boolean
+            Get
+                Return Pop IsNot Nothing
+            End Get
+        End Property
+        Public Overridable Sub ShowPopup()
+            If Pop IsNot Nothing Then Return
+            Dim c = PopupContent()
+            If c Is Nothing Then Return
+            Pop = New Form With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual,
+                .ClientSize = New Size(Math.Max(c.Width, Width), c.Height), .Location = PointToScreen(New Point(0, Height))}
+            c.Dock = DockStyle.Fill
+            c.Visible = True
+            Pop.Controls.Add(c)
+            Dim p = Pop
+            AddHandler p.Deactivate, Sub() If Properties.CloseOnLostFocus AndAlso Pop Is p Then BeginInvoke(New MethodInvoker(AddressOf ClosePopup))
+            AddHandler p.VisibleChanged, Sub() If Not p.Visible AndAlso Pop Is p Then ClosePopup()
+            Pop.Show(FindForm())
+            Properties.RaisePopup(Me)
+        End Sub
+        Public Sub ClosePopup()
+            If Pop Is Nothing Then Return
+            Dim p = Pop
+            Pop = Nothing
+            Dim v = PopupResult()
+            p.Controls.Clear()
+            p.Dispose()
+            EditValue = v
+            Properties.RaiseClosed(Me)
+        End Sub
     End Class
 
     Public Class PopupContainerEdit
         Inherits PopupBaseEdit
+        Public Sub New()
+            Me.New(New RepositoryItemPopupContainerEdit)
+        End Sub
+        Friend Sub New(p As RepositoryItemPopupContainerEdit)
+            MyBase.New(p, New TextBox)
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemPopupContainerEdit
+            Get
+                Return DirectCast(Props, RepositoryItemPopupContainerEdit)
+            End Get
+        End Property
+        Protected Friend Overrides Function PopupContent() As Control
+            Return Properties.PopupControl
+        End Function
+        Protected Friend Overrides Function PopupResult() As Object
+            Dim e As New QueryResultValueEventArgs With {.Value = EditValue}
+            Properties.RaiseQueryResultValue(Me, e)
+            Return e.Value
+        End Function
     End Class
 
+    ' A one-line text whose drop-down is a multi-line text box.
+    Public Class MemoExEdit
+        Inherits PopupBaseEdit
+        Private Memo As TextBox
+        Public Sub New()
+            Me.New(New RepositoryItemMemoExEdit)
+        End Sub
+        Friend Sub New(p As RepositoryItemMemoExEdit)
+            MyBase.New(p, New TextBox)
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemMemoExEdit
+            Get
+                Return DirectCast(Props, RepositoryItemMemoExEdit)
+            End Get
+        End Property
+        Protected Friend Overrides Function PopupContent() As Control
+            Memo = New TextBox With {.Multiline = True, .ScrollBars = ScrollBars.Vertical, .AcceptsReturn = True, .Size = New Size(Width, 150), .Text = ShownText(True), .ReadOnly = Props.ReadOnly}
+            Return Memo
+        End Function
+        Protected Friend Overrides Function PopupResult() As Object
+            Return If(Memo.Text = ShownText(True), EditValue, Memo.Text)
+        End Function
+    End Class
+
+    ' A colour box; the drop-down button opens the colour dialog.
+    Public Class ColorEdit
+        Inherits PopupBaseEdit
+        Public Sub New()
+            Me.New(New RepositoryItemColorEdit)
+        End Sub
+        Friend Sub New(p As RepositoryItemColorEdit)
+            MyBase.New(p, New TextBox With {.ReadOnly = True})
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemColorEdit
+            Get
+                Return DirectCast(Props, RepositoryItemColorEdit)
+            End Get
+        End Property
+        Public Property Color As Color
+            Get
+                If TypeOf EditValue Is Color Then Return CType(EditValue, Color)
+                If IsNumeric(EditValue) Then Return Color.FromArgb(CInt(EditValue))
+                Return Color.Empty
+            End Get
+            Set(value As Color)
+                EditValue = value
+            End Set
+        End Property
+        Protected Friend Overrides Sub PushValue()
+            Dim c = Color
+            Box.BackColor = If(c.IsEmpty OrElse c.A = 0, SystemColors.Window, Color.FromArgb(255, c))
+            Box.ForeColor = If(c.GetBrightness < 0.5 AndAlso c.A > 0, Color.White, Color.Black)
+            Box.Text = If(c.IsEmpty, "", If(c.IsNamedColor, c.Name, $"{c.R}, {c.G}, {c.B}"))
+        End Sub
+        Public Overrides Sub ShowPopup()
+            If Props.ReadOnly Then Return
+            Using d As New ColorDialog With {.Color = Color, .FullOpen = True}
+                If d.ShowDialog(FindForm()) = DialogResult.OK Then EditValue = d.Color
+            End Using
+        End Sub
+    End Class
+
+    ' A combo box over Properties.Items; EditValue is the chosen item or the typed text.
+    Public Class ComboBoxEdit
+        Inherits PopupBaseEdit
+        Friend ReadOnly Combo As ComboBox
+        Private Index As Integer = -1, LastSelected As String = ""
+        Public Sub New()
+            Me.New(New RepositoryItemComboBox)
+        End Sub
+        Friend Sub New(p As RepositoryItemComboBox)
+            Me.New(p, New ComboBox)
+        End Sub
+        Friend Sub New(p As RepositoryItem, inner As ComboBox)
+            MyBase.New(p, inner)
+            Combo = inner
+            AddHandler Combo.SelectedIndexChanged, Sub() If Not Pushing AndAlso Combo.SelectedIndex >= 0 Then ViewEdited(ValueOf(Items(Combo.SelectedIndex)))
+            AddHandler Combo.TextChanged, Sub() If Not Pushing AndAlso Combo.DropDownStyle = ComboBoxStyle.DropDown AndAlso Combo.SelectedIndex < 0 Then ViewEdited(Combo.Text)
+            AddHandler Combo.Leave, Sub() LastSelected = Combo.SelectedText
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemComboBox
+            Get
+                Return DirectCast(Props, RepositoryItemComboBox)
+            End Get
+        End Property
+        Private ReadOnly Property Items As ComboBoxItemCollection
+            Get
+                Return Properties.Items
+            End Get
+        End Property
+        Friend Overridable Function ValueOf(item As Object) As Object
+            Return item
+        End Function
+        Public Event SelectedIndexChanged As EventHandler
+        Public Property SelectedIndex As Integer
+            Get
+                For i = 0 To Items.Count - 1
+                    If Same(ValueOf(Items(i)), EditValue) Then Return i
+                Next
+                Return -1
+            End Get
+            Set(value As Integer)
+                EditValue = If(value >= 0 AndAlso value < Items.Count, ValueOf(Items(value)), Nothing)
+            End Set
+        End Property
+        Public Property SelectedItem As Object
+            Get
+                Dim i = SelectedIndex
+                Return If(i < 0, Nothing, Items(i))
+            End Get
+            Set(value As Object)
+                EditValue = ValueOf(value)
+            End Set
+        End Property
+        ' The selected part of the text; an item picked from the list is selected whole.
+        Public ReadOnly Property SelectedText As String
+            Get
+                Return If(Combo.Focused, Combo.SelectedText, LastSelected)
+            End Get
+        End Property
+        Protected Overrides Sub OnEditValueChanged()
+            Dim i = SelectedIndex
+            If i <> Index Then
+                Index = i
+                If Not Combo.Focused Then LastSelected = If(i < 0, "", Combo.Text)
+                RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
+            End If
+            MyBase.OnEditValueChanged()
+        End Sub
+        Protected Friend Overrides Sub PushValue()
+            Dim i = SelectedIndex
+            If i < Combo.Items.Count Then Combo.SelectedIndex = i
+            If i < 0 AndAlso Combo.DropDownStyle = ComboBoxStyle.DropDown Then Combo.Text = ShownText(False)
+        End Sub
+        Protected Friend Overrides Sub Sync()
+            Pushing = True
+            Try
+                Combo.DropDownStyle = If(Properties.TextEditStyle = TextEditStyles.Standard, ComboBoxStyle.DropDown, ComboBoxStyle.DropDownList)
+                Combo.MaxDropDownItems = Math.Max(1, Properties.DropDownRows)
+                Combo.Enabled = Not Props.ReadOnly
+                Combo.Items.Clear()
+                For Each i In Items
+                    Combo.Items.Add(i)
+                Next
+            Finally
+                Pushing = False
+            End Try
+            MyBase.Sync()
+        End Sub
+    End Class
+
+    ' Items with an image and a description; EditValue is the chosen item's Value.
+    Public Class ImageComboBoxEdit
+        Inherits ComboBoxEdit
+        Public Sub New()
+            Me.New(New RepositoryItemImageComboBox)
+        End Sub
+        Friend Sub New(p As RepositoryItemImageComboBox)
+            MyBase.New(p, New ComboBox With {.DrawMode = DrawMode.OwnerDrawFixed})
+            AddHandler Combo.DrawItem, AddressOf DrawItem
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemImageComboBox
+            Get
+                Return DirectCast(Props, RepositoryItemImageComboBox)
+            End Get
+        End Property
+        Friend Overrides Function ValueOf(item As Object) As Object
+            Dim i = TryCast(item, ImageComboBoxItem)
+            Return If(i Is Nothing, item, i.Value)
+        End Function
+        Private Sub DrawItem(sender As Object, e As DrawItemEventArgs)
+            e.DrawBackground()
+            If e.Index < 0 OrElse e.Index >= Combo.Items.Count Then Return
+            Dim i = TryCast(Combo.Items(e.Index), ImageComboBoxItem)
+            If i Is Nothing Then Return
+            Dim img = ImageCollection.ImageOf(Properties.SmallImages, i.ImageIndex)
+            Dim x = e.Bounds.X + 2
+            If img IsNot Nothing Then e.Graphics.DrawImage(img, x, e.Bounds.Y + (e.Bounds.Height - img.Height) \ 2) : x += img.Width + 3
+            TextRenderer.DrawText(e.Graphics, i.Description, e.Font, New Point(x, e.Bounds.Y + 1), e.ForeColor)
+        End Sub
+    End Class
+
+    ' Lists the rows of Properties.DataSource by DisplayMember; EditValue is the ValueMember key.
+    Public Class LookUpEditBase
+        Inherits PopupBaseEdit
+        Friend ReadOnly Combo As ComboBox
+        Private Rows As New List(Of KeyValuePair(Of Object, String))
+        Friend Sub New(p As RepositoryItemLookUpEditBase)
+            MyBase.New(p, New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList})
+            Combo = DirectCast(Inner, ComboBox)
+            AddHandler Combo.SelectedIndexChanged, Sub() If Not Pushing AndAlso Combo.SelectedIndex >= 0 AndAlso Combo.SelectedIndex < Rows.Count Then ViewEdited(Rows(Combo.SelectedIndex).Key)
+            AddHandler Combo.DropDown, Sub() Sync()
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemLookUpEditBase
+            Get
+                Return DirectCast(Props, RepositoryItemLookUpEditBase)
+            End Get
+        End Property
+        Protected Friend Overrides Sub PushValue()
+            Dim v = EditValue
+            Combo.SelectedIndex = Rows.FindIndex(Function(r) Same(r.Key, v))
+        End Sub
+        Protected Friend Overrides Sub Sync()
+            Pushing = True
+            Try
+                Rows = Properties.Rows()
+                Combo.Enabled = Not Props.ReadOnly
+                Combo.Items.Clear()
+                For Each r In Rows
+                    Combo.Items.Add(r.Value)
+                Next
+            Finally
+                Pushing = False
+            End Try
+            MyBase.Sync()
+        End Sub
+    End Class
+
+    Public Class LookUpEdit
+        Inherits LookUpEditBase
+        Public Sub New()
+            Me.New(New RepositoryItemLookUpEdit)
+        End Sub
+        Friend Sub New(p As RepositoryItemLookUpEdit)
+            MyBase.New(p)
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemLookUpEdit
+            Get
+                Return DirectCast(Props, RepositoryItemLookUpEdit)
+            End Get
+        End Property
+    End Class
+
+    ' A date picker; EditValue is a Date, or Nothing/DBNull shown empty.
+    Public Class DateEdit
+        Inherits PopupBaseEdit
+        Friend ReadOnly Picker As DateTimePicker
+        Public Sub New()
+            Me.New(New RepositoryItemDateEdit)
+        End Sub
+        Friend Sub New(p As RepositoryItemDateEdit)
+            MyBase.New(p, New DateTimePicker With {.Format = DateTimePickerFormat.Custom})
+            Picker = DirectCast(Inner, DateTimePicker)
+            AddHandler Picker.ValueChanged, Sub() If Not Pushing Then Picker.CustomFormat = Pattern(Properties) : ViewEdited(Picker.Value)
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemDateEdit
+            Get
+                Return DirectCast(Props, RepositoryItemDateEdit)
+            End Get
+        End Property
+        Public Property DateTime As Date
+            Get
+                Return If(TypeOf EditValue Is Date, CDate(EditValue), Date.MinValue)
+            End Get
+            Set(value As Date)
+                EditValue = value
+            End Set
+        End Property
+        ' The date pattern of the mask ("G": date and time) or display format; the short date by default.
+        Friend Shared Function Pattern(p As RepositoryItemDateEdit) As String
+            Dim f = Global.System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat
+            Dim m = p.Mask.EditMask
+            If m = "" AndAlso p.MaskSettings.Values.ContainsKey("mask") Then m = CStr(p.MaskSettings.Values("mask"))
+            If m = "" Then m = p.DisplayFormat.FormatString
+            Select Case m
+                Case "", "d" : Return f.ShortDatePattern
+                Case "G" : Return f.ShortDatePattern & " " & f.LongTimePattern
+                Case "g" : Return f.ShortDatePattern & " " & f.ShortTimePattern
+                Case "D" : Return f.LongDatePattern
+                Case Else : Return m
+            End Select
+        End Function
+        Protected Friend Overrides Sub PushValue()
+            If TypeOf EditValue Is Date Then
+                Picker.CustomFormat = Pattern(Properties)
+                Picker.Value = New Date(Math.Min(Math.Max(CDate(EditValue).Ticks, Picker.MinDate.Ticks), Picker.MaxDate.Ticks))
+            Else
+                Picker.CustomFormat = " "
+            End If
+        End Sub
+        Protected Friend Overrides Sub Sync()
+            Picker.Enabled = Not Props.ReadOnly
+            MyBase.Sync()
+        End Sub
+    End Class
+
+    ' A time picker; EditValue is a Date whose time part counts.
+    Public Class TimeEdit
+        Inherits ButtonEdit
+        Private ReadOnly Picker As DateTimePicker
+        Public Sub New()
+            Me.New(New RepositoryItemTimeEdit)
+        End Sub
+        Friend Sub New(p As RepositoryItemTimeEdit)
+            MyBase.New(p, New DateTimePicker With {.Format = DateTimePickerFormat.Time, .ShowUpDown = True})
+            Picker = DirectCast(Inner, DateTimePicker)
+            AddHandler Picker.ValueChanged, Sub() ViewEdited(Picker.Value)
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemTimeEdit
+            Get
+                Return DirectCast(Props, RepositoryItemTimeEdit)
+            End Get
+        End Property
+        Protected Friend Overrides Sub PushValue()
+            If TypeOf EditValue Is Date Then Picker.Value = Date.Today.Add(CDate(EditValue).TimeOfDay)
+            If TypeOf EditValue Is TimeSpan Then Picker.Value = Date.Today.Add(CType(EditValue, TimeSpan))
+        End Sub
+    End Class
+
+    ' A number with up/down arrows; EditValue is a Decimal.
+    Public Class SpinEdit
+        Inherits ButtonEdit
+        Private ReadOnly Spin As NumericUpDown
+        Public Sub New()
+            Me.New(New RepositoryItemSpinEdit)
+        End Sub
+        Friend Sub New(p As RepositoryItemSpinEdit)
+            MyBase.New(p, New NumericUpDown With {.Minimum = Integer.MinValue, .Maximum = Integer.MaxValue})
+            Spin = DirectCast(Inner, NumericUpDown)
+            AddHandler Spin.ValueChanged, Sub() ViewEdited(Spin.Value)
+            EditValue = 0D
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemSpinEdit
+            Get
+                Return DirectCast(Props, RepositoryItemSpinEdit)
+            End Get
+        End Property
+        Public Property Value As Decimal
+            Get
+                Return If(IsNumeric(EditValue), CDec(EditValue), 0D)
+            End Get
+            Set(value As Decimal)
+                EditValue = value
+            End Set
+        End Property
+        Protected Friend Overrides Sub PushValue()
+            Spin.Value = Math.Min(Math.Max(Value, Spin.Minimum), Spin.Maximum)
+        End Sub
+        Protected Friend Overrides Sub Sync()
+            Spin.ReadOnly = Props.ReadOnly
+            MyBase.Sync()
+        End Sub
+    End Class
+
+    ' A check box; EditValue is a Boolean (Nothing/DBNull: unchecked).
     Public Class CheckEdit
         Inherits BaseEdit
+        Private ReadOnly Box As CheckBox
+        Private Was As Boolean
+        Public Sub New()
+            Me.New(New RepositoryItemCheckEdit)
+        End Sub
+        Friend Sub New(p As RepositoryItemCheckEdit)
+            MyBase.New(p, New CheckBox)
+            Size = New Size(75, 19)
+            Box = DirectCast(Inner, CheckBox)
+            AddHandler Box.CheckedChanged, Sub() ViewEdited(Box.Checked)
+            EditValue = False
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemCheckEdit
+            Get
+                Return DirectCast(Props, RepositoryItemCheckEdit)
+            End Get
+        End Property
+        Public Property Checked As Boolean
+            Get
+                Dim v = EditValue
+                If IsNull(v) Then Return False
+                Dim b As Boolean
+                Return If(TypeOf v Is Boolean, CBool(v), Boolean.TryParse(v.ToString, b) AndAlso b OrElse IsNumeric(v) AndAlso CDec(v) <> 0)
+            End Get
+            Set(value As Boolean)
+                EditValue = value
+            End Set
+        End Property
+        Public Overrides Property Text As String
+            Get
+                Return Properties.Caption
+            End Get
+            Set(value As String)
+                Properties.Caption = value
+            End Set
+        End Property
+        Public Property ToolTip As String
+            Get
+                Return Tips.GetToolTip(Box)
+            End Get
+            Set(value As String)
+                Tips.SetToolTip(Box, value)
+            End Set
+        End Property
         Public Event CheckedChanged As EventHandler
         Public Event CheckStateChanged As EventHandler
+        Protected Overrides Sub OnEditValueChanged()
+            If Checked <> Was Then
+                Was = Checked
+                RaiseEvent CheckedChanged(Me, EventArgs.Empty)
+                RaiseEvent CheckStateChanged(Me, EventArgs.Empty)
+            End If
+            MyBase.OnEditValueChanged()
+        End Sub
+        Protected Friend Overrides Sub PushValue()
+            Box.Checked = Checked
+        End Sub
+        Protected Friend Overrides Sub Sync()
+            Box.Text = Properties.Caption
+            Box.AutoCheck = Not Props.ReadOnly
+            MyBase.Sync()
+        End Sub
     End Class
 
+    ' Radio buttons for Properties.Items; EditValue is the Value of the chosen item.
     Public Class RadioGroup
         Inherits BaseEdit
+        Private ReadOnly Pane As Panel
+        Private Index As Integer = -1
+        Public Sub New()
+            Me.New(New RepositoryItemRadioGroup)
+        End Sub
+        Friend Sub New(p As RepositoryItemRadioGroup)
+            MyBase.New(p, New Panel)
+            Pane = DirectCast(Inner, Panel)
+            AddHandler Pane.Resize, Sub() Arrange()
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemRadioGroup
+            Get
+                Return DirectCast(Props, RepositoryItemRadioGroup)
+            End Get
+        End Property
         Public Event SelectedIndexChanged As EventHandler
+        Public Property SelectedIndex As Integer
+            Get
+                Return Index
+            End Get
+            Set(value As Integer)
+                If value < 0 OrElse value >= Properties.Items.Count Then value = -1
+                Dim changed = value <> Index
+                Index = value
+                EditValue = If(value < 0, Nothing, Properties.Items(value).Value)
+                If changed Then ShowValue() : RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+        Protected Overrides Sub OnEditValueChanged()
+            Dim items = Properties.Items
+            If Index < 0 OrElse Index >= items.Count OrElse Not Same(items(Index).Value, EditValue) Then
+                Dim i = items.ToList.FindIndex(Function(x) Same(x.Value, EditValue))
+                If i <> Index Then Index = i : RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
+            End If
+            MyBase.OnEditValueChanged()
+        End Sub
+        Protected Friend Overrides Sub PushValue()
+            Dim items = Properties.Items
+            Dim i = Index
+            If i < 0 OrElse i >= items.Count OrElse Not Same(items(i).Value, EditValue) Then i = items.ToList.FindIndex(Function(x) Same(x.Value, EditValue))
+            For k = 0 To Pane.Controls.Count - 1
+                DirectCast(Pane.Controls(k), RadioButton).Checked = k = i
+            Next
+        End Sub
+        Protected Friend Overrides Sub Sync()
+            Pane.Controls.Clear()
+            For k = 0 To Properties.Items.Count - 1
+                Dim i = k
+                Dim b As New RadioButton With {.Text = Properties.Items(k).Description, .AutoCheck = Not Props.ReadOnly}
+                AddHandler b.CheckedChanged, Sub() If b.Checked AndAlso Not Pushing Then SelectedIndex = i
+                AddHandler b.Click, Sub(s, e) OnClick(e)
+                Pane.Controls.Add(b)
+            Next
+            Arrange()
+            MyBase.Sync()
+        End Sub
+        ' One column when the height holds all items, otherwise one row.
+        Private Sub Arrange()
+            Dim n = Pane.Controls.Count
+            If n = 0 Then Return
+            Dim vertical = Pane.Height >= n * 20
+            For k = 0 To n - 1
+                Dim b = Pane.Controls(k)
+                If vertical Then
+                    b.SetBounds(4, k * Pane.Height \ n, Pane.Width - 8, Pane.Height \ n)
+                Else
+                    b.SetBounds(4 + k * (Pane.Width - 8) \ n, 0, (Pane.Width - 8) \ n, Pane.Height)
+                End If
+            Next
+        End Sub
     End Class
 
+    ' A drawn progress bar; EditValue is the position.
     Public Class ProgressBarControl
         Inherits BaseEdit
+        Private Title As String = ""
+        Public Sub New()
+            Me.New(New RepositoryItemProgressBar)
+        End Sub
+        Friend Sub New(p As RepositoryItemProgressBar)
+            MyBase.New(p, Nothing)
+            SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw, True)
+            Size = New Size(150, 18)
+            EditValue = 0
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemProgressBar
+            Get
+                Return DirectCast(Props, RepositoryItemProgressBar)
+            End Get
+        End Property
+        Private ReadOnly Property Position As Integer
+            Get
+                Return If(IsNumeric(EditValue), CInt(EditValue), 0)
+            End Get
+        End Property
+        Public Sub PerformStep()
+            EditValue = Math.Min(Position + Properties.Step, Properties.Maximum)
+        End Sub
+        ' The title is worked out when the value changes, so CustomDisplayText handlers do not run while painting.
+        Protected Friend Overrides Sub PushValue()
+            Dim p = Properties
+            Dim t = If(p.PercentView, CStr(CInt(100 * (Position - p.Minimum) / Math.Max(1, p.Maximum - p.Minimum))) & "%", CStr(Position))
+            Title = If(p.ShowTitle, RaiseCustomDisplayText(t), "")
+            Invalidate()
+        End Sub
+        Public Overrides Sub Refresh()
+            ShowValue()
+            MyBase.Refresh()
+        End Sub
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            Dim p = Properties
+            Dim r = ClientRectangle
+            e.Graphics.Clear(SystemColors.Window)
+            Dim w = CInt(r.Width * Math.Min(1, Math.Max(0, (Position - p.Minimum) / Math.Max(1, p.Maximum - p.Minimum))))
+            e.Graphics.FillRectangle(SystemBrushes.Highlight, 0, 0, w, r.Height)
+            ControlPaint.DrawBorder(e.Graphics, r, SystemColors.ControlDark, ButtonBorderStyle.Solid)
+            If Title <> "" Then TextRenderer.DrawText(e.Graphics, Title, Font, r, ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+        End Sub
     End Class
 
+    ' A track bar; EditValue is the Integer position.
     Public Class TrackBarControl
         Inherits BaseEdit
+        Private ReadOnly Bar As TrackBar
+        Public Sub New()
+            Me.New(New RepositoryItemTrackBar)
+        End Sub
+        Friend Sub New(p As RepositoryItemTrackBar)
+            MyBase.New(p, New TrackBar With {.TickStyle = TickStyle.BottomRight})
+            Size = New Size(150, 45)
+            Bar = DirectCast(Inner, TrackBar)
+            AddHandler Bar.ValueChanged, Sub() ViewEdited(Bar.Value)
+            EditValue = 0
+        End Sub
+        Public Shadows ReadOnly Property Properties As RepositoryItemTrackBar
+            Get
+                Return DirectCast(Props, RepositoryItemTrackBar)
+            End Get
+        End Property
+        Public Property Value As Integer
+            Get
+                Return If(IsNumeric(EditValue), CInt(EditValue), 0)
+            End Get
+            Set(value As Integer)
+                EditValue = value
+            End Set
+        End Property
+        Protected Friend Overrides Sub PushValue()
+            Bar.Value = Math.Min(Math.Max(Value, Bar.Minimum), Bar.Maximum)
+            If Properties.ShowValueToolTip Then Tips.SetToolTip(Bar, CStr(Value))
+        End Sub
+        Protected Friend Overrides Sub Sync()
+            Bar.Minimum = Math.Min(Properties.Minimum, Properties.Maximum)
+            Bar.Maximum = Properties.Maximum
+            Bar.Enabled = Not Props.ReadOnly
+            MyBase.Sync()
+        End Sub
+    End Class
+
+    ' Draws a sequence of numbers (EditValue) as a small line or area chart.
+    Public Class SparklineEdit
+        Inherits BaseEdit
+        Friend Sub New(p As RepositoryItemSparklineEdit)
+            MyBase.New(p, Nothing)
+            SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw, True)
+        End Sub
+        Protected Friend Overrides Sub PushValue()
+            Invalidate()
+        End Sub
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Dim l = TryCast(EditValue, IEnumerable)
+            If l Is Nothing OrElse TypeOf EditValue Is String Then Return
+            Dim v = (From x In l.Cast(Of Object)() Where IsNumeric(x) Select CDbl(x)).ToList
+            If v.Count < 2 Then Return
+            Dim view = DirectCast(Props, RepositoryItemSparklineEdit).View
+            Dim lo = v.Min, hi = Math.Max(v.Max, lo + 0.000001)
+            Dim pts = v.Select(Function(y, i) New PointF(i * (Width - 1) / (v.Count - 1), CSng((Height - 2) * (hi - y) / (hi - lo) + 1))).ToArray
+            Dim area = TryCast(view, Global.DevExpress.Sparkline.AreaSparklineView)
+            If area IsNot Nothing Then
+                Using b As New SolidBrush(Color.FromArgb(area.AreaOpacity, view.Color))
+                    e.Graphics.FillPolygon(b, pts.Concat({New PointF(Width - 1, Height), New PointF(0, Height)}).ToArray)
+                End Using
+            End If
+            Using p As New Pen(view.Color)
+                e.Graphics.DrawLines(p, pts)
+            End Using
+        End Sub
+    End Class
+
+    Public Class SimpleButtonImageOptions
+        Private ReadOnly Owner As ButtonBase
+        Private _list As Object, _index As Integer = -1, _location As ImageLocation
+        Friend Sub New(owner As ButtonBase)
+            Me.Owner = owner
+        End Sub
+        Public Property Image As Image
+            Get
+                Return Owner.Image
+            End Get
+            Set(value As Image)
+                Owner.Image = value
+            End Set
+        End Property
+        Public Property ImageList As Object
+            Get
+                Return _list
+            End Get
+            Set(value As Object)
+                _list = value : Apply()
+            End Set
+        End Property
+        Public Property ImageIndex As Integer
+            Get
+                Return _index
+            End Get
+            Set(value As Integer)
+                _index = value : Apply()
+            End Set
+        End Property
+        Public Property Location As ImageLocation
+            Get
+                Return _location
+            End Get
+            Set(value As ImageLocation)
+                _location = value
+                Owner.ImageAlign = If(value = ImageLocation.MiddleCenter, ContentAlignment.MiddleCenter, ContentAlignment.MiddleLeft)
+            End Set
+        End Property
+        Private Sub Apply()
+            If _list IsNot Nothing AndAlso _index >= 0 Then Owner.Image = ImageCollection.ImageOf(_list, _index)
+        End Sub
     End Class
 
     Public Class SimpleButton
         Inherits Global.System.Windows.Forms.Button
+        Public Sub New()
+            ImageOptions = New SimpleButtonImageOptions(Me)
+            TextImageRelation = TextImageRelation.ImageBeforeText
+            AddHandler Appearance.Changed, Sub() Appearance.ApplyTo(Me)
+        End Sub
+        Public ReadOnly Property Appearance As New AppearanceObject
+        Public ReadOnly Property ImageOptions As SimpleButtonImageOptions
+        Public Property ToolTip As String
+            Get
+                Return Tips.GetToolTip(Me)
+            End Get
+            Set(value As String)
+                Tips.SetToolTip(Me, value)
+            End Set
+        End Property
     End Class
 
+    ' A button that stays pressed: each click toggles Checked.
     Public Class CheckButton
         Inherits SimpleButton
+        Private _checked As Boolean
+        Public Property Checked As Boolean
+            Get
+                Return _checked
+            End Get
+            Set(value As Boolean)
+                _checked = value
+                BackColor = If(value, SystemColors.ControlDark, Color.Empty)
+                UseVisualStyleBackColor = Not value
+            End Set
+        End Property
+        Protected Overrides Sub OnClick(e As EventArgs)
+            Checked = Not Checked
+            MyBase.OnClick(e)
+        End Sub
     End Class
 
     Public Class PanelControl
         Inherits Global.System.Windows.Forms.Panel
+        Implements ISupportInitialize
+        Private _border As BorderStyles = BorderStyles.Default
+        Public Sub New()
+            MyBase.BorderStyle = Global.System.Windows.Forms.BorderStyle.FixedSingle
+        End Sub
+        Public Shadows Property BorderStyle As BorderStyles
+            Get
+                Return _border
+            End Get
+            Set(value As BorderStyles)
+                _border = value
+                MyBase.BorderStyle = If(value = BorderStyles.NoBorder, Global.System.Windows.Forms.BorderStyle.None, Global.System.Windows.Forms.BorderStyle.FixedSingle)
+            End Set
+        End Property
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
     End Class
 
+    ' A panel with its Text as a caption band at the top.
     Public Class GroupControl
         Inherits PanelControl
+        Private Const Band = 20
+        Public Sub New()
+            MyBase.BorderStyle = BorderStyles.NoBorder
+            SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.OptimizedDoubleBuffer, True)
+        End Sub
+        Public Overrides ReadOnly Property DisplayRectangle As Rectangle
+            Get
+                Dim r = MyBase.DisplayRectangle
+                Return New Rectangle(r.X + 2, r.Y + Band, Math.Max(0, r.Width - 4), Math.Max(0, r.Height - Band - 2))
+            End Get
+        End Property
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            MyBase.OnTextChanged(e)
+            Invalidate()
+        End Sub
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            e.Graphics.FillRectangle(SystemBrushes.ControlLight, 0, 0, Width, Band)
+            TextRenderer.DrawText(e.Graphics, Text, New Font(Font, FontStyle.Bold), New Rectangle(6, 0, Width - 8, Band), ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+            ControlPaint.DrawBorder(e.Graphics, ClientRectangle, SystemColors.ControlDark, ButtonBorderStyle.Solid)
+        End Sub
     End Class
 
     Public Class PopupContainerControl
         Inherits PanelControl
     End Class
 
+    Public Class SplitGroupPanel
+        Inherits PanelControl
+        Public Sub New()
+            BorderStyle = BorderStyles.NoBorder
+        End Sub
+    End Class
+
+    ' Panel1 on the left, SplitterPosition wide, and Panel2 filling the rest, with a splitter between.
     Public Class SplitContainerControl
         Inherits Global.System.Windows.Forms.Control
+        Implements ISupportInitialize
+        Public ReadOnly Property Panel1 As New SplitGroupPanel With {.Dock = DockStyle.Left, .Width = 100}
+        Public ReadOnly Property Panel2 As New SplitGroupPanel With {.Dock = DockStyle.Fill}
+        Public Sub New()
+            Controls.AddRange({Panel2, New Splitter With {.Dock = DockStyle.Left, .Width = 5}, Panel1})
+        End Sub
+        Public Property SplitterPosition As Integer
+            Get
+                Return Panel1.Width
+            End Get
+            Set(value As Integer)
+                Panel1.Width = value
+            End Set
+        End Property
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    ' The Xtra file dialogs keep their settings and hand on to the WinForms dialogs.
+    Public MustInherit Class XtraFileDialogBase
+        Inherits Global.System.ComponentModel.Component
+        Public Sub New()
+        End Sub
+        Public Sub New(container As IContainer)
+            container.Add(Me)
+        End Sub
+        Public Property FileName As String = ""
+        Public Property Filter As String = ""
+        Public Property CheckPathExists As Boolean = True
+        Protected MustOverride Function Make() As FileDialog
+        Public Function ShowDialog() As DialogResult
+            Using d = Make()
+                d.FileName = FileName : d.Filter = Filter : d.CheckPathExists = CheckPathExists
+                Dim r = d.ShowDialog()
+                If r = DialogResult.OK Then FileName = d.FileName : Took(d)
+                Return r
+            End Using
+        End Function
+        Protected Overridable Sub Took(d As FileDialog)
+        End Sub
     End Class
 
     Public Class XtraSaveFileDialog
-        Inherits Global.System.ComponentModel.Component
+        Inherits XtraFileDialogBase
+        Public Sub New()
+        End Sub
+        Public Sub New(container As IContainer)
+            MyBase.New(container)
+        End Sub
+        Protected Overrides Function Make() As FileDialog
+            Return New SaveFileDialog
+        End Function
     End Class
 
     Public Class XtraOpenFileDialog
-        Inherits Global.System.ComponentModel.Component
+        Inherits XtraFileDialogBase
+        Public Sub New()
+        End Sub
+        Public Sub New(container As IContainer)
+            MyBase.New(container)
+        End Sub
+        Public Property CheckFileExists As Boolean = True
+        Public Property Multiselect As Boolean
+        Public Property ValidateNames As Boolean = True
+        Public Property FileNames As String() = {}
+        Protected Overrides Function Make() As FileDialog
+            Return New OpenFileDialog With {.CheckFileExists = CheckFileExists, .Multiselect = Multiselect, .ValidateNames = ValidateNames}
+        End Function
+        Protected Overrides Sub Took(d As FileDialog)
+            FileNames = d.FileNames
+        End Sub
     End Class
 
     Public Class XtraFolderBrowserDialog
         Inherits Global.System.ComponentModel.Component
+        Public Sub New()
+        End Sub
+        Public Sub New(container As IContainer)
+            container.Add(Me)
+        End Sub
+        Public Property SelectedPath As String = ""
+        Public Function ShowDialog() As DialogResult
+            Using d As New FolderBrowserDialog With {.SelectedPath = SelectedPath}
+                Dim r = d.ShowDialog()
+                If r = DialogResult.OK Then SelectedPath = d.SelectedPath
+                Return r
+            End Using
+        End Function
+    End Class
+
+    Public NotInheritable Class XtraMessageBox
+        Private Sub New()
+        End Sub
+        Public Shared Function Show(text As String, Optional caption As String = "", Optional buttons As MessageBoxButtons = MessageBoxButtons.OK, Optional icon As MessageBoxIcon = MessageBoxIcon.None) As DialogResult
+            Return MessageBox.Show(text, caption, buttons, icon)
+        End Function
+    End Class
+
+    Public NotInheritable Class WindowsFormsSettings
+        Private Sub New()
+        End Sub
+        Public Shared Property UseAdvancedFilterEditorControl As DefaultBoolean = DefaultBoolean.Default
     End Class
 
 End Namespace
