@@ -21,7 +21,7 @@ Namespace DevExpress.XtraEditors
         BottomRight = 9
     End Enum
 
-    Friend Module Shared_
+    Friend Module Common
         Friend ReadOnly Tips As New ToolTip
         Friend ReadOnly Errors As New ErrorProvider With {.BlinkStyle = ErrorBlinkStyle.NeverBlink}
     End Module

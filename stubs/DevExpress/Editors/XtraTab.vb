@@ -83,6 +83,8 @@ Namespace DevExpress.XtraTab
             Me.Pages.AddRange(pages)
         End Sub
         Public Sub Clear()
+            ' Mono fails when a focused page is removed; the tab control takes the focus first.
+            If Owner.ContainsFocus Then Owner.Focus()
             Pages.Clear()
         End Sub
     End Class
