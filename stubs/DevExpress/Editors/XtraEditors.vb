@@ -68,7 +68,10 @@ Namespace DevExpress.XtraEditors
                 AddHandler inner.DoubleClick, Sub(s, e) OnDoubleClick(e)
                 AddHandler inner.MouseUp, Sub(s, e) OnMouseUp(e)
                 AddHandler inner.KeyDown, Sub(s, e) OnKeyDown(e)
-                AddHandler inner.TextChanged, Sub(s, e) OnTextChanged(e)
+                AddHandler inner.TextChanged, Sub(s, e)
+                                                  ViewTextChanged()
+                                                  OnTextChanged(e)
+                                              End Sub
                 AddHandler inner.GotFocus, AddressOf InnerGotFocus
                 AddHandler inner.LostFocus, AddressOf InnerLostFocus
             End If
@@ -118,6 +121,9 @@ Namespace DevExpress.XtraEditors
             Finally
                 Pushing = False
             End Try
+        End Sub
+        ' The hosted control's text changed; EditValue follows before TextChanged handlers run.
+        Protected Friend Overridable Sub ViewTextChanged()
         End Sub
         ' Shows EditValue in the hosted control.
         Protected Friend Overridable Sub PushValue()
@@ -238,7 +244,6 @@ Namespace DevExpress.XtraEditors
             Size = New Size(100, 20)
             Box = TryCast(inner, TextBox)
             If Box Is Nothing Then Return
-            AddHandler Box.TextChanged, Sub() ViewEdited(Box.Text)
             AddHandler Box.Enter, Sub() Editing(True)
             AddHandler Box.Leave, Sub() Editing(False)
         End Sub
@@ -261,6 +266,9 @@ Namespace DevExpress.XtraEditors
                 If Box IsNot Nothing Then Box.SelectionStart = value
             End Set
         End Property
+        Protected Friend Overrides Sub ViewTextChanged()
+            If Box IsNot Nothing Then ViewEdited(Box.Text)
+        End Sub
         Protected Friend Overrides Sub PushValue()
             If Box IsNot Nothing Then Box.Text = ShownText(InEdit)
         End Sub
@@ -527,7 +535,6 @@ Namespace DevExpress.XtraEditors
             MyBase.New(p, inner)
             Combo = inner
             AddHandler Combo.SelectedIndexChanged, Sub() If Not Pushing AndAlso Combo.SelectedIndex >= 0 Then ViewEdited(ValueOf(Items(Combo.SelectedIndex)))
-            AddHandler Combo.TextChanged, Sub() If Not Pushing AndAlso Combo.DropDownStyle = ComboBoxStyle.DropDown AndAlso Combo.SelectedIndex < 0 Then ViewEdited(Combo.Text)
             AddHandler Combo.Leave, Sub() LastSelected = Combo.SelectedText
         End Sub
         Public Shadows ReadOnly Property Properties As RepositoryItemComboBox
@@ -540,6 +547,9 @@ Namespace DevExpress.XtraEditors
                 Return Properties.Items
             End Get
         End Property
+        Protected Friend Overrides Sub ViewTextChanged()
+            If Combo.DropDownStyle = ComboBoxStyle.DropDown AndAlso Combo.SelectedIndex < 0 Then ViewEdited(Combo.Text)
+        End Sub
         Friend Overridable Function ValueOf(item As Object) As Object
             Return item
         End Function
