@@ -417,10 +417,14 @@ Namespace DevExpress.XtraEditors
             c.Dock = DockStyle.Fill
             c.Visible = True
             Pop.Controls.Add(c)
-            Dim p = Pop
-            AddHandler p.Deactivate, Sub() If Properties.CloseOnLostFocus AndAlso Pop Is p Then BeginInvoke(New MethodInvoker(AddressOf ClosePopup))
+            Dim p = Pop, owner = FindForm()
+            Dim lost As EventHandler = Sub() If Properties.CloseOnLostFocus AndAlso Pop Is p Then BeginInvoke(New MethodInvoker(AddressOf ClosePopup))
+            AddHandler p.Deactivate, lost
+            If owner IsNot Nothing Then AddHandler owner.Activated, lost : AddHandler p.Disposed, Sub() RemoveHandler owner.Activated, lost
             AddHandler p.VisibleChanged, Sub() If Not p.Visible AndAlso Pop Is p Then ClosePopup()
-            Pop.Show(FindForm())
+            p.KeyPreview = True
+            AddHandler p.KeyDown, Sub(s, e) If e.KeyCode = Keys.Escape Then ClosePopup()
+            Pop.Show(owner)
             Properties.RaisePopup(Me)
         End Sub
         Public Sub ClosePopup()
