@@ -70,6 +70,9 @@ Namespace DevExpress.XtraEditors.Repository
         Public Overrides Function CreateEditor() As BaseEdit
             Return New TextEdit(Me)
         End Function
+        Friend Overrides Function DisplayText(value As Object) As String
+            Return If(BaseEdit.IsNull(value), NullText, MyBase.DisplayText(value))
+        End Function
         Public Property AllowNullInput As DefaultBoolean = DefaultBoolean.Default
         Public Property NullText As String = ""
         Public Property HideSelection As Boolean = True
@@ -278,7 +281,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
     End Class
 
-    ' Checked items of a data source; the edit value lists the checked keys as "1, 5, 7".
+    ' Settings only: QC configures one but hosts it nowhere; CreateEditor gives a single-choice list.
     Public Class RepositoryItemCheckedComboBoxEdit
         Inherits RepositoryItemLookUpEditBase
         Public Property AllowMultiSelect As Boolean
