@@ -662,19 +662,25 @@ Namespace DevExpress.XtraEditors
                 Return DirectCast(Props, RepositoryItemLookUpEditBase)
             End Get
         End Property
+        ' The rows are read again when the value is not among them (the source may have been filled since).
         Protected Friend Overrides Sub PushValue()
             Dim v = EditValue
-            Combo.SelectedIndex = Rows.FindIndex(Function(r) Same(r.Key, v))
+            Dim i = Rows.FindIndex(Function(r) Same(r.Key, v))
+            If i < 0 AndAlso Not IsNull(v) Then LoadRows() : i = Rows.FindIndex(Function(r) Same(r.Key, v))
+            Combo.SelectedIndex = i
+        End Sub
+        Private Sub LoadRows()
+            Rows = Properties.Rows()
+            Combo.Items.Clear()
+            For Each r In Rows
+                Combo.Items.Add(r.Value)
+            Next
         End Sub
         Protected Friend Overrides Sub Sync()
             Pushing = True
             Try
-                Rows = Properties.Rows()
                 Combo.Enabled = Not Props.ReadOnly
-                Combo.Items.Clear()
-                For Each r In Rows
-                    Combo.Items.Add(r.Value)
-                Next
+                LoadRows()
             Finally
                 Pushing = False
             End Try
