@@ -3,27 +3,10 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Enum ButtonPredefines
         Ellipsis = 0
-        Close = 1
-        Right = 2
-        Left = 3
-        Up = 4
-        Down = 5
-        OK = 6
         Plus = 7
-        Minus = 8
-        Undo = 9
-        Redo = 10
         Delete = 11
-        Search = 12
-        Clear = 13
-        Separator = 14
         Combo = -10
-        SpinUp = -20
-        SpinDown = -30
-        SpinRight = -40
-        SpinLeft = -50
         Glyph = -60
-        DropDown = -70
     End Enum
 
     Public Enum TextEditStyles
@@ -35,38 +18,27 @@ Namespace DevExpress.XtraEditors.Controls
     Public Enum BorderStyles
         NoBorder = 0
         Simple = 1
-        Flat = 2
-        HotFlat = 3
-        UltraFlat = 4
-        Style3D = 5
-        Office2003 = 6
         [Default] = 7
     End Enum
 
     Public Enum CheckStyles
         Standard = 0
         Style1 = 1
-        Style2 = 2
-        Radio = 16
     End Enum
 
     Public Enum CheckBoxStyle
         [Default] = 0
-        Custom = 1
         Office2003 = 2
     End Enum
 
     Public Enum FilterButtonShowMode
         [Default] = 0
-        Button = 1
         SmartTag = 2
     End Enum
 
     Public Enum ExceptionMode
         DisplayError = 0
-        ThrowException = 1
         NoAction = 2
-        Ignore = 3
     End Enum
 
     ' A list that tells its owner (a repository item) when it or one of its entries changes.
@@ -109,7 +81,6 @@ Namespace DevExpress.XtraEditors.Controls
     Public Class EditorButtonImageOptions
         Public Property ImageList As Object
         Public Property ImageIndex As Integer = -1
-        Public Property Image As Image
     End Class
 
     Public Class EditorButton
@@ -169,11 +140,6 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class ImageComboBoxItem
-        Public Sub New()
-        End Sub
-        Public Sub New(description As String, value As Object, imageIndex As Integer)
-            Me.Description = description : Me.Value = value : Me.ImageIndex = imageIndex
-        End Sub
         Public Property Description As String = ""
         Public Property Value As Object
         Public Property ImageIndex As Integer = -1
@@ -190,11 +156,6 @@ Namespace DevExpress.XtraEditors.Controls
         Implements IOwned
         Private _description As String = ""
         Friend Property Owner As Action Implements IOwned.Owner
-        Public Sub New()
-        End Sub
-        Public Sub New(value As Object, description As String)
-            Me.Value = value : _description = description
-        End Sub
         Public Property Value As Object
         Public Property Description As String
             Get
@@ -213,16 +174,10 @@ Namespace DevExpress.XtraEditors.Controls
     ' sortOrder takes a DevExpress.Data.ColumnSortOrder; allowSort a DefaultBoolean.
     Public Class LookUpColumnInfo
         Public Sub New(fieldName As String, caption As String, width As Integer, formatType As Global.DevExpress.Utils.FormatType, formatString As String, visible As Boolean, alignment As Global.DevExpress.Utils.HorzAlignment, sortOrder As Object, allowSort As Global.DevExpress.Utils.DefaultBoolean)
-            Me.FieldName = fieldName : Me.Caption = caption : Me.Width = width : Me.Visible = visible : Me.Alignment = alignment
-            Me.FormatType = formatType : Me.FormatString = formatString
+            Me.FieldName = fieldName : Me.Caption = caption
         End Sub
         Public Property FieldName As String
         Public Property Caption As String
-        Public Property Width As Integer
-        Public Property Visible As Boolean
-        Public Property Alignment As Global.DevExpress.Utils.HorzAlignment
-        Public Property FormatType As Global.DevExpress.Utils.FormatType
-        Public Property FormatString As String
     End Class
 
     Public Class LookUpColumnInfoCollection
@@ -247,20 +202,18 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Class InvalidValueExceptionEventArgs
         Inherits Global.System.EventArgs
-        Public Sub New(errorText As String, value As Object)
-            Me.ErrorText = errorText : Me.Value = value
+        Public Sub New(errorText As String)
+            Me.ErrorText = errorText
         End Sub
         Public Property ErrorText As String
         Public Property ExceptionMode As ExceptionMode = ExceptionMode.DisplayError
-        Public ReadOnly Property Value As Object
     End Class
 
     Public Class CustomDisplayTextEventArgs
         Inherits Global.System.EventArgs
-        Public Sub New(value As Object, displayText As String)
-            Me.Value = value : Me.DisplayText = displayText
+        Public Sub New(displayText As String)
+            Me.DisplayText = displayText
         End Sub
-        Public ReadOnly Property Value As Object
         Public Property DisplayText As String
     End Class
 
@@ -270,8 +223,6 @@ Namespace DevExpress.XtraEditors.Controls
             Me.Value = value
         End Sub
         Public Property Value As Object
-        Public Property Valid As Boolean = True
-        Public Property ErrorText As String = ""
     End Class
 
     Public Class QueryResultValueEventArgs

@@ -10,15 +10,7 @@ Namespace DevExpress.XtraEditors
 
     Public Enum ImageLocation
         [Default] = 0
-        TopCenter = 1
-        TopLeft = 2
-        TopRight = 3
         MiddleCenter = 4
-        MiddleLeft = 5
-        MiddleRight = 6
-        BottomCenter = 7
-        BottomLeft = 8
-        BottomRight = 9
     End Enum
 
     Friend Module Common
@@ -211,20 +203,16 @@ Namespace DevExpress.XtraEditors
                 Errors.SetError(Me, "")
                 Return
             End If
-            Dim a As New InvalidValueExceptionEventArgs("Invalid Value", EditValue)
+            Dim a As New InvalidValueExceptionEventArgs("Invalid Value")
             RaiseEvent InvalidValue(Me, a)
-            Select Case a.ExceptionMode
-                Case ExceptionMode.DisplayError : Errors.SetError(Me, a.ErrorText)
-                Case ExceptionMode.ThrowException : Throw New WarningException(a.ErrorText)
-                Case ExceptionMode.Ignore : e.Cancel = False
-            End Select
+            If a.ExceptionMode = ExceptionMode.DisplayError Then Errors.SetError(Me, a.ErrorText)
         End Sub
 
         Public Event EditValueChanged As EventHandler
         Public Event InvalidValue As InvalidValueExceptionEventHandler
         Public Event CustomDisplayText As CustomDisplayTextEventHandler
         Friend Function RaiseCustomDisplayText(text As String) As String
-            Dim a As New CustomDisplayTextEventArgs(EditValue, text)
+            Dim a As New CustomDisplayTextEventArgs(text)
             RaiseEvent CustomDisplayText(Me, a)
             Return a.DisplayText
         End Function
@@ -258,13 +246,10 @@ Namespace DevExpress.XtraEditors
                 Return DirectCast(Props, RepositoryItemTextEdit)
             End Get
         End Property
-        Public Property SelectionStart As Integer
+        Public ReadOnly Property SelectionStart As Integer
             Get
                 Return If(Box Is Nothing, 0, Box.SelectionStart)
             End Get
-            Set(value As Integer)
-                If Box IsNot Nothing Then Box.SelectionStart = value
-            End Set
         End Property
         Protected Friend Overrides Sub ViewTextChanged()
             If Box IsNot Nothing Then ViewEdited(Box.Text)
@@ -332,12 +317,9 @@ Namespace DevExpress.XtraEditors
         Private Shared Function Glyph(b As EditorButton) As String
             If b.Caption <> "" Then Return b.Caption
             Select Case b.Kind
-                Case ButtonPredefines.Combo, ButtonPredefines.Down, ButtonPredefines.DropDown : Return "▼"
-                Case ButtonPredefines.Up : Return "▲"
+                Case ButtonPredefines.Combo : Return "▼"
                 Case ButtonPredefines.Plus : Return "+"
-                Case ButtonPredefines.Minus : Return "-"
-                Case ButtonPredefines.Delete, ButtonPredefines.Close, ButtonPredefines.Clear : Return "×"
-                Case ButtonPredefines.OK : Return "OK"
+                Case ButtonPredefines.Delete : Return "×"
                 Case ButtonPredefines.Glyph : Return ""
                 Case Else : Return "..."
             End Select
@@ -360,7 +342,7 @@ Namespace DevExpress.XtraEditors
                     Dim eb = b
                     Dim c As New Button With {.Width = 20, .TabStop = False, .Enabled = b.Enabled,
                         .Dock = If(hide AndAlso Shown.Count = 0, DockStyle.Fill, DockStyle.Right),
-                        .Image = If(b.ImageOptions.Image, ImageCollection.ImageOf(b.ImageOptions.ImageList, b.ImageOptions.ImageIndex))}
+                        .Image = ImageCollection.ImageOf(b.ImageOptions.ImageList, b.ImageOptions.ImageIndex)}
                     Dim g = If(c.Image Is Nothing, Glyph(b), b.Caption)
                     AddHandler c.Paint, Sub(s, e) TextRenderer.DrawText(e.Graphics, g, c.Font, c.ClientRectangle, If(c.Enabled, c.ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
                     If b.ToolTip <> "" Then Tips.SetToolTip(c, b.ToolTip)
@@ -390,7 +372,7 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
         Protected Friend Overrides Sub OnButtonClick(b As EditorButton)
-            If b.Kind = ButtonPredefines.Combo OrElse b.Kind = ButtonPredefines.DropDown Then
+            If b.Kind = ButtonPredefines.Combo Then
                 If IsPopupOpen Then ClosePopup() Else ShowPopup()
             Else
                 MyBase.OnButtonClick(b)
@@ -500,25 +482,22 @@ Namespace DevExpress.XtraEditors
                 Return DirectCast(Props, RepositoryItemColorEdit)
             End Get
         End Property
-        Public Property Color As Color
+        Private ReadOnly Property Shade As Color
             Get
                 If TypeOf EditValue Is Color Then Return CType(EditValue, Color)
                 If IsNumeric(EditValue) Then Return Color.FromArgb(CInt(EditValue))
                 Return Color.Empty
             End Get
-            Set(value As Color)
-                EditValue = value
-            End Set
         End Property
         Protected Friend Overrides Sub PushValue()
-            Dim c = Color
+            Dim c = Shade
             Box.BackColor = If(c.IsEmpty OrElse c.A = 0, SystemColors.Window, Color.FromArgb(255, c))
             Box.ForeColor = If(c.GetBrightness < 0.5 AndAlso c.A > 0, Color.White, Color.Black)
             Box.Text = If(c.IsEmpty, "", If(c.IsNamedColor, c.Name, $"{c.R}, {c.G}, {c.B}"))
         End Sub
         Public Overrides Sub ShowPopup()
             If Props.ReadOnly Then Return
-            Using d As New ColorDialog With {.Color = Color, .FullOpen = True}
+            Using d As New ColorDialog With {.Color = Shade, .FullOpen = True}
                 If d.ShowDialog(FindForm()) = DialogResult.OK Then EditValue = d.Color
             End Using
         End Sub
@@ -569,14 +548,11 @@ Namespace DevExpress.XtraEditors
                 EditValue = If(value >= 0 AndAlso value < Items.Count, ValueOf(Items(value)), Nothing)
             End Set
         End Property
-        Public Property SelectedItem As Object
+        Public ReadOnly Property SelectedItem As Object
             Get
                 Dim i = SelectedIndex
                 Return If(i < 0, Nothing, Items(i))
             End Get
-            Set(value As Object)
-                EditValue = ValueOf(value)
-            End Set
         End Property
         ' The selected part of the text; an item picked from the list is selected whole.
         Public ReadOnly Property SelectedText As String
@@ -1255,12 +1231,10 @@ Namespace DevExpress.XtraEditors
             Using d = Make()
                 d.FileName = FileName : d.Filter = Filter : d.CheckPathExists = CheckPathExists
                 Dim r = d.ShowDialog()
-                If r = DialogResult.OK Then FileName = d.FileName : Took(d)
+                If r = DialogResult.OK Then FileName = d.FileName
                 Return r
             End Using
         End Function
-        Protected Overridable Sub Took(d As FileDialog)
-        End Sub
     End Class
 
     Public Class XtraSaveFileDialog
@@ -1285,13 +1259,9 @@ Namespace DevExpress.XtraEditors
         Public Property CheckFileExists As Boolean = True
         Public Property Multiselect As Boolean
         Public Property ValidateNames As Boolean = True
-        Public Property FileNames As String() = {}
         Protected Overrides Function Make() As FileDialog
             Return New OpenFileDialog With {.CheckFileExists = CheckFileExists, .Multiselect = Multiselect, .ValidateNames = ValidateNames}
         End Function
-        Protected Overrides Sub Took(d As FileDialog)
-            FileNames = d.FileNames
-        End Sub
     End Class
 
     Public Class XtraFolderBrowserDialog
