@@ -755,8 +755,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         Friend Function RaiseValidatingEditor(value As Object) As Object
-            Dim e As Object = New Global.DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs
-            e.Value = value
+            Dim e As New Global.DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs(value)
             RaiseEvent ValidatingEditor(Me, e)
             Return e.Value
         End Function
