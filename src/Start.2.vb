@@ -221,6 +221,7 @@ Partial Public Class Start
 
         Log("Application path: " & Application.StartupPath & "\")
         ' Set_Language runs only after q is sized, and the q-based defaults below come after it.
+        If Not System.IO.File.Exists(file_Ini) Then Config.Language = Math.Max(0, Ask_for_Language())
         Set_Language()
         Log("Language set.")
 
@@ -263,6 +264,7 @@ Partial Public Class Start
         DLversion = DateAdd(DateInterval.Year, -1, Now)
 
         DefaultLookAndFeel1.LookAndFeel.SkinName = Config.Skin
+        If System.IO.File.Exists(file_DB) Then DBok() Else CreateDB_File()
 
 
         'load and initialize DB
