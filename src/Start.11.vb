@@ -78,7 +78,7 @@ Partial Public Class Start
     End Sub
 
     ' Remove Intraday Quotes
-    Private Sub BarButtonItem36_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem36_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem36.ItemClick
         Dim ID1 As Integer
         Dim ItemNam As String
 
@@ -95,7 +95,7 @@ Partial Public Class Start
     End Sub
 
     ' Remove Intraday Quotes incl. selected Items
-    Private Sub BarButtonItem38_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem38_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem38.ItemClick
         WaitOn()
         Dim iz As Long
         Dim ID1 As Long
@@ -182,7 +182,7 @@ Partial Public Class Start
     End Sub
 
     ' clone Item
-    Private Sub BarButtonItem39_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem39_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem39.ItemClick
         Dim ID1 As Long
         Dim ID2 As Long
         Dim d As Long
@@ -258,7 +258,7 @@ Partial Public Class Start
     End Sub
 
     ' move Tab right
-    Private Sub BarButtonItem40_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem40_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem40.ItemClick
         Dim pos1, pos2 As Integer
 
         Dim connection As New SqlConnection(connectionString)
@@ -294,7 +294,7 @@ Partial Public Class Start
     End Sub
 
     ' move Tab left
-    Private Sub BarButtonItem41_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem41_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem41.ItemClick
         Dim pos1, pos2 As Integer
 
         Dim connection As New SqlConnection(connectionString)
@@ -325,7 +325,7 @@ Partial Public Class Start
     End Sub
 
     ' Chart Show
-    Private Sub BarButtonItem42_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem42_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem42.ItemClick
         On Error Resume Next
         If GridView1.FocusedRowHandle >= 0 Then
             KeyClick()
@@ -336,19 +336,19 @@ Partial Public Class Start
         End If
     End Sub
 
-    Private Sub BarButtonItem43_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem43_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem43.ItemClick
         Process.Start("https://www.quotes-vendor.example/")
     End Sub
 
-    Private Sub BarButtonItem58_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem58_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem58.ItemClick
         Process.Start("https://www.youtube.com/channel/YOUR_CHANNEL_ID")
     End Sub
 
-    Private Sub BarButtonItem44_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem44_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem44.ItemClick
         Process.Start("https://www.quotes-vendor.example/cms/index.php?id=10")
     End Sub
 
-    Private Sub BarButtonItem35_ItemClick_1(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem35_ItemClick_1(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem35.ItemClick
         ' online-Banking
         Try
             System.Diagnostics.Process.Start(Config.Bank)
@@ -358,7 +358,7 @@ Partial Public Class Start
     End Sub
 
     ' Ticker starten
-    Private Sub Timer3_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
         ' When the ticker is off, only the ticker text is fetched.
         If Config.Ticker_on Then
             Anzeige()
@@ -367,25 +367,25 @@ Partial Public Class Start
         End If
     End Sub
 
-    Private Sub BarButtonItem46_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem46_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem46.ItemClick
         KeyClick()
         Configform.Import(2)
         ResultClick()
     End Sub
 
-    Private Sub BarButtonItem48_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem48_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem48.ItemClick
         KeyClick()
         QCbackup()
         ResultClick()
     End Sub
 
-    Private Sub BarButtonItem49_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem49_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem49.ItemClick
         KeyClick()
         QCrestore()
         ResultClick()
     End Sub
 
-    Private Sub ComboBoxedit2_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxedit2_EditValueChanged(sender As Object, e As EventArgs) Handles ComboBoxEdit2.EditValueChanged
         On Error Resume Next
         Dim i2, a3 As Integer
 
@@ -412,22 +412,22 @@ Partial Public Class Start
         Log(q(436) & ": " & Clipboard.GetText)
     End Sub
 
-    Private Sub BarButtonItem51_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem51_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem51.ItemClick
         set_Clipboard(GridView1.GetRowCellDisplayText(GridView1.FocusedRowHandle, GridView1.FocusedColumn))
     End Sub
 
     ' UpdateForm
-    Private Sub BarButtonItem52_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem52_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem52.ItemClick
         Update1.ShowDialog()
     End Sub
 
     ' Reports
-    Private Sub BarButtonItem53_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem53_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem53.ItemClick
         KeyClick()
         report.ShowDialog()
     End Sub
 
-    Private Sub BarButtonItem54_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem54_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem54.ItemClick
         Dim href As String = Environment.GetFolderPath(Environment.SpecialFolder.Programs) &
                "\quotes-vendor.example\QuoteCompiler QCfetcher 3.x.appref-ms"
         System.Diagnostics.Process.Start(href)
@@ -435,7 +435,7 @@ Partial Public Class Start
         Me.Close()
     End Sub
 
-    Private Sub GridControl1_Click(sender As Object, e As EventArgs)
+    Private Sub GridControl1_Click(sender As Object, e As EventArgs) Handles GridControl1.Click
 
     End Sub
 
@@ -444,13 +444,13 @@ Partial Public Class Start
 
     End Sub
 
-    Private Sub GridView6_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub GridView6_DoubleClick(sender As Object, e As EventArgs) Handles GridView6.DoubleClick
         Item.GET_Document(sender)
     End Sub
 
     ' Show Link
     ' -----------------
-    Private Sub RepositoryItemHyperLinkEdit1_Click(sender As Object, e As EventArgs)
+    Private Sub RepositoryItemHyperLinkEdit1_Click(sender As Object, e As EventArgs) Handles RepositoryItemHyperLinkEdit1.Click
         Dim c As DevExpress.XtraGrid.Columns.GridColumn = GridView1.FocusedColumn
         If c Is colLink Or c Is colLink2 Then
             Dim href As String = ""
@@ -469,11 +469,11 @@ Partial Public Class Start
     End Sub
 
     ' import (getData) Hist QUotes
-    Private Sub BarButtonItem55_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem55_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem55.ItemClick
         Configform.Load_Hist_Quotes(True, QCDataSet)
     End Sub
 
-    Private Sub WebBrowser1_Navigating(sender As Object, e As Windows.Forms.WebBrowserNavigatingEventArgs)
+    Private Sub WebBrowser1_Navigating(sender As Object, e As Windows.Forms.WebBrowserNavigatingEventArgs) Handles WebBrowser1.Navigating
         On Error Resume Next
         Dim browser As WebBrowser = CType(sender, WebBrowser)
         ' Navi lets exactly one navigation through. Every other navigation is cancelled and handed
@@ -487,7 +487,7 @@ Partial Public Class Start
         Navi = False
     End Sub
 
-    Private Sub ChartControl2_CustomDrawCrosshair(sender As Object, e As CustomDrawCrosshairEventArgs)
+    Private Sub ChartControl2_CustomDrawCrosshair(sender As Object, e As CustomDrawCrosshairEventArgs) Handles ChartControl2.CustomDrawCrosshair
 
     End Sub
 End Class

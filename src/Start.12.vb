@@ -8,7 +8,7 @@ Namespace QC3x
 Partial Public Class Start
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub BarButtonItem56_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem56_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem56.ItemClick
         KeyClick()
         Application.DoEvents()
         WaitOn()
@@ -133,7 +133,7 @@ Partial Public Class Start
         End Try
     End Sub
 
-    Private Sub CheckValue_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckValue_CheckedChanged(sender As Object, e As EventArgs) Handles CheckValue.CheckedChanged
         ' Changes before Loaded is set are ignored, so setting the boxes during startup neither
         ' saves the config nor redraws the chart.
         If Not Loaded Then Exit Sub
@@ -145,7 +145,7 @@ Partial Public Class Start
         ValueChart(Config.Diagram_value, Config.Diagram_invest, Config.Diagram_profit)
     End Sub
 
-    Private Sub CheckInvest_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckInvest_CheckedChanged(sender As Object, e As EventArgs) Handles CheckInvest.CheckedChanged
         If Not Loaded Then Exit Sub
         KeyClick()
         Config.Diagram_invest = CheckInvest.Checked
@@ -153,7 +153,7 @@ Partial Public Class Start
         ValueChart(Config.Diagram_value, Config.Diagram_invest, Config.Diagram_profit)
     End Sub
 
-    Private Sub CheckProfit_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckProfit_CheckedChanged(sender As Object, e As EventArgs) Handles CheckProfit.CheckedChanged
         If Not Loaded Then Exit Sub
         KeyClick()
         Config.Diagram_profit = CheckProfit.Checked
@@ -161,7 +161,7 @@ Partial Public Class Start
         ValueChart(Config.Diagram_value, Config.Diagram_invest, Config.Diagram_profit)
     End Sub
 
-    Private Sub BarButtonItem57_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem57_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem57.ItemClick
         KeyClick()
         Bar1.Reset()
         Application.DoEvents()
@@ -196,11 +196,11 @@ Partial Public Class Start
         ResultClick()
     End Sub
 
-    Private Sub GridView1_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs)
+    Private Sub GridView1_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs) Handles GridView1.PopupMenuShowing
         PopupMenu1.ShowPopup(MousePosition)
     End Sub
 
-    Private Sub CheckEdit3_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckEdit3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckEdit3.CheckedChanged
         KeyClick()
         If CheckEdit3.Checked Then
             Config.Chart2_Dark = True
@@ -432,7 +432,7 @@ Partial Public Class Start
         Return System.Drawing.Color.FromArgb(Col.A, CInt(Col.R * percent * 2), CInt(Col.G * percent * 2), CInt(Col.B * percent * 2))
     End Function
 
-    Private Sub BarButtonItem59_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem59_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem59.ItemClick
         KeyClick()
         Try
             ' The manual is expected next to the executable. A missing file or a missing PDF
@@ -443,7 +443,7 @@ Partial Public Class Start
         End Try
     End Sub
 
-    Private Sub BarButtonItem60_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem60_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem60.ItemClick
         System.Diagnostics.Process.Start("https://www.quote-vendor.example/cms/index.php?id=75")
     End Sub
 End Class

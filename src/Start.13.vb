@@ -118,7 +118,7 @@ Partial Public Class Start
         End Try
     End Sub
 
-    Private Sub BarButtonItem62_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem62_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem62.ItemClick
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.InitialDirectory = path_Layouts
         OpenFileDialog1.Filter = "QC Layout Dateien (*.xml)|*.xml"
@@ -131,7 +131,7 @@ Partial Public Class Start
         End If
     End Sub
 
-    Private Sub BarButtonItem61_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem61_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem61.ItemClick
         Try
             SaveFileDialog1.FileName = ""
             SaveFileDialog1.InitialDirectory = path_Layouts
@@ -147,15 +147,15 @@ Partial Public Class Start
     End Sub
 
 
-    Private Sub BarButtonItem2_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem2_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem2.ItemClick
         Transactions.ShowDialog()
     End Sub
 
-    Private Sub XtraTabControl1_ParentChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub XtraTabControl1_ParentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles XtraTabControl1.ParentChanged
 
     End Sub
 
-    Private Sub GridView1_FilterEditorCreated(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FilterControlEventArgs)
+    Private Sub GridView1_FilterEditorCreated(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FilterControlEventArgs) Handles GridView1.FilterEditorCreated
         e.FilterControl.ShowOperandTypeIcon = True
     End Sub
 
@@ -199,12 +199,12 @@ Partial Public Class Start
         DrawChartNow1()
     End Sub
 
-    Private Sub StandaloneBarDockControl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub StandaloneBarDockControl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StandaloneBarDockControl1.Click
 
     End Sub
 
     'Chart background
-    Private Sub BarToggleSwitchItem2_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarToggleSwitchItem2_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarToggleSwitchItem2.CheckedChanged
         ' No Loaded check here, so a change during form setup is saved as well.
         If sender.Checked = True Then
             Config.Chart_Dark = True
@@ -215,7 +215,7 @@ Partial Public Class Start
         set_chart_colors(ChartControl2)
     End Sub
 
-    Private Sub BarToggleSwitchItem1_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarToggleSwitchItem1_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarToggleSwitchItem1.CheckedChanged
         ' A checked switch stores Chart_Linear as False.
         Config.Chart_Linear = (Not sender.checked)
         ' The new value is kept in Config during loading but saved and drawn only once Loaded is
@@ -228,7 +228,7 @@ Partial Public Class Start
         End If
     End Sub
 
-    Private Sub BarToggleSwitchItem4_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarToggleSwitchItem4_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarToggleSwitchItem4.CheckedChanged
         If Loaded Then
             Config.Chart_Legend = sender.Checked
             save_Configfile()
@@ -325,14 +325,14 @@ Partial Public Class Start
         End If
     End Sub
 
-    Private Sub BarCheckItem2_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarCheckItem2_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem2.CheckedChanged
         ' The config is saved even before loading finishes, but the redraw waits for Loaded.
         Config.Chart_Benchmark = sender.checked
         save_Configfile()
         If Loaded Then Drawchartnow()
     End Sub
 
-    Private Sub BarCheckItem2_ItemPress(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarCheckItem2_ItemPress(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem2.ItemPress
         KeyClick()
     End Sub
 
@@ -344,7 +344,7 @@ Partial Public Class Start
 
     End Sub
 
-    Private Sub RepositoryItemDateEdit4_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RepositoryItemDateEdit4_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RepositoryItemDateEdit4.EditValueChanged
         ' Any error is skipped and execution continues with the next statement.
         On Error Resume Next
         KeyClick()
@@ -363,7 +363,7 @@ Partial Public Class Start
         End If
     End Sub
 
-    Private Sub RepositoryItemDateEdit5_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RepositoryItemDateEdit5_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RepositoryItemDateEdit5.EditValueChanged
         On Error Resume Next
         KeyClick()
         ' The end must be strictly later than Chart_Start. Otherwise the editor is reset to the
@@ -476,7 +476,7 @@ Partial Public Class Start
         End If
     End Sub
 
-    Private Sub PopupMenu2_BeforePopup(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub PopupMenu2_BeforePopup(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles PopupMenu2.BeforePopup
         Try
             ' The tab's Tooltip carries its DepotID. A value of zero or less means the tab has no
             ' depot, so the colour menu is disabled.
@@ -495,39 +495,39 @@ Partial Public Class Start
     End Sub
 
 
-    Private Sub BarButtonItem5_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem5_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem5.ItemClick
         Set_Color(1)
     End Sub
 
-    Private Sub BarButtonItem6_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem6_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem6.ItemClick
         Set_Color(2)
     End Sub
 
-    Private Sub BarButtonItem66_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem66_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem66.ItemClick
         Set_Color(3)
     End Sub
 
-    Private Sub BarButtonItem67_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem67_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem67.ItemClick
         Set_Color(4)
     End Sub
 
-    Private Sub BarButtonItem68_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem68_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem68.ItemClick
         Set_Color(5)
     End Sub
 
-    Private Sub BarButtonItem69_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem69_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem69.ItemClick
         Set_Color(6)
     End Sub
 
-    Private Sub BarButtonItem70_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem70_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem70.ItemClick
         Set_Color(7)
     End Sub
 
-    Private Sub BarButtonItem71_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem71_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem71.ItemClick
         Set_Color(8)
     End Sub
 
-    Private Sub BarButtonItem72_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem72_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem72.ItemClick
         Set_Color(9)
     End Sub
 
@@ -569,7 +569,7 @@ Partial Public Class Start
     End Sub
 
 
-    Private Sub BarToggleSwitchItem16_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarToggleSwitchItem16_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarToggleSwitchItem16.CheckedChanged
         If Loaded Then
             KeyClick()
             Config.Chart_Workdaysonly = sender.Checked
@@ -579,7 +579,7 @@ Partial Public Class Start
     End Sub
 
 
-    Private Sub BarSubItem3_Popup(sender As Object, e As EventArgs)
+    Private Sub BarSubItem3_Popup(sender As Object, e As EventArgs) Handles BarSubItem3.Popup
         Try
             If CType(XtraTabControl1.SelectedTabPage.Tooltip, Integer) > 0 Then
                 BarSubItem15.Enabled = True

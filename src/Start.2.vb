@@ -10,7 +10,7 @@ Partial Public Class Start
     ''' Start-up runs in a fixed order: log, language table, database, grid, lookups, then window
     ''' and chart settings. Anything that reads q must come after the language file is loaded.
     ''' </summary>
-    Private Sub Start_Load(sender As Object, e As EventArgs)
+    Private Sub Start_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         file_Layout1 = Application.StartupPath + "\Layout1.xml"
         file_Layout2 = Application.StartupPath + "\Layout2.xml"
         file_Lng = Application.StartupPath + "\QC.lng"

@@ -286,10 +286,10 @@ Partial Public Class Start
         L_SQLConn.Close()
     End Sub
 
-    Private Sub Start_Resize(sender As Object, e As EventArgs)
+    Private Sub Start_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         ResizeForm()
     End Sub
-    Private Sub Start_ResizeEnd(sender As Object, e As EventArgs)
+    Private Sub Start_ResizeEnd(sender As Object, e As EventArgs) Handles MyBase.ResizeEnd
     End Sub
     Sub ResizeForm()
         ' Sending Label2 to the back first makes it dock above the other top-docked controls.
@@ -386,16 +386,16 @@ Partial Public Class Start
         End If
     End Sub
 
-    Private Sub XtraTabControl1_Click(sender As Object, e As EventArgs)
+    Private Sub XtraTabControl1_Click(sender As Object, e As EventArgs) Handles XtraTabControl1.Click
         KeyClick()
     End Sub
-    Private Sub XtraTabControl1_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub XtraTabControl1_MouseUp(sender As Object, e As MouseEventArgs) Handles XtraTabControl1.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Right Then
             PopupMenu2.ShowPopup(MousePosition)
         End If
     End Sub
 
-    Private Sub XtraTabControl1_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs)
+    Private Sub XtraTabControl1_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles XtraTabControl1.SelectedPageChanged
         On Error Resume Next
         ' Page changes are ignored while the form is still loading.
         If Loaded = False Then Return
@@ -409,7 +409,7 @@ Partial Public Class Start
         End If
     End Sub
 
-    Private Sub BarButtonItem4_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem4_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem4.ItemClick
         ' Columns return to their defined order. Then the link columns move to the Item position
         ' and Docs1 moves to the WKN position.
         For i = 0 To GridView1.Columns.Count - 1

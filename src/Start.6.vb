@@ -17,7 +17,7 @@ Partial Public Class Start
 
 #Region "sbSORTSQL"
 
-    Private Sub BarButtonItem7_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem7_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem7.ItemClick
 
         On Error Resume Next
         WaitOn()
@@ -310,7 +310,7 @@ Partial Public Class Start
 
     End Sub
 
-    Private Sub Timer4_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Timer4_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer4.Tick
         ' Each timer disables itself first, so one start gives exactly one run.
         Timer4.Enabled = False
 
@@ -319,12 +319,12 @@ Partial Public Class Start
     End Sub
 
 
-    Private Sub Timer6_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Timer6_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer6.Tick
         Timer6.Enabled = False
         ValueChart(Config.Diagram_value, Config.Diagram_invest, Config.Diagram_profit)
     End Sub
 
-    Private Sub Timer5_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Timer5_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer5.Tick
         On Error Resume Next
         Timer5.Enabled = False
         Get_DLversion()

@@ -12,7 +12,7 @@ Partial Public Class Start
     ''' Any statement that fails here is skipped under On Error Resume Next, so a cell whose values
     ''' cannot be compared keeps its default look.
     ''' </summary>
-    Private Sub GridView1_RowCellStyle(sender As Object, e As RowCellStyleEventArgs)
+    Private Sub GridView1_RowCellStyle(sender As Object, e As RowCellStyleEventArgs) Handles GridView1.RowCellStyle
         On Error Resume Next
         ' Low columns are compared by formatted text, so values that differ only beyond the
         ' display precision still count as equal.
@@ -284,7 +284,7 @@ Partial Public Class Start
         End If
     End Sub
 
-    Private Sub GridControl1_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub GridControl1_MouseUp(sender As Object, e As MouseEventArgs) Handles GridControl1.MouseUp
 
     End Sub
     Private Sub BarButtonItem17_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem17.ItemClick

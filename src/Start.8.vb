@@ -257,7 +257,7 @@ Partial Public Class Start
                 Stopp = True
         End Select
     End Sub
-    Private Sub BarButtonItem33_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BarButtonItem33_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem33.ItemClick
         KeyClick()
         Try
             Dim Dateiname As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal) & "\QC_Export.htm"

@@ -28,7 +28,7 @@ Partial Public Class Start
             nlen = nlen + 1
         Loop
     End Sub
-    Private Sub BarButtonItem34_ItemClick_1(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem34_ItemClick_1(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem34.ItemClick
         ' DataExport    Serverdef >  NACH SAVE
         Dim f, b, s As String, a As Integer
         On Error Resume Next

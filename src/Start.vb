@@ -213,7 +213,7 @@ Naechst:
         Next x
     End Sub
 
-    Private Sub Start_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Private Sub Start_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         On Error Resume Next
         Config.WindowState = CInt(Me.WindowState)
         If Config.WindowState = 0 Then
@@ -244,7 +244,7 @@ Naechst:
         BarToggleSwitchItem2.Checked = Config.Chart_Dark
     End Sub
 
-    Private Sub Start_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub Start_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.Control = True And e.KeyValue = Keys.C Then
             If GridView1.IsFocusedView Then
                 set_Clipboard(GridView1.GetFocusedDisplayText())

@@ -19,7 +19,7 @@ Partial Public Class Start
     ''' Acts only after Loaded, so setting the toggle during startup neither saves the settings nor
     ''' redraws the chart.
     ''' </summary>
-    Private Sub BarToggleSwitchItem17_CheckedChanged(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarToggleSwitchItem17_CheckedChanged(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarToggleSwitchItem17.CheckedChanged
         If Loaded Then
             KeyClick()
             Config.Chart_Normalized = sender.Checked
@@ -29,7 +29,7 @@ Partial Public Class Start
 
     End Sub
 
-    Private Sub GridView1_ColumnFilterChanged(sender As Object, e As EventArgs)
+    Private Sub GridView1_ColumnFilterChanged(sender As Object, e As EventArgs) Handles GridView1.ColumnFilterChanged
 
     End Sub
     ''' <summary>
@@ -37,7 +37,7 @@ Partial Public Class Start
     ''' so unchecking the previous one saves nothing. The setting is saved even before Loaded; only
     ''' the redraw waits for it.
     ''' </summary>
-    Private Sub BarCheckItem14_CheckedChanged(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarCheckItem14_CheckedChanged(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem14.CheckedChanged
         If BarCheckItem14.Checked Then
 
 
@@ -53,7 +53,7 @@ Partial Public Class Start
 
     End Sub
 
-    Private Sub BarCheckItem12_CheckedChanged(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarCheckItem12_CheckedChanged(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem12.CheckedChanged
         If BarCheckItem12.Checked Then
 
 
@@ -68,7 +68,7 @@ Partial Public Class Start
         End If
     End Sub
 
-    Private Sub BarCheckItem13_CheckedChanged(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarCheckItem13_CheckedChanged(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem13.CheckedChanged
         If BarCheckItem13.Checked Then
 
             KeyClick()
