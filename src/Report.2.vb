@@ -8,7 +8,7 @@ Namespace QC3x
 Partial Class report
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub SimpleButton3_Click(sender As Object, e As EventArgs)
+    Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
         KeyClick()
         Try
             Dim xx As Integer
@@ -53,7 +53,7 @@ Partial Class report
             LogExc(ex)
         End Try
     End Sub
-    Private Sub CheckValue_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckValue_CheckedChanged(sender As Object, e As EventArgs) Handles CheckValue.CheckedChanged
         ' These handlers act only once Loaded1 is set, so setting the boxes before then neither
         ' saves the config nor redraws.
         If Loaded1 Then
@@ -66,7 +66,7 @@ Partial Class report
         End If
     End Sub
 
-    Private Sub CheckInvest_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckInvest_CheckedChanged(sender As Object, e As EventArgs) Handles CheckInvest.CheckedChanged
         If Loaded1 Then
             KeyClick()
             Config.Diagram_invest = CheckInvest.Checked
@@ -75,7 +75,7 @@ Partial Class report
         End If
     End Sub
 
-    Private Sub CheckProfit_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckProfit_CheckedChanged(sender As Object, e As EventArgs) Handles CheckProfit.CheckedChanged
         If Loaded1 Then
             KeyClick()
             Config.Diagram_profit = CheckProfit.Checked
@@ -84,7 +84,7 @@ Partial Class report
         End If
     End Sub
 
-    Private Sub ShowHiddenButton_Click(sender As Object, e As EventArgs)
+    Private Sub ShowHiddenButton_Click(sender As Object, e As EventArgs) Handles ShowHiddenButton.Click
         If Loaded1 Then
             KeyClick()
             ' Tab 2 is the report, tab 1 the line chart and tab 3 the pie charts. On tab 0 the
@@ -126,7 +126,7 @@ Partial Class report
         PanelControl2.Controls.Add(ShowHiddenButton)
         valueChart(Config.Diagram_value, Config.Diagram_invest, Config.Diagram_profit, ShowHiddenButton.Checked)
     End Sub
-    Private Sub NavBarItem6_LinkClicked(sender As Object, e As NavBarLinkEventArgs)
+    Private Sub NavBarItem6_LinkClicked(sender As Object, e As NavBarLinkEventArgs) Handles NavBarItem6.LinkClicked
         KeyClick()
         XtraTabControl1.SelectedTabPageIndex = 3
         PreviewBar1.Visible = False
@@ -135,7 +135,7 @@ Partial Class report
         PieChartNr = 1
         piechart(PieChartNr, ShowHiddenButton.Checked)
     End Sub
-    Private Sub NavBarItem7_LinkClicked(sender As Object, e As NavBarLinkEventArgs)
+    Private Sub NavBarItem7_LinkClicked(sender As Object, e As NavBarLinkEventArgs) Handles NavBarItem7.LinkClicked
         KeyClick()
         XtraTabControl1.SelectedTabPageIndex = 3
         PreviewBar1.Visible = False
@@ -143,7 +143,7 @@ Partial Class report
         PieChartNr = 2
         piechart(PieChartNr, ShowHiddenButton.Checked)
     End Sub
-    Private Sub NavBarItem8_LinkClicked(sender As Object, e As NavBarLinkEventArgs)
+    Private Sub NavBarItem8_LinkClicked(sender As Object, e As NavBarLinkEventArgs) Handles NavBarItem8.LinkClicked
         KeyClick()
         XtraTabControl1.SelectedTabPageIndex = 3
         PreviewBar1.Visible = False
@@ -151,7 +151,7 @@ Partial Class report
         PieChartNr = 3
         piechart(PieChartNr, ShowHiddenButton.Checked)
     End Sub
-    Private Sub NavBarItem9_LinkClicked(sender As Object, e As NavBarLinkEventArgs)
+    Private Sub NavBarItem9_LinkClicked(sender As Object, e As NavBarLinkEventArgs) Handles NavBarItem9.LinkClicked
         KeyClick()
         XtraTabControl1.SelectedTabPageIndex = 3
         PreviewBar1.Visible = False
