@@ -50,7 +50,7 @@ Partial Public Class Item
         colClose1.DisplayFormat.FormatString = s
         colHigh.DisplayFormat.FormatString = s
     End Sub
-    Private Sub CategoryTypeIDLookUpEdit_Popup(sender As Object, e As EventArgs) Handles CategoryTypeIDLookUpEdit.Popup
+    Private Sub CategoryTypeIDLookUpEdit_Popup(sender As Object, e As EventArgs)
         Dim l As DevExpress.XtraEditors.LookUpEdit = TryCast(sender, DevExpress.XtraEditors.LookUpEdit)
         If l IsNot Nothing Then
             ChangeColumnCaption(l.Properties.Columns)

@@ -65,10 +65,10 @@ Partial Public Class Item
                 Itemx = rowi.Item
                 Log(Itemx & " : " & q(341) & " " & Date1Z & " " & q(338) & " " & Date2Z)
                 MM1 = Month(Date1Z) - 1
-                JJ1 = Day(Date1Z)
+                JJ1 = DateAndTime.Day(Date1Z)
                 Y1 = Year(Date1Z)
                 MM2 = Month(Date2Z) - 1
-                JJ2 = Day(Date2Z)
+                JJ2 = DateAndTime.Day(Date2Z)
                 Y2 = Year(Date2Z)
                 Const tzOffset As Long = 621355968000000000L
                 Dim UnixZero As Date = New Date(tzOffset)

@@ -1012,7 +1012,7 @@ Public Class Transactions
                         If row("Export") = True Then
                             ' Month.Day.Year without padding, so 5 March 2021 becomes 3.5.2021,
                             ' matching !Option:MDY.
-                            line = Month(row("Date")) & "." & Day(row("Date")) & "." & Year(row("Date"))
+                            line = Month(row("Date")) & "." & DateAndTime.Day(row("Date")) & "." & Year(row("Date"))
                             PrintLine(lfile, "D" & line)
                             PrintLine(lfile, "V" & line)
                             PrintLine(lfile, "N" & row("Type"))

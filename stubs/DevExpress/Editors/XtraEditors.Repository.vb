@@ -132,6 +132,12 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemHyperLinkEdit
         Inherits RepositoryItemButtonEdit
+        Public Event Click As EventHandler
+        Public Overrides Function CreateEditor() As BaseEdit
+            Dim ed = MyBase.CreateEditor()
+            AddHandler ed.Click, Sub(s, e) RaiseEvent Click(s, e)
+            Return ed
+        End Function
     End Class
 
     Public Class RepositoryItemPopupBase

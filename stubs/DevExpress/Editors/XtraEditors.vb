@@ -20,6 +20,24 @@ Namespace DevExpress.XtraEditors
 
     Public Class XtraForm
         Inherits Global.System.Windows.Forms.Form
+        Public ReadOnly Property IconOptions As New FormIconOptions(Me)
+    End Class
+
+    ' The form's icon; an image is kept as is (it has no place in a WinForms title bar).
+    Public Class FormIconOptions
+        Private ReadOnly Owner As Global.System.Windows.Forms.Form
+        Friend Sub New(owner As Global.System.Windows.Forms.Form)
+            Me.Owner = owner
+        End Sub
+        Public Property Image As Image
+        Public Property Icon As Icon
+            Get
+                Return Owner.Icon
+            End Get
+            Set(value As Icon)
+                If value IsNot Nothing Then Owner.Icon = value
+            End Set
+        End Property
     End Class
 
     Public Class LabelControl

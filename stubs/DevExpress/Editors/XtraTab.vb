@@ -12,6 +12,19 @@ Namespace DevExpress.XtraTab
         End Sub
         Public Shadows ReadOnly Property TabPages As XtraTabPageCollection
         Public Shadows ReadOnly Property Appearance As New AppearanceObject
+        ' False hides the page headers (pages are then switched by code).
+        Public Property ShowTabHeader As DefaultBoolean
+            Get
+                Return If(ItemSize.Height <= 1, DefaultBoolean.False, DefaultBoolean.Default)
+            End Get
+            Set(value As DefaultBoolean)
+                If value = DefaultBoolean.False Then
+                    SizeMode = TabSizeMode.Fixed
+                    ItemSize = New Size(0, 1)
+                    MyBase.Appearance = TabAppearance.FlatButtons
+                End If
+            End Set
+        End Property
         ' An ImageCollection or ImageList; the pages' ImageIndex picks from it.
         Public Property Images As Object
             Get

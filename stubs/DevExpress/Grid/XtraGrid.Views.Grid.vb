@@ -34,6 +34,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
     End Enum
 
     Public Class GridOptionsView
+        Public Property ShowViewCaption As Boolean
         Public Property ShowGroupPanel As Boolean = True
         Public Property ShowFooter As Boolean
         Public Property ShowGroupedColumns As Boolean
