@@ -600,7 +600,7 @@ Namespace DevExpress.XtraEditors
                 Combo.Enabled = Not Props.ReadOnly
                 Combo.Items.Clear()
                 For Each i In Items
-                    Combo.Items.Add(i)
+                    Combo.Items.Add(If(i, ""))
                 Next
             Finally
                 Pushing = False
