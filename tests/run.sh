@@ -1,7 +1,26 @@
 #!/bin/bash
-# Builds everything and runs all tests (README: "Build and test").
+# Builds everything and runs all tests (README: "Build and test"): starts the SQL Server and web
+# stand-ins on free ports with fresh folders, then runs the xunit tests under Xvfb with Mono.
 set -euo pipefail
 cd "$(dirname "$0")/.."
-dotnet build tests/Tests.vbproj -nologo -v q
+for p in stubs/SqlServer/SqlServer.vbproj stubs/WebHost/WebHost.vbproj tests/Tests.vbproj; do
+    dotnet build "$p" -nologo -v q
+done
+T=$(mktemp -d)
+mkdir -p "$T/sql" "$T/web" "$T/data"
+port() { python3 -c 'import socket; s=socket.socket(); s.bind(("127.0.0.1",0)); print(s.getsockname()[1])'; }
+SQLPORT=$(port); WEBPORT=$(port)
+CA="${QC_WEBHOST_CA:-$HOME/.qc-webhost-ca}"
+dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll "$SQLPORT" "$T/sql" > "$T/sql.log" 2>&1 &
+SQLPID=$!
+dotnet stubs/WebHost/bin/Debug/net10.0/WebHost.dll "$WEBPORT" "$T/web" "$CA" > "$T/web.log" 2>&1 &
+WEBPID=$!
+trap 'kill $SQLPID $WEBPID 2>/dev/null; rm -rf "$T"' EXIT
+until [ -f "$CA/webhost-ca.crt" ] && grep -q listening "$T/web.log" && grep -q "stand-in on" "$T/sql.log"; do sleep 0.2; done
+cmp -s "$CA/webhost-ca.crt" /usr/local/share/ca-certificates/webhost-ca.crt || bash stubs/WebHost/trust-ca.sh "$CA/webhost-ca.crt"
+export QC_SQLSERVER="127.0.0.1,$SQLPORT" QC_TEST_WEB="$T/web" QC_TEST_WEBPORT="$WEBPORT" QC_TEST_WEBLOG="$T/web.log"
+export XDG_DATA_HOME="$T/data" MONO_IOMAP=all http_proxy="http://127.0.0.1:$WEBPORT"
 cd tests/bin/Debug/net48
-MONO_IOMAP=all xvfb-run -a mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" QC.Tests.dll -parallel none
+# The runner sits next to the program's files: Application.StartupPath is the runner's folder.
+cp "$HOME"/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/* .
+xvfb-run -a -s "-screen 0 1400x900x24" mono xunit.console.exe QC.Tests.dll -parallel none -noshadow "$@"

@@ -1,0 +1,149 @@
+' Starts the program once for all tests of the "QC" collection: its own application framework
+' (My.MyApplication.Main) on an STA thread, against the SQL and web stand-ins that tests/run.sh
+' starts. Program code runs on that thread through UI(...), as the program's default form
+' instances are per thread.
+<CollectionDefinition("QC")>
+Public Class QCCollection
+    Implements ICollectionFixture(Of QCFixture)
+End Class
+
+Public Class QCFixture
+    Public Sub New()
+        App.Launch()
+    End Sub
+End Class
+
+Public Module App
+    Public Main As Form
+    Public ReadOnly Data As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "/"
+    Public ReadOnly Web As String = Environment.GetEnvironmentVariable("QC_TEST_WEB") & "/"
+
+    Sub Launch()
+        If Main IsNot Nothing Then Exit Sub
+        File.WriteAllText(Data & "QC.ini", "QuoteCompiler Ini File" & vbLf & vbLf & "[Download]" & vbLf & "useproxy=True" & vbLf &
+                          "proxyname=127.0.0.1" & vbLf & "proxyport=" & Environment.GetEnvironmentVariable("QC_TEST_WEBPORT") & vbLf &
+                          "[Email]" & vbLf & "language=0" & vbLf)
+        Dim t As New Threading.Thread(Sub() My.MyApplication.Main(New String() {}))
+        t.SetApartmentState(Threading.ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        Dim until = Now.AddMinutes(3)
+        Do Until QC3x.Module1.Loaded AndAlso Main IsNot Nothing
+            Assert.True(Now < until, "the main window did not load")
+            Threading.Thread.Sleep(200)
+            Main = Application.OpenForms.OfType(Of QC3x.Start)().FirstOrDefault()
+        Loop
+        Threading.Thread.Sleep(1000)
+    End Sub
+
+    ' Runs code on the program's UI thread and returns its result.
+    Function UI(Of T)(f As Func(Of T)) As T
+        Return CType(Main.Invoke(f), T)
+    End Function
+
+    Sub UI(a As Action)
+        Main.Invoke(a)
+    End Sub
+
+    ' The program's main window (the default instance the program's modules write to).
+    Function Start() As QC3x.Start
+        Return My.MyProject.Forms.Start
+    End Function
+
+    ' Starts code that opens a modal window; the test goes on while it is open.
+    Function Post(a As Action) As IAsyncResult
+        Return Main.BeginInvoke(a)
+    End Function
+
+    ' Waits for an open window of type T (a program form, or Mono's MessageBox form by type name).
+    Function WaitForm(Of T As Form)(Optional typeName As String = Nothing) As T
+        Dim until = Now.AddSeconds(30)
+        Do
+            Dim f = UI(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso (typeName Is Nothing OrElse x.GetType().Name = typeName)))
+            If f IsNot Nothing Then Return f
+            Assert.True(Now < until, "no window " & If(typeName, GetType(T).Name))
+            Threading.Thread.Sleep(100)
+        Loop
+    End Function
+
+    ' Answers the next message box with the button of that text (e.g. "OK", "Cancel") and returns its text.
+    Function Answer(button As String) As String
+        Dim f = WaitForm(Of Form)("MessageBoxForm")
+        Return UI(Function()
+                      Dim text = String.Join(" ", f.Controls.OfType(Of Control).Where(Function(c) Not TypeOf c Is Button).Select(Function(c) c.Text))
+                      f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
+                      Return f.Text & ": " & text
+                  End Function)
+    End Function
+
+    ' Clicks a bar item as the user does, through one of its menu or toolbar entries (opening the
+    ' menus on the way, as they fill when they open).
+    Sub Click(item As DevExpress.XtraBars.BarItem)
+        Dim v = UI(Function() Entries(Main).FirstOrDefault(Function(x) TypeOf x.Tag Is DevExpress.XtraBars.BarItemLink AndAlso CType(x.Tag, DevExpress.XtraBars.BarItemLink).Item Is item))
+        Assert.True(v IsNot Nothing, "no menu or toolbar entry for " & item.Name)
+        Post(Sub()
+                 v.PerformClick()
+                 For Each s In Main.Controls.OfType(Of Control).SelectMany(Function(c) Descendants(c)).OfType(Of ToolStrip)()
+                     For Each d In s.Items.OfType(Of ToolStripDropDownItem)()
+                         d.HideDropDown()
+                     Next
+                 Next
+             End Sub)
+    End Sub
+
+    Private Function Descendants(c As Control) As IEnumerable(Of Control)
+        Return {c}.Concat(c.Controls.OfType(Of Control).SelectMany(Function(x) Descendants(x)))
+    End Function
+
+    Private Iterator Function Entries(c As Control) As IEnumerable(Of ToolStripItem)
+        For Each s In c.Controls.OfType(Of ToolStrip)()
+            For Each i In Flatten(s.Items)
+                Yield i
+            Next
+        Next
+        For Each child As Control In c.Controls
+            For Each i In Entries(child)
+                Yield i
+            Next
+        Next
+    End Function
+
+    Private Iterator Function Flatten(items As ToolStripItemCollection) As IEnumerable(Of ToolStripItem)
+        For Each i As ToolStripItem In items.Cast(Of ToolStripItem).ToList()
+            Yield i
+            If TypeOf i Is ToolStripDropDownItem Then
+                CType(i, ToolStripDropDownItem).ShowDropDown()
+                For Each j In Flatten(CType(i, ToolStripDropDownItem).DropDownItems)
+                    Yield j
+                Next
+            End If
+        Next
+    End Function
+
+    ' Runs SQL against the program's database and returns the first column of the first row.
+    Function Sql(text As String) As Object
+        Using c As New System.Data.SqlClient.SqlConnection(QC3x.Module1.connectionString)
+            c.Open()
+            Using cmd As New System.Data.SqlClient.SqlCommand(text, c)
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ' Puts a file where the web stand-in serves it for the URL http(s)://host/path.
+    Sub Serve(url As String, content As String)
+        Dim u As New Uri(url)
+        Dim f = Web & u.Host & Uri.UnescapeDataString(u.AbsolutePath) & If(u.Query <> "", Uri.UnescapeDataString(u.Query), "")
+        Directory.CreateDirectory(Path.GetDirectoryName(f))
+        File.WriteAllText(f, content)
+    End Sub
+
+    ' Waits until cond holds (the program works on its own timers).
+    Sub WaitFor(cond As Func(Of Boolean), what As String, Optional seconds As Integer = 30)
+        Dim until = Now.AddSeconds(seconds)
+        Do Until UI(cond)
+            Assert.True(Now < until, "timed out: " & what)
+            Threading.Thread.Sleep(200)
+        Loop
+    End Sub
+End Module
