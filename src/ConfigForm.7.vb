@@ -136,7 +136,7 @@ Partial Public Class Configform
         End Try
     End Sub
 
-    Private Sub ButtonEdit3_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub ButtonEdit3_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles ButtonEdit3.ButtonClick
         OpenFileDialog1.FileName = ButtonEdit3.Text
         Try
             OpenFileDialog1.ShowDialog()
@@ -147,7 +147,7 @@ Partial Public Class Configform
         End Try
     End Sub
 
-    Private Sub ButtonEdit5_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub ButtonEdit5_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles ButtonEdit5.ButtonClick
         OpenFileDialog1.FileName = ButtonEdit5.Text
         Try
             OpenFileDialog1.ShowDialog()
@@ -158,7 +158,7 @@ Partial Public Class Configform
         End Try
     End Sub
 
-    Private Sub ButtonEdit6_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub ButtonEdit6_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles ButtonEdit6.ButtonClick
         OpenFileDialog1.FileName = ButtonEdit6.Text
         Try
             OpenFileDialog1.ShowDialog()
@@ -173,19 +173,19 @@ Partial Public Class Configform
         KeyClick()
     End Sub
 
-    Private Sub CheckEdit1_Click(sender As Object, e As EventArgs)
+    Private Sub CheckEdit1_Click(sender As Object, e As EventArgs) Handles CheckEdit1.Click, CheckEdit5.CheckedChanged, CheckEdit11.CheckedChanged
         KeyClick()
     End Sub
 
-    Private Sub CheckEdit2_Click(sender As Object, e As EventArgs)
+    Private Sub CheckEdit2_Click(sender As Object, e As EventArgs) Handles CheckEdit2.Click
         KeyClick()
     End Sub
 
-    Private Sub CheckEdit3_Click(sender As Object, e As EventArgs)
+    Private Sub CheckEdit3_Click(sender As Object, e As EventArgs) Handles CheckEdit3.Click
         KeyClick()
     End Sub
 
-    Private Sub CheckEdit4_Click(sender As Object, e As EventArgs)
+    Private Sub CheckEdit4_Click(sender As Object, e As EventArgs) Handles CheckEdit4.Click
         KeyClick()
     End Sub
 

@@ -69,12 +69,12 @@ Partial Public Class Configform
         save_Configfile()
     End Sub
 
-    Private Sub TextEdit42_GotFocus(sender As Object, e As EventArgs) Handles TextEdit43.GotFocus, TextEdit42.GotFocus, TextEdit44.GotFocus, TextEdit45.GotFocus, TextEdit49.GotFocus, TextEdit48.GotFocus, TextEdit47.GotFocus, TextEdit46.GotFocus
+    Private Sub TextEdit42_GotFocus(sender As Object, e As EventArgs) Handles TextEdit43.GotFocus, TextEdit42.GotFocus, TextEdit44.GotFocus, TextEdit45.GotFocus, TextEdit49.GotFocus, TextEdit48.GotFocus, TextEdit47.GotFocus, TextEdit46.GotFocus, TextEdit1.GotFocus, TextEdit2.GotFocus, TextEdit3.GotFocus, TextEdit4.GotFocus, TextEdit5.GotFocus, TextEdit6.GotFocus, TextEdit25.GotFocus, TextEdit26.GotFocus, TextEdit27.GotFocus, TextEdit28.GotFocus
         sender.BackColor = Color.LightGoldenrodYellow
     End Sub
 
-    Private Sub TextEdit42_LostFocus(sender As Object, e As EventArgs) Handles TextEdit43.LostFocus, TextEdit42.LostFocus, TextEdit44.LostFocus, TextEdit45.LostFocus, TextEdit49.LostFocus, TextEdit48.LostFocus, TextEdit47.LostFocus, TextEdit46.LostFocus
-        ' OptPos1 keeps the caret position of whichever of the eight boxes last lost focus.
+    Private Sub TextEdit42_LostFocus(sender As Object, e As EventArgs) Handles TextEdit43.LostFocus, TextEdit42.LostFocus, TextEdit44.LostFocus, TextEdit45.LostFocus, TextEdit49.LostFocus, TextEdit48.LostFocus, TextEdit47.LostFocus, TextEdit46.LostFocus, TextEdit1.LostFocus, TextEdit2.LostFocus, TextEdit3.LostFocus, TextEdit4.LostFocus, TextEdit5.LostFocus, TextEdit6.LostFocus, TextEdit25.LostFocus, TextEdit26.LostFocus, TextEdit27.LostFocus, TextEdit28.LostFocus
+        ' OptPos1 keeps the caret position of whichever of these boxes last lost focus.
         OptPos1 = sender.SelectionStart
         sender.BackColor = Color.Transparent
     End Sub
