@@ -187,7 +187,7 @@ Partial Public Class Configform
         If Config.ShowFilter Then
             Start.GridView1.OptionsView.ShowFilterPanelMode = ShowFilterPanelMode.ShowAlways
         Else
-            Start.GridView1.OptionsView.ShowFilterPanelMode = ShowFilterPanelMode.ShowNever
+            Start.GridView1.OptionsView.ShowFilterPanelMode = ShowFilterPanelMode.Never
         End If
 
         If Config.AutoSize Then

@@ -2015,6 +2015,7 @@ Partial Class Configform
         Me.Label83.Name = "Label83"
         Me.CheckEdit23.Location = New System.Drawing.Point(10, 30)
         Me.CheckEdit23.Name = "CheckEdit23"
+        Me.CheckEdit23.Properties.Caption = ""
         Me.CheckEdit23.Size = New System.Drawing.Size(50, 20)
         Me.TextEdit29.Location = New System.Drawing.Point(70, 30)
         Me.TextEdit29.Name = "TextEdit29"
@@ -2024,6 +2025,7 @@ Partial Class Configform
         Me.ColorEdit6.Size = New System.Drawing.Size(164, 20)
         Me.CheckEdit24.Location = New System.Drawing.Point(10, 56)
         Me.CheckEdit24.Name = "CheckEdit24"
+        Me.CheckEdit24.Properties.Caption = ""
         Me.CheckEdit24.Size = New System.Drawing.Size(50, 20)
         Me.TextEdit30.Location = New System.Drawing.Point(70, 56)
         Me.TextEdit30.Name = "TextEdit30"
@@ -2033,6 +2035,7 @@ Partial Class Configform
         Me.ColorEdit7.Size = New System.Drawing.Size(164, 20)
         Me.CheckEdit25.Location = New System.Drawing.Point(10, 82)
         Me.CheckEdit25.Name = "CheckEdit25"
+        Me.CheckEdit25.Properties.Caption = ""
         Me.CheckEdit25.Size = New System.Drawing.Size(50, 20)
         Me.TextEdit31.Location = New System.Drawing.Point(70, 82)
         Me.TextEdit31.Name = "TextEdit31"
@@ -2042,6 +2045,7 @@ Partial Class Configform
         Me.ColorEdit8.Size = New System.Drawing.Size(164, 20)
         Me.CheckEdit26.Location = New System.Drawing.Point(10, 108)
         Me.CheckEdit26.Name = "CheckEdit26"
+        Me.CheckEdit26.Properties.Caption = ""
         Me.CheckEdit26.Size = New System.Drawing.Size(50, 20)
         Me.TextEdit32.Location = New System.Drawing.Point(70, 108)
         Me.TextEdit32.Name = "TextEdit32"
@@ -2051,6 +2055,7 @@ Partial Class Configform
         Me.ColorEdit9.Size = New System.Drawing.Size(164, 20)
         Me.CheckEdit27.Location = New System.Drawing.Point(10, 134)
         Me.CheckEdit27.Name = "CheckEdit27"
+        Me.CheckEdit27.Properties.Caption = ""
         Me.CheckEdit27.Size = New System.Drawing.Size(50, 20)
         Me.TextEdit33.Location = New System.Drawing.Point(70, 134)
         Me.TextEdit33.Name = "TextEdit33"
