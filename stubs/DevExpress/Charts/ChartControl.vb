@@ -1,10 +1,4 @@
 ' Stand-in for the DevExpress WinForms suite (DevExpress.XtraCharts.ChartControl): keeps the chart model and paints it with GDI+.
-Imports System.ComponentModel
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Imaging
-Imports System.Text.RegularExpressions
-Imports DevExpress.Utils
-
 Namespace DevExpress.XtraCharts
 
     Public Class ChartControl

@@ -1,8 +1,4 @@
 ' Stand-in for the DevExpress WinForms suite (DevExpress.XtraCharts): only what QC's code uses, over WinForms.
-Imports System.Collections.ObjectModel
-Imports System.ComponentModel
-Imports DevExpress.Utils
-
 Namespace DevExpress.XtraCharts
 
     Public Enum ScaleType

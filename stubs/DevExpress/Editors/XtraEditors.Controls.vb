@@ -156,6 +156,11 @@ Namespace DevExpress.XtraEditors.Controls
         Implements IOwned
         Private _description As String = ""
         Friend Property Owner As Action Implements IOwned.Owner
+        Public Sub New()
+        End Sub
+        Public Sub New(value As Object, description As String)
+            Me.Value = value : _description = description
+        End Sub
         Public Property Value As Object
         Public Property Description As String
             Get

@@ -2,9 +2,6 @@
 ' A repository item holds an editor's settings and events. Standalone editors own one (their
 ' Properties); editors made by CreateEditor (grid cells, bar items) share the item and raise its
 ' events with the editor as sender.
-Imports DevExpress.XtraEditors.Controls
-Imports DevExpress.Utils
-
 Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItem

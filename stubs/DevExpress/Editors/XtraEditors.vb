@@ -1,11 +1,6 @@
 ' Stand-in for the DevExpress WinForms suite (DevExpress.XtraEditors): only what QC's code uses, over WinForms.
 ' Each editor is a Control that hosts a WinForms control (text box, combo box, date picker, ...),
 ' keeps the value in EditValue and takes its settings from Properties (a repository item).
-Imports System.ComponentModel
-Imports DevExpress.XtraEditors.Controls
-Imports DevExpress.XtraEditors.Repository
-Imports DevExpress.Utils
-
 Namespace DevExpress.XtraEditors
 
     Public Enum ImageLocation

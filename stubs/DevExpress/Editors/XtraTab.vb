@@ -1,6 +1,4 @@
 ' Stand-in for the DevExpress WinForms suite (DevExpress.XtraTab): only what QC's code uses, over WinForms.
-Imports DevExpress.Utils
-
 Namespace DevExpress.XtraTab
 
     Public Class XtraTabControl

@@ -1,6 +1,4 @@
 ' Stand-in for the DevExpress WinForms suite (format rules and conditions of DevExpress.XtraEditors and DevExpress.XtraGrid): only what QC's code uses, over WinForms.
-Imports System.Drawing.Drawing2D
-
 Namespace DevExpress.XtraEditors
 
     Public Enum FormatCondition

@@ -1,10 +1,4 @@
 ' Stand-in for the DevExpress WinForms suite (DevExpress.XtraGrid.Views.Grid): layout files and exports of a grid view.
-Imports System.Xml
-Imports DevExpress.Data
-Imports DevExpress.Utils
-Imports DevExpress.XtraGrid.Columns
-Imports DevExpress.XtraGrid.Views.Base
-
 Namespace DevExpress.XtraGrid.Views.Grid
 
     ' Layout file (this stand-in's own format; every attribute is optional when restoring):

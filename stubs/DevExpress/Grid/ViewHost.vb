@@ -1,11 +1,4 @@
 ' Stand-in for the DevExpress WinForms suite (DevExpress.XtraGrid): the control that paints a grid view and takes its input.
-Imports DevExpress.Data
-Imports DevExpress.Utils
-Imports DevExpress.XtraGrid.Columns
-Imports DevExpress.XtraGrid.Views.Base
-Imports DevExpress.XtraGrid.Views.Grid
-Imports DevExpress.XtraEditors.Repository
-
 Namespace DevExpress.XtraGrid
 
     ' Paints, top to bottom: group panel, column headers, rows (group rows, data rows, group footers,

@@ -1,8 +1,4 @@
 ' Stand-in for the DevExpress WinForms suite (DevExpress.XtraGrid.Columns): only what QC's code uses, over WinForms.
-Imports DevExpress.Data
-Imports DevExpress.Utils
-Imports DevExpress.XtraGrid.Views.Grid
-
 Namespace DevExpress.XtraGrid.Columns
 
     Public Enum FixedStyle
@@ -12,23 +8,6 @@ Namespace DevExpress.XtraGrid.Columns
     End Enum
 
     ' A column's display format: FormatString (e.g. "n2", "g", "{0:0.00} %") applies unless FormatType is None.
-    Public Class FormatInfo
-        Public Property FormatType As FormatType
-        Public Property FormatString As String = ""
-        Friend Function Format(v As Object) As String
-            If GridUtil.IsNull(v) Then Return ""
-            If FormatType <> FormatType.None AndAlso FormatString <> "" Then
-                Try
-                    If FormatString.Contains("{") Then Return String.Format(FormatString, v)
-                    If TypeOf v Is IFormattable Then Return DirectCast(v, IFormattable).ToString(FormatString, Nothing)
-                Catch
-                End Try
-            End If
-            If TypeOf v Is Date Then Return CDate(v).ToString("d")
-            Return v.ToString
-        End Function
-    End Class
-
     Public Class OptionsColumn
         Public Property AllowEdit As Boolean = True
         Public Property [ReadOnly] As Boolean

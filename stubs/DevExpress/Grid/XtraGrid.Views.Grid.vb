@@ -1,11 +1,4 @@
 ' Stand-in for the DevExpress WinForms suite (DevExpress.XtraGrid.Views.Grid): only what QC's code uses, over WinForms.
-Imports System.ComponentModel
-Imports DevExpress.Data
-Imports DevExpress.Utils
-Imports DevExpress.XtraGrid.Columns
-Imports DevExpress.XtraGrid.Views.Base
-Imports DevExpress.XtraEditors.Repository
-
 Namespace DevExpress.XtraGrid.Views.Grid
 
     Public Enum NewItemRowPosition

@@ -1,8 +1,4 @@
 ' Stand-in for the DevExpress WinForms suite (DevExpress.XtraGrid): only what QC's code uses, over WinForms.
-Imports System.ComponentModel
-Imports DevExpress.XtraGrid.Views.Base
-Imports DevExpress.XtraGrid.Views.Grid
-
 Namespace DevExpress.XtraGrid
 
     ' The control: binds DataSource/DataMember to its MainView and paints it; a view with detail levels

@@ -79,10 +79,15 @@ Namespace DevExpress.Utils
         Public Property FormatString As String = ""
         Friend Function Format(value As Object) As String
             If value Is Nothing OrElse IsDBNull(value) Then Return ""
-            If FormatType = FormatType.None OrElse String.IsNullOrEmpty(FormatString) Then Return Convert.ToString(value)
-            If FormatString.Contains("{") Then Return String.Format(FormatString, value)
-            Dim f = TryCast(value, IFormattable)
-            Return If(f Is Nothing, value.ToString, f.ToString(FormatString, Nothing))
+            If FormatType <> FormatType.None AndAlso Not String.IsNullOrEmpty(FormatString) Then
+                Try
+                    If FormatString.Contains("{") Then Return String.Format(FormatString, value)
+                    If TypeOf value Is IFormattable Then Return DirectCast(value, IFormattable).ToString(FormatString, Nothing)
+                Catch
+                End Try
+            End If
+            If TypeOf value Is Date Then Return CDate(value).ToString("d")
+            Return Convert.ToString(value)
         End Function
     End Class
 
