@@ -250,6 +250,7 @@ Partial Public Class Configform
                     ' old folder, and only the database list is refreshed.
                     If moveDB(QCpath, oldpath) Then
                         QCpath = oldpath
+                        File.WriteAllText(file_instance, QCpath)
                         Start.Set_Path()
                         ' The connection was created at the start of the click. Reassigning it
                         ' makes the DBstatus update below use the connectionString value current

@@ -568,7 +568,10 @@ Public Module Engine
         Using cmd = s.Conn.CreateCommand()
             cmd.CommandText = sql
             For Each kv In s.Prm
-                cmd.Parameters.AddWithValue(kv.Key, If(kv.Value, DBNull.Value))
+                ' A text parameter 'yyyyMMdd HH:mm:ss' becomes the stored datetime form, as SQL Server converts it.
+                Dim v = kv.Value
+                If TypeOf v Is String AndAlso DateRx.IsMatch("'" & CStr(v) & "'") Then v = Tokenize("'" & CStr(v) & "'")(0).Trim("'"c)
+                cmd.Parameters.AddWithValue(kv.Key, If(v, DBNull.Value))
             Next
             Using r = cmd.ExecuteReader()
                 Dim res As New Result, n = r.FieldCount
