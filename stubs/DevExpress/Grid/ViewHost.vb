@@ -592,7 +592,14 @@ Namespace DevExpress.XtraGrid
                 Case HitArea.NewItem
                     If _view.SetFocusedRow(GridControl.NewItemRowHandle) Then
                         If c IsNot Nothing Then _view.FocusedColumn = c
-                        ShowEditor()
+                        ' A check cell of the new row toggles at once, as in a data row.
+                        If c IsNot Nothing AndAlso CanEdit(c) AndAlso IsCheckColumn(c) Then
+                            _view.BeginNewRow()
+                            Dim cur = _view.GetRowCellValue(GridControl.NewItemRowHandle, c)
+                            _view.SetRowCellValue(GridControl.NewItemRowHandle, c, GridUtil.IsNull(cur) OrElse Not CBool(cur))
+                        Else
+                            ShowEditor()
+                        End If
                     End If
                 Case HitArea.Row
                     Dim wasFocused = h = _view.FocusedRowHandle AndAlso c IsNot Nothing AndAlso c Is _view.FocusedColumn

@@ -14,7 +14,7 @@ Namespace DevExpress.XtraGrid
         Public ReadOnly Property LevelTree As New GridLevelNode
         Friend ReadOnly MainHost As ViewHost
         Private _ds As Object, _dm As String = "", _main As BaseView, _init As Boolean, _focusedView As BaseView
-        Private _detail As Panel, _tabs As ToolStrip, _detailHost As ViewHost, _level As GridLevelNode
+        Private _detail As Panel, _tabs As ToolStrip, _detailHost As ViewHost, _level As GridLevelNode, _shown As Boolean
 
         Public Sub New()
             MainHost = New ViewHost(Me) With {.Dock = DockStyle.Fill}
@@ -88,9 +88,18 @@ Namespace DevExpress.XtraGrid
             MainHost.BringToFront()
             For Each n In LevelTree.Nodes
                 Dim node = n
-                Dim b As New ToolStripButton(If(If(n.LevelTemplate?.ViewCaption, ""), n.RelationName)) With {.CheckOnClick = False}
+                Dim b As New ToolStripButton With {.CheckOnClick = False}
                 AddHandler b.Click, Sub() ShowLevel(node)
                 _tabs.Items.Add(b)
+            Next
+            DefaultLevel()
+        End Sub
+
+        ' The captions and the default level may be set after binding: they are taken again when the grid is first shown.
+        Private Sub DefaultLevel()
+            Dim v = TryCast(_main, GridView)
+            For i = 0 To _tabs.Items.Count - 1
+                _tabs.Items(i).Text = If(If(LevelTree.Nodes(i).LevelTemplate?.ViewCaption, "") = "", LevelTree.Nodes(i).RelationName, LevelTree.Nodes(i).LevelTemplate.ViewCaption)
             Next
             Dim idx = 0
             Try
@@ -137,6 +146,11 @@ Namespace DevExpress.XtraGrid
         Protected Overrides Sub OnCreateControl()
             MyBase.OnCreateControl()
             RaiseEvent Load(Me, EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub OnVisibleChanged(e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If Visible AndAlso Not _shown AndAlso _detail IsNot Nothing Then _shown = True : DefaultLevel()
         End Sub
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)
