@@ -184,6 +184,7 @@ Partial Public Class Configform
         neu = Replace(neu, ".", "_")
         neu = Replace(neu, ":", "_")
         neu = Replace(neu, " ", "_")
+        neu = Replace(neu, "/", "_")
         f = file_Layout & "_" & neu
         g = file_Layout_Transgrid & "_" & neu
         ' neu is overwritten only after f and g have used the bare suffix.
