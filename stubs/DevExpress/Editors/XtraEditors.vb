@@ -1124,6 +1124,17 @@ Namespace DevExpress.XtraEditors
                 Tips.SetToolTip(Me, value)
             End Set
         End Property
+        ' As in WinForms, a mouse click does not happen while the focused editor refuses its value
+        ' (its Validating cancelled, so the button did not get the focus).
+        Private _refused As Boolean
+        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+            _refused = CanSelect AndAlso Not Focused
+            MyBase.OnMouseUp(e)
+            _refused = False
+        End Sub
+        Protected Overrides Sub OnClick(e As EventArgs)
+            If Not _refused Then MyBase.OnClick(e)
+        End Sub
     End Class
 
     ' A button that stays pressed: each click toggles Checked.
