@@ -7,13 +7,14 @@ for p in stubs/SqlServer/SqlServer.vbproj stubs/WebHost/WebHost.vbproj src/App.v
     dotnet build "$p" -nologo -v q
 done
 D="${QC_HOME:-$HOME/.qc}"
+CA="$CA"
 mkdir -p "$D/sql" "$D/web"
 dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll 14330 "$D/sql" > "$D/sql.log" 2>&1 &
 SQLPID=$!
-dotnet stubs/WebHost/bin/Debug/net10.0/WebHost.dll 18080 "$D/web" "$D/ca" > "$D/web.log" 2>&1 &
+dotnet stubs/WebHost/bin/Debug/net10.0/WebHost.dll 18080 "$D/web" "$CA" > "$D/web.log" 2>&1 &
 WEBPID=$!
 trap 'kill $SQLPID $WEBPID 2>/dev/null' EXIT
-until [ -f "$D/ca/webhost-ca.crt" ] && grep -q listening "$D/web.log" && grep -q "stand-in on" "$D/sql.log"; do sleep 0.2; done
-cmp -s "$D/ca/webhost-ca.crt" /usr/local/share/ca-certificates/webhost-ca.crt || bash stubs/WebHost/trust-ca.sh "$D/ca/webhost-ca.crt"
+until [ -f "$CA/webhost-ca.crt" ] && grep -q listening "$D/web.log" && grep -q "stand-in on" "$D/sql.log"; do sleep 0.2; done
+cmp -s "$CA/webhost-ca.crt" /usr/local/share/ca-certificates/webhost-ca.crt || bash stubs/WebHost/trust-ca.sh "$CA/webhost-ca.crt"
 export QC_SQLSERVER=127.0.0.1,14330 MONO_IOMAP=all http_proxy=http://127.0.0.1:18080
 mono src/bin/Debug/net48/QC.exe
