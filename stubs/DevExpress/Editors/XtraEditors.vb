@@ -81,6 +81,23 @@ Namespace DevExpress.XtraEditors
                 AddHandler inner.LostFocus, AddressOf InnerLostFocus
             End If
             AddHandler props.Changed, AddressOf PropsChanged
+            AddHandler DataBindings.CollectionChanged, Sub() HookBindings()
+        End Sub
+
+        ' WinForms shows a change of the current item in its bound controls. Mono's CurrencyManager
+        ' does so only until its Position is first set, so the editors read the value again then.
+        Private ReadOnly Hooked As New List(Of Binding)
+        Private Sub HookBindings()
+            For Each b As Binding In DataBindings
+                Dim cm = TryCast(b.BindingManagerBase, CurrencyManager)
+                If cm Is Nothing OrElse Hooked.Contains(b) Then Continue For
+                Hooked.Add(b)
+                AddHandler cm.ListChanged, Sub(s, e) If e.ListChangedType = ListChangedType.ItemChanged AndAlso e.NewIndex = cm.Position AndAlso Not IsDisposed AndAlso b.IsBinding Then b.ReadValue()
+            Next
+        End Sub
+        Protected Overrides Sub OnBindingContextChanged(e As EventArgs)
+            MyBase.OnBindingContextChanged(e)
+            HookBindings()
         End Sub
 
         ' Loose equality for keys: 5 (Integer) matches 5 (Short or Decimal).
