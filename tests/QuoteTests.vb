@@ -68,7 +68,6 @@ Public Class QuoteTests
     Public Sub J40_server_list_sync_adds_updates_and_removes_sources()
         Sql("INSERT Servers (ZID, Name) VALUES (9199, 'gone')")
         Sync(Std.Concat({Entry(9104, "Test new", "https://new.example/[&isin]", "Price#2")}).ToArray())
-        File.Copy(Data & "QC.log", "/tmp/qc1-test.log", True) : File.Copy(Environment.GetEnvironmentVariable("QC_TEST_WEBLOG"), "/tmp/qc1-web.log", True)
         Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM Servers WHERE ZID=9199")))
         Assert.Equal("https://new.example/[&isin]", Sql("SELECT URL FROM Servers WHERE ZID=9104"))
         Assert.Equal(2, CInt(Sql("SELECT Number FROM Servers WHERE ZID=9104")))
@@ -152,5 +151,27 @@ Public Class QuoteTests
         Assert.Equal(New Date(2024, 12, 3, 23, 1, 0), CDate(Sql("SELECT MAX(QuoteDate) FROM Hist WHERE ID=" & id)))
         Assert.Equal(11.75, CDbl(Sql("SELECT MAX(Quote) FROM Hist WHERE ID=" & id)))
         Assert.Equal(12.0, CDbl(Sql("SELECT MAX(High) FROM Hist WHERE ID=" & id)))
+    End Sub
+
+    ' J45: with news on, the feed's channel and items become the ticker's texts and links.
+    <Fact>
+    Public Sub J45_news_ticker_shows_the_feed_items()
+        Serve("https://news-j45.example/feed.rss", "<rss version=""2.0""><channel><title>J45 News</title><link>https://news-j45.example/</link><item>" &
+              "<title>First headline</title><link>https://news-j45.example/1</link><pubDate>Mon, 14 Dec 2026 17:40:00 +0100</pubDate></item></channel></rss>")
+        UI(Sub() QC3x.Module1.Config.RSS_Enabled = False)
+        Click(UI(Function() Start().BarButtonItem20))
+        Dim f = WaitForm(Of QC3x.Configform)()
+        UI(Sub()
+               f.TextEdit29.Text = "https://news-j45.example/feed.rss"
+               For Each c In {f.CheckEdit23, f.CheckEdit24, f.CheckEdit25, f.CheckEdit26, f.CheckEdit27}
+                   c.Checked = c Is f.CheckEdit23
+               Next
+               f.CheckEdit33.Checked = True
+               f.CheckEdit34.Checked = False
+               f.SimpleButton1.PerformClick()
+           End Sub)
+        WaitFor(Function() QC3x.Module1.TickerLabel(1).Text = "Mon, 14 Dec 2026 17:40:00 +0100 : First headline", "ticker text")
+        Assert.Equal("https://news-j45.example/1", UI(Function() QC3x.Module1.TickerLabel(1).ToolTip))
+        Assert.StartsWith("J45 News", UI(Function() QC3x.Module1.TickerLabel(0).Text))
     End Sub
 End Class

@@ -1025,6 +1025,19 @@ Namespace DevExpress.XtraBars
             AddHandler e.Control.Layout, AddressOf ChildLayout
         End Sub
 
+        ' The bar docks stay outermost: a control the form sends to the back still docks inside them.
+        Protected Overrides Sub OnParentChanged(e As EventArgs)
+            MyBase.OnParentChanged(e)
+            If Parent IsNot Nothing AndAlso Not TypeOf Me Is StandaloneBarDockControl Then AddHandler Parent.Layout, AddressOf ParentLayout
+        End Sub
+        Private Sub ParentLayout(sender As Object, e As LayoutEventArgs)
+            Dim c = CType(sender, Control).Controls.OfType(Of Control).ToList()
+            If sender IsNot Parent OrElse Not c.SkipWhile(Function(x) x IsNot Me).Any(Function(x) Not TypeOf x Is BarDockControl) Then Exit Sub
+            For Each d In c.OfType(Of BarDockControl).Where(Function(x) Not TypeOf x Is StandaloneBarDockControl)
+                d.SendToBack()
+            Next
+        End Sub
+
         Private Sub ChildLayout(sender As Object, e As LayoutEventArgs)
             If Not _busy Then PerformLayout()
         End Sub

@@ -16,6 +16,16 @@ Namespace DevExpress.XtraEditors
     Public Class XtraForm
         Inherits Global.System.Windows.Forms.Form
         Public ReadOnly Property IconOptions As New FormIconOptions(Me)
+        ' Mono stacks a control moved in the z-order before its form shows on top of its siblings;
+        ' once shown, the controls are stacked again in their z-order.
+        Protected Overrides Sub OnShown(e As EventArgs)
+            SuspendLayout()
+            For Each c In Controls.OfType(Of Control).Reverse().ToList()
+                c.BringToFront()
+            Next
+            ResumeLayout()
+            MyBase.OnShown(e)
+        End Sub
     End Class
 
     ' The form's icon; an image is kept as is (it has no place in a WinForms title bar).
