@@ -31,14 +31,32 @@ Public Class QuoteTests
            End Sub)
     End Sub
 
-    ' A new item in a new portfolio, quoted by the source of that ZID; returns its ID.
-    Private Shared Function NewItem(name As String, wkn As String, zid As Integer) As Integer
-        Sql("INSERT Depots (DepotName, Pos) VALUES ('" & name & "', 99)")
+    ' A new item in the portfolio of that name (new if need be), quoted by the source of that ZID; returns its ID.
+    Private Shared Function NewItem(name As String, wkn As String, zid As Integer, Optional depot As String = Nothing) As Integer
+        depot = If(depot, name)
+        If CInt(Sql("SELECT COUNT(*) FROM Depots WHERE DepotName='" & depot & "'")) = 0 Then Sql("INSERT Depots (DepotName, Pos) VALUES ('" & depot & "', 99)")
         Sql("INSERT Items (Item, WKN, ISIN, TICKER, DepotID, ServerID) SELECT '" & name & "', '" & wkn & "', 'XX" & wkn & "', '" & wkn &
-            "', MAX(DepotID), (SELECT ServerID FROM Servers WHERE ZID=" & zid & ") FROM Depots")
+            "', (SELECT MAX(DepotID) FROM Depots WHERE DepotName='" & depot & "'), (SELECT ServerID FROM Servers WHERE ZID=" & zid & ")")
         Dim id = CInt(Sql("SELECT MAX(ID) FROM Items"))
         UI(Sub() Start().Fill_Tables())
         Return id
+    End Function
+
+    ' Shows the tab of the portfolio.
+    Private Shared Sub ShowTab(depot As String)
+        UI(Sub()
+               Dim t = Start().XtraTabControl1
+               t.SelectedTabPage = Enumerable.Range(0, t.TabPages.Count).Select(Function(i) t.TabPages(i)).First(Function(p) p.Text = depot)
+           End Sub)
+    End Sub
+
+    ' Waits until an update run has ended and the bar items are enabled again.
+    Private Shared Sub Idle()
+        WaitFor(Function() Not QC3x.Module1.DownLoading AndAlso Start().BarButtonItem17.Enabled, "end of the update", 120)
+    End Sub
+
+    Private Shared Function Quotes(id As Integer) As Integer
+        Return CInt(Sql("SELECT COUNT(*) FROM Hist WHERE ID=" & id))
     End Function
 
     ' Shows the "all portfolios" tab and focuses the item's row.
@@ -173,5 +191,197 @@ Public Class QuoteTests
         WaitFor(Function() QC3x.Module1.TickerLabel(1).Text = "Mon, 14 Dec 2026 17:40:00 +0100 : First headline", "ticker text")
         Assert.Equal("https://news-j45.example/1", UI(Function() QC3x.Module1.TickerLabel(1).ToolTip))
         Assert.StartsWith("J45 News", UI(Function() QC3x.Module1.TickerLabel(0).Text))
+    End Sub
+
+    ' J2: Update List updates the rows of the portfolio shown, not those of other portfolios.
+    <Fact>
+    Public Sub J2_update_list_updates_the_rows_shown()
+        Sync(Std)
+        Dim a = NewItem("J2 A", "J2WKNA", 9101, "J2"), b = NewItem("J2 B", "J2WKNB", 9101, "J2"), c = NewItem("J2 other", "J2WKNC", 9101)
+        For Each w In {"J2WKNA", "J2WKNB", "J2WKNC"}
+            Serve("https://quotes-a.example/quote/" & w & ".html", Page("10,00", "01.12.2025"))
+        Next
+        ShowTab("J2")
+        Click(UI(Function() Start().BarButtonItem18))
+        WaitFor(Function() Quotes(a) = 1 AndAlso Quotes(b) = 1, "quotes of the list")
+        Idle()
+        Assert.Equal(0, Quotes(c))
+    End Sub
+
+    ' J1: Update all quotes takes every portfolio, hidden items included.
+    <Fact>
+    Public Sub J1_update_all_quotes_includes_hidden_items()
+        Sync(Std)
+        Dim id = NewItem("J1 hidden", "J1WKN", 9101)
+        Sql("UPDATE Items SET Hide=1 WHERE ID=" & id)
+        UI(Sub() Start().Fill_Tables())
+        Serve("https://quotes-a.example/quote/J1WKN.html", Page("20,00", "02.12.2025"))
+        Click(UI(Function() Start().BarButtonItem22))
+        WaitFor(Function() Quotes(id) = 1, "quote of the hidden item", 60)
+        Idle()
+        Assert.Equal(20.0, CDbl(Sql("SELECT Quote FROM Hist WHERE ID=" & id)))
+    End Sub
+
+    ' J4: auto update on (settings window) runs Update all quotes when Timer2 has counted down.
+    <Fact>
+    Public Sub J4_auto_update_updates_on_the_timer()
+        Sync(Std)
+        Dim id = NewItem("J4 Theta", "J4WKN", 9101)
+        Serve("https://quotes-a.example/quote/J4WKN.html", Page("30,00", "03.12.2025"))
+        Click(UI(Function() Start().BarButtonItem20))
+        Dim f = WaitForm(Of QC3x.Configform)()
+        UI(Sub()
+               f.CheckEdit22.Checked = True
+               f.SpinEdit9.EditValue = 1
+               f.RadioGroup4.EditValue = True
+               f.SimpleButton1.PerformClick()
+               Start().Timer2.Interval = 300
+           End Sub)
+        Try
+            Assert.True(UI(Function() Start().Timer2.Enabled))
+            WaitFor(Function() Quotes(id) = 1, "auto update", 60)
+        Finally
+            UI(Sub()
+                   QC3x.Module1.Config.AutoUpdate = False
+                   Start().Timer2.Enabled = False
+                   Start().Timer2.Interval = 60000
+               End Sub)
+            Idle()
+        End Try
+    End Sub
+
+    ' J5: the stop button of the status bar ends a running update after the current item.
+    <Fact>
+    Public Sub J5_stop_button_ends_the_update()
+        Sync(Std)
+        Dim a = NewItem("J5 A", "J5WKNA", 9101, "J5"), b = NewItem("J5 B", "J5WKNB", 9101, "J5")
+        Serve("https://quotes-a.example/quote/J5WKNA.html", Page("40,00", "04.12.2025"))
+        Serve("https://quotes-a.example/quote/J5WKNB.html", Page("41,00", "04.12.2025"))
+        ShowTab("J5")
+        Click(UI(Function() Start().BarButtonItem18))
+        Post(Sub()
+                 Dim e = Descendants(Start()).OfType(Of DevExpress.XtraEditors.ButtonEdit).First(Function(x) x.Properties Is Start().RepositoryItemButtonEdit1)
+                 e.Controls.OfType(Of Button)().Last().PerformClick()
+             End Sub)
+        Idle()
+        Assert.Equal(1, Quotes(a) + Quotes(b))
+    End Sub
+
+    Private Shared Function Descendants(c As Control) As IEnumerable(Of Control)
+        Return {c}.Concat(c.Controls.OfType(Of Control).SelectMany(Function(x) Descendants(x)))
+    End Function
+
+    ' J6: loading the history of a portfolio reads Yahoo's CSV for each of its items.
+    <Fact>
+    Public Sub J6_portfolio_history_download_stores_the_csv_rows()
+        Dim id = NewItem("J6 Iota", "J6WKN", 9101)
+        Serve("https://query1.finance.yahoo.com/v7/finance/download/J6WKN", "Date,Open,High,Low,Close,Adj Close,Volume" & vbLf &
+              "2025-11-03,5.0,5.5,4.5,5.25,5.25,300" & vbLf & "2025-11-04,5.3,6.0,5.1,5.75,5.75,400" & vbLf)
+        ShowTab("J6 Iota")
+        Click(UI(Function() Start().BarButtonItem55))
+        WaitFor(Function() Quotes(id) = 2, "history rows")
+        Assert.Equal(5.75, CDbl(Sql("SELECT MAX(Quote) FROM Hist WHERE ID=" & id)))
+    End Sub
+
+    ' J7: thinning out keeps the last quote of each day of the item.
+    <Fact>
+    Public Sub J7_thin_out_keeps_the_last_quote_of_each_day()
+        Dim id = NewItem("J7 Kappa", "J7WKN", 9101)
+        Sql("INSERT Hist (ID, QuoteDate, Quote) VALUES (" & id & ", '20251201 09:00', 1), (" & id & ", '20251201 12:00', 2), (" & id & ", '20251201 17:30', 3), (" & id & ", '20251202 10:00', 4)")
+        Focus(id)
+        Click(UI(Function() Start().BarButtonItem36))
+        WaitFor(Function() Quotes(id) = 2, "thinned out")
+        Assert.Equal(7.0, CDbl(Sql("SELECT SUM(Quote) FROM Hist WHERE ID=" & id)))
+    End Sub
+
+    ' A7: the settings window's exchange-rate download stores today's rate of each auto-update currency.
+    <Fact>
+    Public Sub A7_currency_download_stores_the_rate()
+        Sync(Std)
+        Sql("INSERT Currencies (Currency, AutoUpdate, Symbol, ServerID) SELECT 'CHF', 1, 'A7CHF', ServerID FROM Servers WHERE ZID=9103")
+        Dim cur = CInt(Sql("SELECT MAX(CurID) FROM Currencies"))
+        Serve("https://fx-a.example/fx/A7CHF.html", "<p>Rate</p><p>0,9250</p>")
+        UI(Sub() Start().Fill_Tables())
+        Click(UI(Function() Start().BarButtonItem20))
+        Dim f = WaitForm(Of QC3x.Configform)()
+        UI(Sub()
+               f.XtraTabControl1.SelectedTabPage = f.XtraTabPage3
+               f.SimpleButton2.PerformClick()
+               f.SimpleButton1.PerformClick()
+           End Sub)
+        Assert.Equal(0.925, CDbl(Sql("SELECT Quote FROM CurHist WHERE CurID=" & cur)))
+        Assert.Equal(Today, CDate(Sql("SELECT QuoteDate FROM CurHist WHERE CurID=" & cur)))
+    End Sub
+
+    ' J41: a change made in the quote sources window is saved with OK.
+    <Fact>
+    Public Sub J41_quote_sources_window_saves_a_change()
+        Sync(Std)
+        Dim sid = CInt(Sql("SELECT ServerID FROM Servers WHERE ZID=9102"))
+        Click(UI(Function() Start().BarButtonItem13))
+        Dim f = WaitForm(Of QC3x.Server)()
+        UI(Sub()
+               Dim h = Enumerable.Range(0, f.GridView1.RowCount).First(Function(i) CInt(f.GridView1.GetRowCellValue(i, "ServerID")) = sid)
+               f.GridView1.SetRowCellValue(h, f.GridView1.Columns("Comment"), "edited in J41")
+               f.SimpleButton1.PerformClick()
+           End Sub)
+        Assert.Equal("edited in J41", Sql("SELECT Comment FROM Servers WHERE ServerID=" & sid))
+    End Sub
+
+    ' J52: the version check (Timer5) asks the update server.
+    <Fact>
+    Public Sub J52_version_check_asks_the_update_server()
+        Serve("https://updates-primary.example/version.txt", "3.0.0")
+        UI(Sub() Start().Timer5.Interval = 100)
+        WaitFor(Function() File.ReadAllText(Environment.GetEnvironmentVariable("QC_TEST_WEBLOG")).Contains("GET https://updates-primary.example/version.txt 200"), "version request")
+        WaitFor(Function() Now.Subtract(QC3x.Module1.DLversion).TotalMinutes < 1, "DLversion set")
+    End Sub
+
+    ' A page without the quote: Parse fails, the row's status names the missing text, nothing is stored.
+    <Fact>
+    Public Sub Page_without_the_quote_sets_a_parse_error()
+        Sync(Std)
+        Dim id = NewItem("Fault page", "FPWKN", 9101)
+        Serve("https://quotes-a.example/quote/FPWKN.html", "<html><body>No quotes today</body></html>")
+        Focus(id)
+        Click(UI(Function() Start().BarButtonItem17))
+        WaitFor(Function() Status(id) <> "", "status")
+        Assert.Equal("Parse error (Quote): 'Last price'", Status(id))
+        Assert.Equal(0, Quotes(id))
+    End Sub
+
+    ' A second quote at the same time replaces the first (unique index, error 2601).
+    <Fact>
+    Public Sub Quote_at_the_same_time_replaces_the_stored_one()
+        Sync(Std)
+        Dim id = NewItem("Fault dup", "FDWKN", 9101)
+        For Each price In {"1,00", "2,00"}
+            Serve("https://quotes-a.example/quote/FDWKN.html", Page(price, "05.12.2025"))
+            UI(Sub() Start().QCDataSet.QCview.FindById(id)("Status") = DBNull.Value)
+            Focus(id)
+            Click(UI(Function() Start().BarButtonItem17))
+            WaitFor(Function() Status(id) <> "", "status")
+            Assert.Equal("ok", Status(id))
+        Next
+        Assert.Equal(1, Quotes(id))
+        Assert.Equal(2.0, CDbl(Sql("SELECT Quote FROM Hist WHERE ID=" & id)))
+    End Sub
+
+    ' An entry without the closing "__" is skipped: its row keeps only its ZID.
+    <Fact>
+    Public Sub Server_entry_without_closing_marks_is_skipped()
+        Sync(Std.Concat({Entry(9105, "Cut off", "https://cut.example/[&wkn]", "Price").TrimEnd("_"c)}).ToArray())
+        Assert.Equal("", Sql("SELECT Name FROM Servers WHERE ZID=9105"))
+        Assert.Equal("Test quotes A", Sql("SELECT Name FROM Servers WHERE ZID=9101"))
+    End Sub
+
+    ' A list with the stamp already applied changes nothing.
+    <Fact>
+    Public Sub Server_list_with_the_same_stamp_is_not_applied()
+        Sync(Std)
+        Dim list = File.ReadAllText(Web & "servers-a.example/servers.txt")
+        Serve("https://servers-a.example/servers.txt", list.Replace("Test quotes A", "Renamed"))
+        UI(Sub() GetType(QC3x.Start).GetMethod("Check_Servers", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Start(), Nothing))
+        Assert.Equal("Test quotes A", Sql("SELECT Name FROM Servers WHERE ZID=9101"))
     End Sub
 End Class

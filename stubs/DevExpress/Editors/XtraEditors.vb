@@ -95,14 +95,20 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         ' WinForms shows a change of the current item in its bound controls. Mono's CurrencyManager
-        ' does so only until its Position is first set, so the editors read the value again then.
-        Private ReadOnly Hooked As New List(Of Binding)
+        ' does so only until its Position is first set, so the controls bound to it read their
+        ' values again then.
+        Private Shared ReadOnly Managers As New List(Of CurrencyManager)
         Private Sub HookBindings()
             For Each b As Binding In DataBindings
                 Dim cm = TryCast(b.BindingManagerBase, CurrencyManager)
-                If cm Is Nothing OrElse Hooked.Contains(b) Then Continue For
-                Hooked.Add(b)
-                AddHandler cm.ListChanged, Sub(s, e) If e.ListChangedType = ListChangedType.ItemChanged AndAlso e.NewIndex = cm.Position AndAlso Not IsDisposed AndAlso b.IsBinding Then b.ReadValue()
+                If cm Is Nothing OrElse Managers.Contains(cm) Then Continue For
+                Managers.Add(cm)
+                AddHandler cm.ListChanged, Sub(s, e)
+                                               If e.ListChangedType <> ListChangedType.ItemChanged OrElse e.NewIndex <> cm.Position Then Return
+                                               For Each x In cm.Bindings.Cast(Of Binding).Where(Function(y) y.IsBinding AndAlso Not y.Control.IsDisposed).ToList()
+                                                   x.ReadValue()
+                                               Next
+                                           End Sub
             Next
         End Sub
         Protected Overrides Sub OnBindingContextChanged(e As EventArgs)
