@@ -16,6 +16,16 @@ Namespace DevExpress.XtraEditors
     Public Class XtraForm
         Inherits Global.System.Windows.Forms.Form
         Public ReadOnly Property IconOptions As New FormIconOptions(Me)
+        ' Mono stacks a control moved in the z-order before its form shows on top of its siblings;
+        ' once shown, the controls are stacked again in their z-order.
+        Protected Overrides Sub OnShown(e As EventArgs)
+            SuspendLayout()
+            For Each c In Controls.OfType(Of Control).Reverse().ToList()
+                c.BringToFront()
+            Next
+            ResumeLayout()
+            MyBase.OnShown(e)
+        End Sub
     End Class
 
     ' The form's icon; an image is kept as is (it has no place in a WinForms title bar).
@@ -81,6 +91,29 @@ Namespace DevExpress.XtraEditors
                 AddHandler inner.LostFocus, AddressOf InnerLostFocus
             End If
             AddHandler props.Changed, AddressOf PropsChanged
+            AddHandler DataBindings.CollectionChanged, Sub() HookBindings()
+        End Sub
+
+        ' WinForms shows a change of the current item in its bound controls. Mono's CurrencyManager
+        ' does so only until its Position is first set, so the controls bound to it read their
+        ' values again then.
+        Private Shared ReadOnly Managers As New List(Of CurrencyManager)
+        Private Sub HookBindings()
+            For Each b As Binding In DataBindings
+                Dim cm = TryCast(b.BindingManagerBase, CurrencyManager)
+                If cm Is Nothing OrElse Managers.Contains(cm) Then Continue For
+                Managers.Add(cm)
+                AddHandler cm.ListChanged, Sub(s, e)
+                                               If e.ListChangedType <> ListChangedType.ItemChanged OrElse e.NewIndex <> cm.Position Then Return
+                                               For Each x In cm.Bindings.Cast(Of Binding).Where(Function(y) y.IsBinding AndAlso Not y.Control.IsDisposed).ToList()
+                                                   x.ReadValue()
+                                               Next
+                                           End Sub
+            Next
+        End Sub
+        Protected Overrides Sub OnBindingContextChanged(e As EventArgs)
+            MyBase.OnBindingContextChanged(e)
+            HookBindings()
         End Sub
 
         ' Loose equality for keys: 5 (Integer) matches 5 (Short or Decimal).
