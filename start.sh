@@ -7,7 +7,7 @@ for p in stubs/SqlServer/SqlServer.vbproj stubs/WebHost/WebHost.vbproj src/App.v
     dotnet build "$p" -nologo -v q
 done
 D="${QC_HOME:-$HOME/.qc}"
-CA="$CA"
+CA="${QC_WEBHOST_CA:-$HOME/.qc-webhost-ca}"
 mkdir -p "$D/sql" "$D/web"
 dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll 14330 "$D/sql" > "$D/sql.log" 2>&1 &
 SQLPID=$!
