@@ -15,6 +15,6 @@ dotnet stubs/WebHost/bin/Debug/net10.0/WebHost.dll 18080 "$D/web" "$CA" > "$D/we
 WEBPID=$!
 trap 'kill $SQLPID $WEBPID 2>/dev/null' EXIT
 until [ -f "$CA/webhost-ca.crt" ] && grep -q listening "$D/web.log" && grep -q "stand-in on" "$D/sql.log"; do sleep 0.2; done
-cmp -s "$CA/webhost-ca.crt" /usr/local/share/ca-certificates/webhost-ca.crt || bash stubs/WebHost/trust-ca.sh "$CA/webhost-ca.crt"
+bash stubs/WebHost/trust-ca.sh "$CA/webhost-ca.crt"
 export QC_SQLSERVER=127.0.0.1,14330 MONO_IOMAP=all http_proxy=http://127.0.0.1:18080
 mono src/bin/Debug/net48/QC.exe

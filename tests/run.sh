@@ -17,7 +17,7 @@ dotnet stubs/WebHost/bin/Debug/net10.0/WebHost.dll "$WEBPORT" "$T/web" "$CA" > "
 WEBPID=$!
 trap 'kill $SQLPID $WEBPID 2>/dev/null; rm -rf "$T"' EXIT
 until [ -f "$CA/webhost-ca.crt" ] && grep -q listening "$T/web.log" && grep -q "stand-in on" "$T/sql.log"; do sleep 0.2; done
-cmp -s "$CA/webhost-ca.crt" /usr/local/share/ca-certificates/webhost-ca.crt || bash stubs/WebHost/trust-ca.sh "$CA/webhost-ca.crt"
+bash stubs/WebHost/trust-ca.sh "$CA/webhost-ca.crt"
 export QC_SQLSERVER="127.0.0.1,$SQLPORT" QC_TEST_WEB="$T/web" QC_TEST_WEBPORT="$WEBPORT" QC_TEST_WEBLOG="$T/web.log"
 export XDG_DATA_HOME="$T/data" MONO_IOMAP=all http_proxy="http://127.0.0.1:$WEBPORT"
 cd tests/bin/Debug/net48

@@ -32,7 +32,7 @@ Module WebHost
         If Not File.Exists(crt) Or Not File.Exists(key) Then
             Directory.CreateDirectory(dir)
             Using k = RSA.Create(2048)
-                Dim req As New CertificateRequest("CN=WebHost Test CA", k, HashAlgorithmName.SHA256, RSASignaturePadding.Pkcs1)
+                Dim req As New CertificateRequest("CN=WebHost Test CA " & Guid.NewGuid().ToString("N").Substring(0, 8), k, HashAlgorithmName.SHA256, RSASignaturePadding.Pkcs1)
                 req.CertificateExtensions.Add(New X509BasicConstraintsExtension(True, False, 0, True))
                 req.CertificateExtensions.Add(New X509KeyUsageExtension(X509KeyUsageFlags.KeyCertSign Or X509KeyUsageFlags.CrlSign, True))
                 req.CertificateExtensions.Add(New X509SubjectKeyIdentifierExtension(req.PublicKey, False))
