@@ -608,6 +608,7 @@ Partial Public Class Configform
                                 sqlcmd.CommandText = "Update Items SET Item=@Item WHERE ID=" + newID.ToString
                                 sqlcmd.Parameters.AddWithValue("@Item", name)
                                 sqlcmd.ExecuteNonQuery
+                                Start.ItemsTableAdapter.Fill(Start.QCDataSet.Items)
                             Catch ex As Exception
                                 LogExc(ex)
                             Finally
