@@ -122,6 +122,7 @@ Partial Public Class Configform
         neu = Replace(neu, ".", "_")
         neu = Replace(neu, ":", "_")
         neu = Replace(neu, " ", "_")
+        neu = Replace(neu, "/", "_")
         neu = file_Ini & "_" & neu
         If XtraMessageBox.Show(q(562) & vbCrLf & file_Ini & " ---> " & neu, q(402), MessageBoxButtons.OKCancel) = DialogResult.OK Then
             ' The flag is set first, so it is already true when Application.Exit closes the forms.
