@@ -881,6 +881,12 @@ Namespace DevExpress.XtraBars
             Views.Add(v)
             target.Add(v)
             ApplyTo(v)
+            If AutoFillWidth AndAlso kind <> StripKind.Menu AndAlso v.Owner IsNot Nothing Then
+                ' The editor takes the width the bar's other links leave.
+                Dim o = v.Owner
+                AddHandler o.Layout, Sub() h.SetWidth(Math.Max(w, o.DisplayRectangle.Width - 16 + h.EditorWidth -
+                    o.Items.Cast(Of ToolStripItem).Where(Function(i) i.Available).Sum(Function(i) i.Width + i.Margin.Horizontal)))
+            End If
         End Sub
 
         Friend Overrides Sub ApplyTo(v As ToolStripItem)
@@ -895,7 +901,8 @@ Namespace DevExpress.XtraBars
 
     Friend Class BarEditHost
         Inherits Panel
-        Private ReadOnly _item As BarEditItem, _link As BarItemLink, _lbl As Label, _width As Integer
+        Private ReadOnly _item As BarEditItem, _link As BarItemLink, _lbl As Label
+        Private _width As Integer
         Private _editor As Global.DevExpress.XtraEditors.BaseEdit, _pushing As Boolean
 
         Friend Sub New(item As BarEditItem, link As BarItemLink, showCaption As Boolean, width As Integer)
@@ -905,6 +912,18 @@ Namespace DevExpress.XtraBars
                 Controls.Add(_lbl)
             End If
             SetEditor()
+        End Sub
+
+        Friend ReadOnly Property EditorWidth As Integer
+            Get
+                Return _width
+            End Get
+        End Property
+
+        Friend Sub SetWidth(w As Integer)
+            If w = _width Then Exit Sub
+            _width = w
+            Arrange()
         End Sub
 
         Friend WriteOnly Property Caption As String
@@ -1063,6 +1082,7 @@ Namespace DevExpress.XtraBars
                             s.SetBounds(pos, x, p.Width, hgt) : x += hgt : thick = Math.Max(thick, p.Width)
                         Else
                             Dim w = If(whole, Math.Max(Width - x, p.Width), p.Width)
+                            If Width > 0 Then w = Math.Max(Math.Min(w, Width - x), 24) ' links that do not fit go to the overflow button
                             s.SetBounds(x, pos, w, p.Height) : x += w : thick = Math.Max(thick, p.Height)
                         End If
                     Next

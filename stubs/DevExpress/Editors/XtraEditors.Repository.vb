@@ -16,6 +16,9 @@ Namespace DevExpress.XtraEditors.Repository
         Friend Sub Watch(list As IOwned)
             list.Owner = AddressOf Notify
         End Sub
+        Public Sub New()
+            AddHandler Appearance.Changed, Sub() Notify()
+        End Sub
         Public Sub BeginInit() Implements Global.System.ComponentModel.ISupportInitialize.BeginInit
             Init += 1
         End Sub
