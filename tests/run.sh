@@ -23,4 +23,4 @@ export XDG_DATA_HOME="$T/data" MONO_IOMAP=all http_proxy="http://127.0.0.1:$WEBP
 cd tests/bin/Debug/net48
 # The runner sits next to the program's files: Application.StartupPath is the runner's folder.
 cp "$HOME"/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/* .
-xvfb-run -a -s "-screen 0 1400x900x24" mono xunit.console.exe QC.Tests.dll -parallel none -noshadow "$@"
+xvfb-run -a -s "-screen 0 1400x900x24" mono xunit.console.exe QC.Tests.dll -parallel none -noshadow -noappdomain "$@"
