@@ -275,11 +275,9 @@ Public Class Transactions
                             End If
                             If D_Option = "MDY" Then
                                 ' The invariant parse reads the month first, matching the M.d.yyyy
-                                ' dates written by SimpleButton4_Click. The result is then re-read
-                                ' from a dd/MM/yyyy string in the current culture, where "/"
-                                ' stands for that culture's date separator. Only this branch
-                                ' updates MinDate and MaxDate.
-                                DateTime.TryParse(Format(DateTime.Parse(Mid(line, 2), System.Globalization.CultureInfo.InvariantCulture), "dd/MM/yyyy"), Date1)
+                                ' dates written by SimpleButton4_Click. Only this branch updates
+                                ' MinDate and MaxDate.
+                                Date1 = DateTime.Parse(Mid(line, 2), System.Globalization.CultureInfo.InvariantCulture)
                                 If Date1 < MinDate Then
                                     MinDate = Date1
                                 End If
@@ -690,19 +688,17 @@ Public Class Transactions
                             ' shares, price, type, rate, fee and tax. ExecuteScalar returns
                             ' Nothing when none exists, which converts to 0 in Anz; otherwise Anz
                             ' holds the found TransID. The doubles are compared exactly.
-                            com.CommandText = "Select TransID from Trans Where ID=" & Transid & " AND TransDate='" & Format(row("Date"), "yyyyMMdd HH:mm:ss") & "' AND Shares=" & Replace(Replace(row("Shares").ToString, ".", ""), ",", ".") & " AND Price=" & Replace(Replace(row("Price").ToString, ".", ""), ",", ".") & " AND Type=" & temptype & " AND CurrencyRate=" & Replace(Replace(row("CurrencyRate").ToString, ".", ""), ",", ".") & " AND Fee=" & Replace(Replace(row("Fee").ToString, ".", ""), ",", ".") & " AND Tax=" & Replace(Replace(row("Tax").ToString, ".", ""), ",", ".")
+                            com.CommandText = "Select TransID from Trans Where ID=" & Transid & " AND TransDate='" & Format(row("Date"), "yyyyMMdd HH:mm:ss") & "' AND Shares=" & Str(row("Shares")) & " AND Price=" & Str(row("Price")) & " AND Type=" & temptype & " AND CurrencyRate=" & Str(row("CurrencyRate")) & " AND Fee=" & Str(row("Fee")) & " AND Tax=" & Str(row("Tax"))
                             Anz = com.ExecuteScalar()
                             If Anz > 0 And Multiask Then
                                 MultiText = "Id:" & Anz & ":: " & row("Date") & ", " & row("Name") & ", " & row("Type") & ", " & row("Shares") & " " & q(112) & ", " & q(114) & "=" & row("Price") & " " & row("Currency")
                                 Trans_Multi.ShowDialog()
                             End If
                             If Anz = 0 Or Multiimport Then
-                                ' Each number reaches the SQL text through ToString, with every
-                                ' dot removed and the comma turned into a dot, so 1234,5 becomes
-                                ' 1234.5. This presumes the current culture writes a comma as
-                                ' decimal separator. The yyyyMMdd HH:mm:ss literal is read by SQL
+                                ' Each number reaches the SQL text through Str, which always writes a
+                                ' dot as decimal separator. The yyyyMMdd HH:mm:ss literal is read by SQL
                                 ' Server the same way whatever its language setting.
-                                com.CommandText = "Insert Trans (ID,TransDate, Shares, Price, Type,CurrencyRate, Fee, Tax) Values (" & Transid & ",'" & Format(row("Date"), "yyyyMMdd HH:mm:ss") & "'," & Replace(Replace(row("Shares").ToString, ".", ""), ",", ".") & "," & Replace(Replace(row("Price").ToString, ".", ""), ",", ".") & "," & temptype & "," & Replace(Replace(row("CurrencyRate").ToString, ".", ""), ",", ".") & "," & Replace(Replace(row("Fee").ToString, ".", ""), ",", ".") & "," & Replace(Replace(row("Tax").ToString, ".", ""), ",", ".") & ")"
+                                com.CommandText = "Insert Trans (ID,TransDate, Shares, Price, Type,CurrencyRate, Fee, Tax) Values (" & Transid & ",'" & Format(row("Date"), "yyyyMMdd HH:mm:ss") & "'," & Str(row("Shares")) & "," & Str(row("Price")) & "," & temptype & "," & Str(row("CurrencyRate")) & "," & Str(row("Fee")) & "," & Str(row("Tax")) & ")"
                                 Log(com.CommandText)
                                 Anz = com.ExecuteNonQuery
                                 Log(q(613) & ": " & row("Name") & " - " & row("Type") & " - " & row("Date"))
@@ -715,7 +711,7 @@ Public Class Transactions
                                     com.Parameters.Clear()
                                     ' A failure of this history insert is ignored; the transaction
                                     ' itself stays inserted.
-                                    com.CommandText = "Insert CurHist (CurID,QuoteDate, Quote) Values (" & CurID & ",'" & Format(row("Date"), "yyyyMMdd HH:mm:ss") & "'," & Replace(Replace(row("CurrencyRate").ToString, ".", ""), ",", ".") & ")"
+                                    com.CommandText = "Insert CurHist (CurID,QuoteDate, Quote) Values (" & CurID & ",'" & Format(row("Date"), "yyyyMMdd HH:mm:ss") & "'," & Str(row("CurrencyRate")) & ")"
                                     Try
                                         Anz = com.ExecuteNonQuery
                                     Catch ex As Exception

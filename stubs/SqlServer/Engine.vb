@@ -42,7 +42,7 @@ Public Module Engine
     Public Folder As String, Gate As New Object, Sessions As New List(Of Session), Dbs As New List(Of DbEntry)
     Public ReadOnly Inv As CultureInfo = CultureInfo.InvariantCulture
     Public Const DtFmt = "yyyy-MM-dd HH:mm:ss.fff"
-    ReadOnly TokRx As New Regex("N?'(?:[^']|'')*'|\[(?:[^\]]|\]\])*\]|""(?:[^""]|"""")*""|--[^\n]*|/\*[\s\S]*?\*/|\d+(?:\.\d+)?|[@#]*[A-Za-z_][\w@#$]*|<=|>=|<>|!=|\|\||\S")
+    ReadOnly TokRx As New Regex("N?'(?:[^']|'')*'|\[(?:[^\]]|\]\])*\]|""(?:[^""]|"""")*""|--[^\n]*|/\*[\s\S]*?\*/|(?:\d+(?:\.\d+)?|\.\d+)(?:[eE][-+]?\d+)?|[@#]*[A-Za-z_][\w@#$]*|<=|>=|<>|!=|\|\||\S")
     ReadOnly DateRx As New Regex("^'(\d{4})(\d\d)(\d\d) (\d\d?):(\d\d)(?::(\d\d))?'$")
     ReadOnly Starters As New HashSet(Of String) From {"SELECT", "INSERT", "UPDATE", "DELETE", "CREATE", "ALTER", "DROP", "IF", "BACKUP", "RESTORE"}
     ReadOnly Parts As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
