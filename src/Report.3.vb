@@ -13,6 +13,8 @@ Partial Class report
     Dim DepotIDs As New List(Of Integer)
 
     Private Sub report_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Load runs again at every ShowDialog of the default instance, so the lists start empty.
+        Loaded1 = False
         Me.Text = q(458)
         Dim c() As Object = {NavBarGroup1, q(458), NavBarItem1, q(313), NavBarItem5, q(564), NavBarGroup2, q(315), NavBarItem2, q(508),
             NavBarItem6, q(84), NavBarItem7, q(85), NavBarItem8, q(86), NavBarItem9, q(87), colDepot, q(3), colISIN, q(36),
@@ -31,11 +33,14 @@ Partial Class report
         SimpleButton12.ToolTip = q(318)
         SimpleButton11.ToolTip = q(319)
 
+        ComboBoxEdit2.Properties.Items.Clear()
         For i As Integer = 0 To TimeRange2
             ComboBoxEdit2.Properties.Items.Add(q(498 + i))
         Next i
         ComboBoxEdit2.SelectedIndex = Config.Chart_Range2
+        DepotIDs.Clear()
         For Each cb As ComboBoxEdit In {ComboBoxEdit1, ComboBoxEdit3, ComboBoxEdit4}
+            cb.Properties.Items.Clear()
             cb.Properties.Items.Add(q(13))
         Next
         For Each d As QCDataSet.DepotsRow In Start.QCDataSet.Depots.Select("", "Pos")
@@ -54,6 +59,7 @@ Partial Class report
         ShowHiddenButton.Checked = Config.ShowHidden
         DateEdit1.DateTime = DateAdd(DateInterval.Year, -1, Today)
         DateEdit2.DateTime = Today
+        XtraTabControl1.SelectedTabPageIndex = 0
         PreviewBar1.Visible = False
         Fill_Overview()
         ' From here on the handlers of the check boxes, combos and dates redraw.
