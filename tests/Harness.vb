@@ -8,13 +8,20 @@ Public Class QCCollection
 End Class
 
 Public Class QCFixture
+    Implements IDisposable
     Public Sub New()
         App.Launch()
+    End Sub
+    ' Ends the program's message loop, so that Mono does not tear down a thread still drawing.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        App.Main.BeginInvoke(New Action(Sub() Application.ExitThread()))
+        App.Thread.Join(30000)
     End Sub
 End Class
 
 Public Module App
     Public Main As Form
+    Public Thread As Threading.Thread
     Public ReadOnly Data As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "/"
     Public ReadOnly Web As String = Environment.GetEnvironmentVariable("QC_TEST_WEB") & "/"
 
@@ -23,10 +30,10 @@ Public Module App
         File.WriteAllText(Data & "QC.ini", "QuoteCompiler Ini File" & vbLf & vbLf & "[Download]" & vbLf & "useproxy=True" & vbLf &
                           "proxyname=127.0.0.1" & vbLf & "proxyport=" & Environment.GetEnvironmentVariable("QC_TEST_WEBPORT") & vbLf &
                           "[Email]" & vbLf & "language=0" & vbLf)
-        Dim t As New Threading.Thread(Sub() My.MyApplication.Main(New String() {}))
-        t.SetApartmentState(Threading.ApartmentState.STA)
-        t.IsBackground = True
-        t.Start()
+        Thread = New Threading.Thread(Sub() My.MyApplication.Main(New String() {}))
+        Thread.SetApartmentState(Threading.ApartmentState.STA)
+        Thread.IsBackground = True
+        Thread.Start()
         Dim until = Now.AddMinutes(3)
         Do Until QC3x.Module1.Loaded AndAlso Main IsNot Nothing
             Assert.True(Now < until, "the main window did not load")

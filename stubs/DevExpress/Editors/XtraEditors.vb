@@ -1230,10 +1230,12 @@ Namespace DevExpress.XtraEditors
             MyBase.OnTextChanged(e)
             Invalidate()
         End Sub
+        Private _boldOf As Font, _bold As Font
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
             e.Graphics.FillRectangle(SystemBrushes.ControlLight, 0, 0, Width, Band)
-            TextRenderer.DrawText(e.Graphics, Text, New Font(Font, FontStyle.Bold), New Rectangle(6, 0, Width - 8, Band), ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+            If _boldOf IsNot Font Then _boldOf = Font : _bold = New Font(Font, FontStyle.Bold)
+            TextRenderer.DrawText(e.Graphics, Text, _bold, New Rectangle(6, 0, Width - 8, Band), ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
             ControlPaint.DrawBorder(e.Graphics, ClientRectangle, SystemColors.ControlDark, ButtonBorderStyle.Solid)
         End Sub
     End Class

@@ -412,6 +412,7 @@ Namespace DevExpress.XtraGrid
                 If fr.Rule IsNot Nothing AndAlso If(fr.ColumnApplyTo, fr.Column) Is c Then fr.Rule.Apply(v, fr.Column, v.RowValue(o, fr.Column), cp)
             Next
             Dim a As New AppearanceObject With {.BackColor = cp.BackColor, .ForeColor = cp.ForeColor, .Font = cp.Font}
+            Dim cp0 = cp.Font
             a.TextOptions.HAlignment = cp.Align
             v.RaiseRowCellStyle(New RowCellStyleEventArgs(h, c, a))
             cp.BackColor = If(a.BackColor.IsEmpty OrElse a.BackColor.A = 0, rowBack, a.BackColor)
@@ -451,6 +452,9 @@ Namespace DevExpress.XtraGrid
                 TextRenderer.DrawText(g, text, cp.Font, tr, cp.ForeColor, AlignFlags(cp.Align) Or TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.SingleLine Or TextFormatFlags.NoPrefix)
             End If
             If focusedRow AndAlso ContainsFocus AndAlso Editor Is Nothing AndAlso c Is v.FocusedColumn AndAlso v.OptionsSelection.EnableAppearanceFocusedCell AndAlso v.FocusRectStyle = DrawFocusRectStyle.CellFocus Then ControlPaint.DrawFocusRectangle(g, New Rectangle(r.X + 1, r.Y + 1, r.Width - 3, r.Height - 3))
+            ' A font the handler made for this cell alone is freed here, on the UI thread: Mono's GDI+
+            ' breaks when its finalizer frees fonts while this thread draws.
+            If a.Font IsNot cp0 AndAlso a.Font IsNot Nothing Then a.Font.Dispose()
         End Sub
 
         Private Shared Function IsButtonEdit(ri As RepositoryItem) As Boolean
@@ -519,9 +523,17 @@ Namespace DevExpress.XtraGrid
             Dim text = gi.Column.HeaderText & ": " & v.DisplayText(gi.Column, gi.Value)
             Dim sums = v.GroupSummary.Where(Function(s) s.ShowInGroupColumnFooter Is Nothing).Select(Function(s) s.Text(v.Summary(s, Nothing, gi.First, gi.Last, gi.Handle))).Where(Function(s) s <> "").ToList
             If sums.Count > 0 Then text &= " (" & String.Join(", ", sums) & ")"
-            TextRenderer.DrawText(g, text, If(a.Font IsNot Control.DefaultFont, a.Font, New Font(v.Appearance.Row.Font, FontStyle.Bold)), New Rectangle(x + Indent, y, cw - x - Indent, _rowH), If(a.ForeColor.IsEmpty, fore, a.ForeColor), TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.SingleLine Or TextFormatFlags.NoPrefix)
+            TextRenderer.DrawText(g, text, If(a.Font IsNot Control.DefaultFont, a.Font, Bold(v.Appearance.Row.Font)), New Rectangle(x + Indent, y, cw - x - Indent, _rowH), If(a.ForeColor.IsEmpty, fore, a.ForeColor), TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.SingleLine Or TextFormatFlags.NoPrefix)
             g.DrawLine(lineC, x, y + _rowH - 1, cw, y + _rowH - 1)
         End Sub
+
+        ' One bold font per base font: fonts made on every paint would be left to the finalizer,
+        ' which Mono's GDI+ does not take from another thread.
+        Private _boldOf As Font, _bold As Font
+        Private Function Bold(f As Font) As Font
+            If f IsNot _boldOf Then _boldOf = f : _bold = New Font(f, FontStyle.Bold)
+            Return _bold
+        End Function
 
         Private Sub DrawGroupFooter(g As Graphics, gi As GroupInfo, y As Integer, cw As Integer, lineC As Pen)
             If gi Is Nothing Then Exit Sub
