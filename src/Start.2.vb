@@ -486,6 +486,7 @@ Partial Public Class Start
         Catch ex As Exception
             LogExc(ex)
         End Try
+        set_Showhidden()
         ResizeForm()
         BarButtonItem26.Down = Config.ShowHidden
         ItemCount()
