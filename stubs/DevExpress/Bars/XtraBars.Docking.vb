@@ -47,6 +47,17 @@ Namespace DevExpress.XtraBars.Docking
             For Each b In Form.Controls.OfType(Of BarDockControl).ToList()
                 b.SendToBack()
             Next
+            AddHandler Form.Layout, AddressOf KeepBarsOutside
+        End Sub
+
+        ' The bar dock controls stay closest to the form's edges (TopZIndexControls), also when
+        ' another control is sent to the back.
+        Private Sub KeepBarsOutside(sender As Object, e As LayoutEventArgs)
+            Dim c = Form.Controls, bars = c.OfType(Of BarDockControl).ToList()
+            If bars.All(Function(b) c.GetChildIndex(b) >= c.Count - bars.Count) Then Exit Sub
+            For Each b In bars
+                b.SendToBack()
+            Next
         End Sub
 
         Private Function Roots() As List(Of DockPanel)

@@ -16,6 +16,20 @@ Namespace DevExpress.XtraEditors
     Public Class XtraForm
         Inherits Global.System.Windows.Forms.Form
         Public ReadOnly Property IconOptions As New FormIconOptions(Me)
+        ' Mono stacks a child sent to the back before the form shows above the others; once the
+        ' form shows, the children are stacked again in their z-order.
+        Protected Overrides Sub OnShown(e As EventArgs)
+            For Each c In Controls.Cast(Of Control).Reverse().ToList()
+                c.BringToFront()
+            Next
+            MyBase.OnShown(e)
+        End Sub
+        ' Mono validates every control when a form closes and cancels if one fails; WinForms
+        ' validates none when a dialog closes (a control is validated when it loses the focus).
+        Protected Overrides Sub OnClosing(e As ComponentModel.CancelEventArgs)
+            e.Cancel = False
+            MyBase.OnClosing(e)
+        End Sub
     End Class
 
     ' The form's icon; an image is kept as is (it has no place in a WinForms title bar).
