@@ -26,6 +26,12 @@ Namespace DevExpress.XtraEditors
             ResumeLayout()
             MyBase.OnShown(e)
         End Sub
+        ' Mono validates every control when a form closes and cancels if one fails; WinForms
+        ' validates none when a dialog closes (a control is validated when it loses the focus).
+        Protected Overrides Sub OnClosing(e As ComponentModel.CancelEventArgs)
+            e.Cancel = False
+            MyBase.OnClosing(e)
+        End Sub
     End Class
 
     ' The form's icon; an image is kept as is (it has no place in a WinForms title bar).
