@@ -935,10 +935,12 @@ Namespace DevExpress.XtraBars
         Friend Sub ShowValue()
             If _editor Is Nothing Then Exit Sub
             _pushing = True
+            _editor.Quiet = True
             Try
                 _editor.EditValue = _item.EditValue
             Finally
                 _pushing = False
+                _editor.Quiet = False
             End Try
         End Sub
 

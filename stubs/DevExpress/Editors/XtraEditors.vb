@@ -58,6 +58,8 @@ Namespace DevExpress.XtraEditors
         Protected Friend ReadOnly Inner As Control
         Private _value As Object
         Protected Friend Pushing As Boolean
+        ' Set while a bar item shows a value set in code: no in-place editor exists then, so the repository item raises nothing.
+        Friend Quiet As Boolean
 
         Public Sub New()
             Me.New(New RepositoryItem, Nothing)
@@ -156,7 +158,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overridable Sub OnEditValueChanged()
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
-            Props.RaiseEditValueChanged(Me)
+            If Not Quiet Then Props.RaiseEditValueChanged(Me)
         End Sub
 
         ' The text shown for the value; while editing, the EditFormat text.
