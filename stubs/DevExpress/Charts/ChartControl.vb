@@ -82,7 +82,9 @@ Namespace DevExpress.XtraCharts
                 Using g = Graphics.FromImage(b)
                     Render(g, b.Size, False)
                 End Using
-                b.Save(path, format)
+                Using f = IO.File.Create(path) ' through a .NET stream, so Mono's path mapping (MONO_IOMAP) applies
+                    b.Save(f, format)
+                End Using
             End Using
         End Sub
 

@@ -332,7 +332,7 @@ Namespace DevExpress.XtraCharts
         Public Property Size As Integer = 8
         Public Property Kind As MarkerKind = MarkerKind.Circle
         Public Property Color As Color = Color.Empty
-        Public Property BorderVisible As Boolean
+        Public Property BorderVisible As Boolean = True
         Public Property BorderColor As Color = Color.Empty
         Public ReadOnly Property FillStyle As New FillStyle
     End Class
