@@ -68,7 +68,7 @@ Public Module App
         Do
             Dim f = UI(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso (typeName Is Nothing OrElse x.GetType().Name = typeName)))
             If f IsNot Nothing Then Return f
-            Assert.True(Now < until, "no window " & If(typeName, GetType(T).Name))
+            Assert.True(Now < until, "no window " & If(typeName, GetType(T).Name) & UI(Function() " (open: " & String.Join(", ", Application.OpenForms.OfType(Of Form).Where(Function(x) x.Visible).Select(Function(x) x.GetType().Name)) & ")"))
             Threading.Thread.Sleep(100)
         Loop
     End Function
@@ -84,8 +84,11 @@ Public Module App
     End Function
 
     ' Clicks a bar item as the user does, through one of its menu or toolbar entries (opening the
-    ' menus on the way, as they fill when they open).
+    ' menus on the way, as they fill when they open), once a running job enabled it again.
     Sub Click(item As DevExpress.XtraBars.BarItem)
+        WaitFor(Function() item.Enabled, "end of the running job (" & item.Name & " disabled)")
+        ' A dialog just closed ends its modal loop first.
+        WaitFor(Function() Not Application.OpenForms.OfType(Of Form).Any(Function(x) x.Modal AndAlso Not x.Visible), "end of a closed dialog")
         Dim v = UI(Function() Entries(Main).FirstOrDefault(Function(x) TypeOf x.Tag Is DevExpress.XtraBars.BarItemLink AndAlso CType(x.Tag, DevExpress.XtraBars.BarItemLink).Item Is item))
         Assert.True(v IsNot Nothing, "no menu or toolbar entry for " & item.Name)
         Post(Sub()
@@ -127,6 +130,19 @@ Public Module App
         Next
     End Function
 
+    ' A security in the selected portfolio through "add security"; returns its ID.
+    Function AddItem(name As String) As Integer
+        Click(UI(Function() Start().BarButtonItem12))
+        Dim f = WaitForm(Of QC3x.Item)()
+        UI(Sub()
+               f.ItemTextBox.Focus()
+               f.ItemTextBox.Text = name
+               f.SimpleButton1.PerformClick()
+           End Sub)
+        WaitFor(Function() Not f.Visible, "item dialog closed")
+        Return CInt(Sql("SELECT ID FROM Items WHERE Item='" & name & "'"))
+    End Function
+
     ' Runs SQL against the program's database and returns the first column of the first row.
     Function Sql(text As String) As Object
         Using c As New System.Data.SqlClient.SqlConnection(QC3x.Module1.connectionString)
@@ -154,3 +170,19 @@ Public Module App
         Loop
     End Sub
 End Module
+
+' After each test: closes the windows a failed test left open, so that the next test finds the
+' main window alone.
+Public Class TidyAttribute
+    Inherits Xunit.Sdk.BeforeAfterTestAttribute
+    Public Overrides Sub After(m As Reflection.MethodInfo)
+        For i = 1 To 10
+            Dim open = UI(Function() Application.OpenForms.OfType(Of Form).Where(Function(f) f IsNot Main AndAlso f.Visible).ToList())
+            If open.Count = 0 Then Exit Sub
+            For Each f In open
+                Post(Sub() f.Close())
+            Next
+            Threading.Thread.Sleep(300)
+        Next
+    End Sub
+End Class

@@ -1,6 +1,4 @@
-Imports System.IO
 Imports System.Text.RegularExpressions
-Imports Xunit
 
 Public Class LanguageFileTests
     ' Every q(n) the VB sources read, plus the computed ranges: grid captions q(32 + column),

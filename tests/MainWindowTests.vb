@@ -1,4 +1,4 @@
-<Collection("QC")>
+<Collection("QC"), Tidy>
 Public Class MainWindowTests
     ' A portfolio through "new portfolio" (its tab is selected afterwards); returns its DepotID.
     Private Function NewDepot(name As String) As Integer
@@ -11,19 +11,6 @@ Public Class MainWindowTests
            End Sub)
         WaitFor(Function() Start().XtraTabControl1.SelectedTabPage?.Text = name, "tab " & name)
         Return CInt(Sql("SELECT DepotID FROM Depots WHERE DepotName='" & name & "'"))
-    End Function
-
-    ' A security in the selected portfolio through "add security"; returns its ID.
-    Private Function AddItem(name As String) As Integer
-        Click(UI(Function() Start().BarButtonItem12))
-        Dim f = WaitForm(Of QC3x.Item)()
-        UI(Sub()
-               f.ItemTextBox.Focus()
-               f.ItemTextBox.Text = name
-               f.SimpleButton1.PerformClick()
-           End Sub)
-        WaitFor(Function() Not f.Visible, "item dialog closed")
-        Return CInt(Sql("SELECT ID FROM Items WHERE Item='" & name & "'"))
     End Function
 
     Private Sub SelectTab(name As String)

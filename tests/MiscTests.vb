@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports QC3x
 
-<Collection("QC")>
+<Collection("QC"), Tidy>
 Public Class MiscTests
     Private Shared ReadOnly Tmp As String = Path.Combine(Path.GetTempPath(), "qcmisc" & Guid.NewGuid().ToString("N").Substring(0, 8)) & "/"
 

@@ -1,4 +1,4 @@
-<Collection("QC")>
+<Collection("QC"), Tidy>
 Public Class QuoteTests
     ' One servers.txt entry (main_window.md §5.4): each group is "label#n" (String1, Number) in the
     ' order price, dd, dm, dy, th, tm, Vol, Open, Close, High, Low; a missing group stays empty.

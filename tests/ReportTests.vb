@@ -1,7 +1,7 @@
 Imports QC3x
 
 ' Transactions (T1-T3), merge dialog (M1) and report window (R1-R6).
-<Collection("QC")>
+<Collection("QC"), Tidy>
 Public Class ReportTests
     Private Shared ReportDepot As Integer
 
@@ -218,6 +218,8 @@ Public Class ReportTests
     <Fact>
     Public Sub M1_merge_without_pick_stays_open_and_cancel_merges_nothing()
         Dim f = Open(Of MergePortfolios)(UI(Function() Start().BarButtonItem57))
+        ' The window is the one of an earlier merge: its pick is taken back.
+        UI(Sub() f.ComboBoxEdit1.EditValue = Nothing)
         Press(f.SimpleButton2)
         Assert.True(UI(Function() f.Visible AndAlso Module1.Merge2 = 0))
         Close(f, f.SimpleButton1)

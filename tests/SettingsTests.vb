@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports QC3x.Module1
 
 ' The settings window (Configform), opened from the main window's menu as the user does.
-<Collection("QC")>
+<Collection("QC"), Tidy>
 Public Class SettingsTests
 
     Private Function Open(Optional item As DevExpress.XtraBars.BarItem = Nothing) As QC3x.Configform
@@ -34,6 +34,14 @@ Public Class SettingsTests
 
     Private Sub Quote(id As Integer, d As Date)
         Sql("INSERT Hist (ID, QuoteDate, Quote) VALUES (" & id & ", '" & d.ToString("yyyyMMdd HH:mm:ss") & "', 10)")
+    End Sub
+
+    ' The main window reloaded, on the tab of all portfolios.
+    Private Sub ShowAll()
+        UI(Sub()
+               Start().Fill_Tables()
+               Start().XtraTabControl1.SelectedTabPageIndex = 0
+           End Sub)
     End Sub
 
     ' A grid cell's button (the grid raises its repository item's ButtonClick); may open a message box.
@@ -165,7 +173,10 @@ Public Class SettingsTests
                f.GridView6.GridControl.Focus()
            End Sub)
         WaitFor(Function() CStr(Sql("SELECT Currency FROM Currencies WHERE CurID=0")) = "EUX", "base currency")
-        UI(Sub() f.TextEdit35.Text = base)
+        UI(Sub()
+               f.TextEdit35.Focus()
+               f.TextEdit35.Text = base
+           End Sub)
         Ok(f)
         Assert.Equal(base, CStr(Sql("SELECT Currency FROM Currencies WHERE CurID=0")))
     End Sub
@@ -239,7 +250,7 @@ Public Class SettingsTests
     Public Sub Export_template_is_previewed_for_the_focused_security()
         Dim item = NewItem("Item A9")
         Quote(item, Now.AddDays(-1))
-        UI(Sub() Start().Fill_Tables())
+        ShowAll()
         UI(Sub() Start().GridView1.FocusedRowHandle = Row(Start().GridView1, "Id", item))
         Dim f = Open(UI(Function() Start().BarButtonItem24))
         Assert.Same(UI(Function() f.XtraTabPage4), UI(Function() f.XtraTabControl1.SelectedTabPage))
@@ -263,6 +274,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub Export_now_writes_the_template_file()
         Quote(NewItem("Item A9x"), Now.AddDays(-1))
+        ShowAll()
         Dim target = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".txt")
         Dim f = Open(UI(Function() Start().BarButtonItem24))
         UI(Sub()

@@ -1,4 +1,4 @@
-<Collection("QC")>
+<Collection("QC"), Tidy>
 Public Class StartTests
     ' J44: the first start creates the database (Ini_DB at the current version) and the main window loads.
     <Fact>

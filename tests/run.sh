@@ -23,4 +23,21 @@ export XDG_DATA_HOME="$T/data" MONO_IOMAP=all http_proxy="http://127.0.0.1:$WEBP
 cd tests/bin/Debug/net48
 # The runner sits next to the program's files: Application.StartupPath is the runner's folder.
 cp "$HOME"/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/* .
-xvfb-run -a -s "-screen 0 1400x900x24" mono xunit.console.exe QC.Tests.dll -parallel none -noshadow -noappdomain "$@"
+xvfb-run -a -s "-screen 0 1400x900x24" mono xunit.console.exe QC.Tests.dll -parallel none -noshadow -noappdomain -xml "$T/results.xml" "$@" &
+XPID=$!
+# The runner writes the results when all tests ran; a thread the program left waiting (a download,
+# a dialog) may keep Mono from exiting after that.
+while kill -0 $XPID 2>/dev/null && [ ! -s "$T/results.xml" ]; do sleep 2; done
+for i in $(seq 15); do kill -0 $XPID 2>/dev/null && sleep 2; done
+pkill -P $XPID mono 2>/dev/null || true
+wait $XPID || true
+# The failures once more, at the end of the output.
+python3 - "$T/results.xml" <<'PY'
+import sys, xml.etree.ElementTree as ET
+a = ET.parse(sys.argv[1]).getroot().find("assembly")
+for t in a.iter("test"):
+    if t.get("result") == "Fail":
+        print("FAILED", t.get("name"), "--", " | ".join((t.findtext("failure/message") or "").strip().splitlines()[:3]))
+print("total", a.get("total"), "failed", a.get("failed"), "errors", a.get("errors"))
+sys.exit(0 if a.get("failed") == "0" and a.get("errors") == "0" else 1)
+PY

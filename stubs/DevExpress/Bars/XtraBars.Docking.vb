@@ -116,8 +116,6 @@ Namespace DevExpress.XtraBars.Docking
 
     Public Class DockPanelOptions
         Public Property ShowCloseButton As Boolean = True
-        Public Property ShowMaximizeButton As Boolean = True
-        Public Property ShowAutoHideButton As Boolean = True
     End Class
 
     Public Class DockPanel
@@ -130,10 +128,8 @@ Namespace DevExpress.XtraBars.Docking
         Private _splitter As Splitter, _float As Form
         Friend Manager As DockManager
         Public Property ID As Guid
-        Public Property OriginalSize As Size
         Public Property FloatSize As Size = New Size(250, 300)
         Public Property FloatLocation As Point = New Point(100, 100)
-        Public Property FloatVertical As Boolean
         Public ReadOnly Property Options As New DockPanelOptions
 
         Public Sub New()

@@ -199,8 +199,6 @@ Namespace DevExpress.XtraBars
         Public Property DisableCustomization As Boolean
         Public Property DrawDragBorder As Boolean = True
         Public Property UseWholeRow As Boolean
-        Public Property MultiLine As Boolean
-        Public Property DrawSizeGrip As Boolean
     End Class
 
     Public Class Bar
@@ -468,7 +466,6 @@ Namespace DevExpress.XtraBars
         End Sub
         Public Property LargeImage As Image
         Public Property SvgImage As Object
-        Public Property LargeImageIndex As Integer = -1
         Public Property Image As Image
             Get
                 Return _image
@@ -489,18 +486,11 @@ Namespace DevExpress.XtraBars
         End Property
     End Class
 
-    Public Class BarShortcut
-        Public ReadOnly Property Key As Keys
-        Public Sub New(key As Keys)
-            _Key = key
-        End Sub
-    End Class
-
     Public Class BarItem
         Inherits ComponentModel.Component
         Friend Views As New List(Of ToolStripItem)
         Private _caption As String = "", _hint As String = "", _enabled As Boolean = True
-        Private _vis As BarItemVisibility, _paint As BarItemPaintStyle, _shortcut As BarShortcut, _pressed As Boolean
+        Private _vis As BarItemVisibility, _paint As BarItemPaintStyle, _pressed As Boolean
         Public Property Name As String = ""
         Public Property Id As Integer
         Public Property Description As String = ""
@@ -574,16 +564,6 @@ Namespace DevExpress.XtraBars
             End Set
         End Property
 
-        Public Property ItemShortcut As BarShortcut
-            Get
-                Return _shortcut
-            End Get
-            Set(value As BarShortcut)
-                _shortcut = value
-                Sync()
-            End Set
-        End Property
-
         Friend Function GetImage() As Image
             If ImageOptions.Image IsNot Nothing Then Return ImageOptions.Image
             If ImageOptions.ImageIndex < 0 OrElse Manager?.Images Is Nothing Then Return Nothing
@@ -633,13 +613,6 @@ Namespace DevExpress.XtraBars
                 v.DisplayStyle = ToolStripItemDisplayStyle.Image
             Else
                 v.DisplayStyle = ToolStripItemDisplayStyle.Text
-            End If
-            Dim mi = TryCast(v, ToolStripMenuItem)
-            If mi IsNot Nothing AndAlso _shortcut IsNot Nothing Then
-                Try
-                    mi.ShortcutKeys = _shortcut.Key
-                Catch
-                End Try
             End If
         End Sub
 

@@ -26,12 +26,34 @@ Namespace DevExpress.XtraEditors
             ResumeLayout()
             MyBase.OnShown(e)
         End Sub
-        ' Mono validates every control when a form closes and cancels if one fails; WinForms
-        ' validates none when a dialog closes (a control is validated when it loses the focus).
+        ' Mono cancels a close when a validation fails; a WinForms dialog closes all the same.
         Protected Overrides Sub OnClosing(e As ComponentModel.CancelEventArgs)
             e.Cancel = False
             MyBase.OnClosing(e)
         End Sub
+        ' Mono's close validates every control, in their order, and its Validate does nothing. As in
+        ' WinForms, both validate the focused control (the editor that holds it), so its value
+        ' reaches its data first.
+        Public Overloads Overrides Function ValidateChildren() As Boolean
+            Return Validate()
+        End Function
+        Private _validating As Boolean
+        Public Shadows Function Validate() As Boolean
+            Dim c = ActiveControl
+            Do Until c Is Nothing OrElse TypeOf c Is BaseEdit OrElse TypeOf c.Parent IsNot BaseEdit
+                c = c.Parent
+            Loop
+            If c Is Nothing OrElse _validating Then Return True
+            _validating = True
+            Try
+                Dim e As New ComponentModel.CancelEventArgs
+                GetType(Control).GetMethod("FireValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+                If Not e.Cancel Then GetType(Control).GetMethod("FireValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, Nothing)
+                Return Not e.Cancel
+            Finally
+                _validating = False
+            End Try
+        End Function
     End Class
 
     ' The form's icon; an image is kept as is (it has no place in a WinForms title bar).

@@ -42,16 +42,6 @@ Namespace DevExpress.Data
         Public Property RowHandle As Integer
         Public Property GroupRowHandle As Integer
         Public Property Item As Object
-        Public ReadOnly Property IsTotalSummary As Boolean
-            Get
-                Return GroupRowHandle = 0
-            End Get
-        End Property
-        Public ReadOnly Property IsGroupSummary As Boolean
-            Get
-                Return GroupRowHandle <> 0
-            End Get
-        End Property
     End Class
 
     Public Delegate Sub CustomSummaryEventHandler(sender As Object, e As CustomSummaryEventArgs)

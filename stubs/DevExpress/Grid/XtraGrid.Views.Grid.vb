@@ -485,10 +485,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return TryCast(GetRow(rowHandle), DataRowView)?.Row
         End Function
 
-        Public Function GetFocusedDataRow() As DataRow
-            Return GetDataRow(FocusedRowHandle)
-        End Function
-
         '--- values --------------------------------------------------------------------------------
 
         Friend Function FieldValue(o As Object, fieldName As String) As Object

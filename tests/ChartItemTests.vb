@@ -1,0 +1,507 @@
+Imports DevExpress.XtraCharts
+Imports QC3x.Module1
+
+<Collection("QC"), Tidy>
+Public Class ChartItemTests
+    Private Shared DepotMade As Boolean
+
+    ' A security in this class's portfolio through "add security", with one daily quote for each of
+    ' the last days (10, 11, 12, ... at 17:30); returns its ID.
+    Private Function NewItem(name As String, Optional days As Integer = 40) As Integer
+        If Not DepotMade Then
+            Click(UI(Function() Start().BarButtonItem9))
+            Dim d = WaitForm(Of QC3x.Depotname)()
+            UI(Sub()
+                   d.TextEdit1.Text = "Chart/Item tests"
+                   d.SimpleButton1.PerformClick()
+               End Sub)
+            DepotMade = True
+        End If
+        WaitFor(Function()
+                    Dim t = Start().XtraTabControl1
+                    For i = 0 To t.TabPages.Count - 1
+                        If t.TabPages(i).Text = "Chart/Item tests" Then t.SelectedTabPageIndex = i : Return True
+                    Next
+                    Return False
+                End Function, "portfolio tab")
+        Dim id = AddItem(name)
+        For i = days To 1 Step -1
+            Sql("INSERT INTO Hist (ID, QuoteDate, Quote, Volume) VALUES (" & id & ",'" & Today.AddDays(-i).ToString("yyyyMMdd") & " 17:30:00'," & (10 + i Mod 7) & ",1000)")
+        Next
+        Focus(name)
+        Return id
+    End Function
+
+    Private Sub Focus(name As String)
+        UI(Sub()
+               Dim v = Start().GridView1
+               v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetVisibleRowHandle(i)).First(Function(h) CStr(v.GetRowCellValue(h, "Item")) = name)
+           End Sub)
+    End Sub
+
+    ' The chart window of the focused security through the main window's Chart item, drawn over
+    ' one year, line chart, automatic time frame, no benchmark.
+    Private Function OpenChart() As QC3x.Chart
+        UI(Sub()
+               Config.Chart_Range = 6 : Config.Chart_Type = 0 : Config.Chart_Timeframe = 0 : Config.Chart_BenchmarkType = 0
+           End Sub)
+        Click(UI(Function() Start().BarButtonItem42))
+        Dim f = WaitForm(Of QC3x.Chart)()
+        WaitFor(Function() f.Dataset11.ChartHist.Rows.Count > 0, "chart drawn")
+        Return f
+    End Function
+
+    Private Sub CloseForm(f As Form)
+        UI(Sub() f.Close())
+        WaitFor(Function() Not f.Visible, "window closed")
+    End Sub
+
+    ' The toolbar or menu entry of a bar item in a window; the menus on its way are opened (they fill when they open).
+    Private Function Entry(f As Form, item As DevExpress.XtraBars.BarItem) As ToolStripItem
+        Return Find(Controls(f).OfType(Of ToolStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)), item)
+    End Function
+
+    Private Function Find(items As IEnumerable(Of ToolStripItem), item As DevExpress.XtraBars.BarItem) As ToolStripItem
+        For Each i In items.ToList()
+            Dim l = TryCast(i.Tag, DevExpress.XtraBars.BarItemLink)
+            If l IsNot Nothing AndAlso l.Item Is item Then Return i
+            Dim d = TryCast(i, ToolStripDropDownItem)
+            If d Is Nothing Then Continue For
+            d.ShowDropDown()
+            Dim r = Find(d.DropDownItems.Cast(Of ToolStripItem), item)
+            If r IsNot Nothing Then Return r
+            d.HideDropDown()
+        Next
+        Return Nothing
+    End Function
+
+    Private Sub HideMenus(f As Form)
+        For Each d In Controls(f).OfType(Of ToolStrip).SelectMany(Function(s) s.Items.OfType(Of ToolStripDropDownItem))
+            d.HideDropDown()
+        Next
+    End Sub
+
+    ' Clicks a bar item of a window through its toolbar or menu entry, as a user does.
+    Private Sub ClickIn(f As Form, item As DevExpress.XtraBars.BarItem)
+        Post(Sub()
+                 Entry(f, item).PerformClick()
+                 HideMenus(f)
+             End Sub)
+    End Sub
+
+    Private Function Controls(c As Control) As IEnumerable(Of Control)
+        Return {c}.Concat(c.Controls.OfType(Of Control).SelectMany(Function(x) Controls(x)))
+    End Function
+
+    ' The editor a bar edit item shows in a window's toolbar or menu (the menu is left open).
+    Private Function BarEditor(f As Form, item As DevExpress.XtraBars.BarEditItem) As DevExpress.XtraEditors.BaseEdit
+        Return UI(Function() Controls(CType(Entry(f, item), ToolStripControlHost).Control).OfType(Of DevExpress.XtraEditors.BaseEdit).First())
+    End Function
+
+    Private Function Diagram(f As QC3x.Chart) As XYDiagram
+        Return CType(f.ChartControl1.Diagram, XYDiagram)
+    End Function
+
+    ' C1: the Chart item opens the chart of the focused security and draws its quotes.
+    <Fact>
+    Public Sub Chart_item_opens_and_draws_the_focused_security()
+        NewItem("C1 item")
+        Dim f = OpenChart()
+        Assert.Equal(40, UI(Function() f.Dataset11.ChartHist.Rows.Count))
+        Assert.Contains("C1 item", UI(Function() f.ChartControl1.Titles(0).Text))
+        Assert.Equal(6, UI(Function() Config.Chart_Range))
+        CloseForm(f)
+    End Sub
+
+    ' C2: the main window's chart panel is drawn by the chart engine for the focused security.
+    <Fact>
+    Public Sub Main_window_panel_chart_draws_the_focused_security()
+        NewItem("C2 item", 10)
+        UI(Sub() Start().Drawchartnow())
+        WaitFor(Function() Start().ChartControl2.Titles.Count > 0 AndAlso Start().ChartControl2.Titles(0).Text.Contains("C2 item"), "panel chart title")
+        Assert.True(UI(Function() Start().Dataset11.ChartHist.Rows.Count) >= 1)
+    End Sub
+
+    ' C3: a preset range redraws from that start and is saved.
+    <Fact>
+    Public Sub Time_range_preset_is_drawn_and_saved()
+        NewItem("C3 item", 120)
+        Dim f = OpenChart()
+        Dim ed = BarEditor(f, f.BarEditItem3)
+        UI(Sub() ed.EditValue = q(367))
+        WaitFor(Function() Config.Chart_Range = 4, "range 3 months")
+        Assert.Equal(Today.AddMonths(-3), UI(Function() CDate(f.BarEditItem1.EditValue).Date))
+        Assert.Contains("chart_range=4", File.ReadAllText(Data & "QC.ini"))
+        CloseForm(f)
+    End Sub
+
+    ' C4: choosing candlesticks draws the price as a candlestick series of low/high/open/close.
+    <Fact>
+    Public Sub Candlestick_chart_type_is_drawn_and_saved()
+        NewItem("C4 item")
+        Dim f = OpenChart()
+        ClickIn(f, f.BarCheckItem4)
+        WaitFor(Function() TypeOf f.ChartControl1.Series(0).View Is CandleStickSeriesView, "candlestick view")
+        Assert.Equal(1, UI(Function() Config.Chart_Type))
+        CloseForm(f)
+    End Sub
+
+    ' C5: the weekly time frame aggregates the year by weeks.
+    <Fact>
+    Public Sub Weekly_time_frame_aggregates_by_week()
+        NewItem("C5 item")
+        Dim f = OpenChart()
+        ClickIn(f, f.BarCheckItem10)
+        WaitFor(Function() Diagram(f).AxisX.DateTimeScaleOptions.MeasureUnit = DateTimeMeasureUnit.Week AndAlso Config.Chart_Timeframe = 3, "weekly")
+        CloseForm(f)
+    End Sub
+
+    ' C6: switching the volume on shows the volume pane and saves the switch; switching it off hides it.
+    <Fact>
+    Public Sub Volume_switch_shows_the_volume_pane()
+        NewItem("C6 item")
+        Dim f = OpenChart()
+        Dim was = UI(Function() Config.Chart_Volume)
+        Dim pane = Function() CType(Diagram(f).Panes.GetPaneByName("Volume"), XYDiagramPane).Visibility = ChartElementVisibility.Visible
+        ClickIn(f, f.BarToggleSwitchItem14)
+        WaitFor(Function() Config.Chart_Volume <> was AndAlso pane() <> was, "volume toggled")
+        ClickIn(f, f.BarToggleSwitchItem14)
+        WaitFor(Function() Config.Chart_Volume = was AndAlso pane() = was, "volume back")
+        CloseForm(f)
+    End Sub
+
+    ' C7: the dark background is saved and recolours the chart.
+    <Fact>
+    Public Sub Dark_background_is_saved_and_applied()
+        NewItem("C7 item")
+        Dim f = OpenChart()
+        Dim was = UI(Function() Config.Chart_Dark)
+        ClickIn(f, f.BarToggleSwitchItem2)
+        WaitFor(Function() Config.Chart_Dark <> was, "dark toggled")
+        Assert.Contains("chart_dark=" & (Not was).ToString(), File.ReadAllText(Data & "QC.ini"))
+        ClickIn(f, f.BarToggleSwitchItem2)
+        WaitFor(Function() Config.Chart_Dark = was, "dark back")
+        CloseForm(f)
+    End Sub
+
+    ' C8: a security picked in the benchmark popup is stored for this security and drawn in percent.
+    <Fact>
+    Public Sub Picked_benchmark_is_stored_and_drawn_in_percent()
+        Dim bm = NewItem("C8 benchmark")
+        Dim id = NewItem("C8 item")
+        Dim f = OpenChart()
+        ClickIn(f, f.BarCheckItem14)
+        WaitFor(Function() f.BarEditItem4.Enabled, "picker enabled")
+        Dim ed = CType(BarEditor(f, f.BarEditItem4), DevExpress.XtraEditors.PopupContainerEdit)
+        UI(Sub()
+               ed.ShowPopup()
+               Dim v = CType(f.SimpleButton2.Parent.Controls.OfType(Of DevExpress.XtraGrid.GridControl)().First().MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+               v.SelectRow(Enumerable.Range(0, v.DataRowCount).First(Function(h) CInt(v.GetRowCellValue(h, "ID")) = bm))
+               f.SimpleButton2.PerformClick()
+               HideMenus(f)
+           End Sub)
+        WaitFor(Function() Sql("SELECT COUNT(*) FROM Benchmarks WHERE ID=" & id & " AND BM=" & bm) = 1, "benchmark stored")
+        WaitFor(Function() f.Dataset11.Tables.Contains("x0") AndAlso f.Dataset11.Tables("x0").Rows.Count > 0, "benchmark drawn")
+        Assert.Equal(100.0, UI(Function() CDbl(f.Dataset11.Tables("x0").Rows(0)("Quote"))), 6)
+        Assert.Equal(100.0, UI(Function() CDbl(f.Dataset11.ChartHist.Rows(0)("Quote"))), 6)
+        ClickIn(f, f.BarCheckItem12)
+        WaitFor(Function() Config.Chart_BenchmarkType = 0, "no benchmark")
+        CloseForm(f)
+    End Sub
+
+    ' C9: a horizontal line is drawn where the chart is clicked; clearing removes the drawings.
+    <Fact>
+    Public Sub Horizontal_line_is_drawn_and_cleared()
+        NewItem("C9 item")
+        Dim f = OpenChart()
+        Dim mouse = Sub(name As String) UI(Sub() GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ChartControl1, {New MouseEventArgs(MouseButtons.Left, 1, f.ChartControl1.Width \ 2, f.ChartControl1.Height \ 2, 0)}))
+        Dim lines = Function() Diagram(f).AxisY.ConstantLines.Cast(Of ConstantLine).Count(Function(l) l.Name.StartsWith(q(547)))
+        UI(Sub()
+               f.ChartControl1.Refresh()
+               f.SimpleButton5.PerformClick()
+           End Sub)
+        mouse("OnMouseDown")
+        mouse("OnMouseUp")
+        Assert.Equal(1, UI(lines))
+        UI(Sub() f.SimpleButton8.PerformClick())
+        Assert.Equal(0, UI(lines))
+        CloseForm(f)
+    End Sub
+
+    ' C10: "export as image" writes QC_Chart.png into the documents folder (the shell open then fails here).
+    <Fact>
+    Public Sub Export_as_image_writes_the_png()
+        NewItem("C10 item")
+        Dim png = Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "/QC_Chart.png"
+        File.Delete(png)
+        Dim f = OpenChart()
+        ClickIn(f, f.BarButtonItem22)
+        WaitFor(Function() File.Exists(png), "QC_Chart.png")
+        CloseForm(f)
+        Assert.Equal(&H89, File.ReadAllBytes(png)(0))
+    End Sub
+
+    ' C11: the window opens at the saved size, saves a new size and closes on Escape.
+    <Fact>
+    Public Sub Chart_window_keeps_its_size_and_closes_on_escape()
+        NewItem("C11 item")
+        UI(Sub() Config.Chart_Width = 850)
+        Dim f = OpenChart()
+        Assert.Equal(850, UI(Function() f.Width))
+        UI(Sub()
+               f.Width = 870
+               GetType(Form).GetMethod("OnResizeEnd", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+               GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.Escape)})
+           End Sub)
+        WaitFor(Function() Not f.Visible, "closed")
+        Assert.Contains("chart_width=870", File.ReadAllText(Data & "QC.ini"))
+        Assert.False(UI(Function() ChartInitialized))
+    End Sub
+
+    ' The item window of the focused security through "edit security".
+    Private Function OpenItem() As QC3x.Item
+        Click(UI(Function() Start().BarButtonItem14))
+        Return WaitForm(Of QC3x.Item)()
+    End Function
+
+    Private Sub CloseItem(f As QC3x.Item)
+        UI(Sub() f.SimpleButton1.PerformClick())
+        WaitFor(Function() Not f.Visible, "item window closed")
+    End Sub
+
+    Private Function Export() As String
+        Return File.ReadAllText(Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "/QC_Export.txt")
+    End Function
+
+    ' I1: fields typed into the item window, one after the other, reach the Items row.
+    <Fact>
+    Public Sub Item_master_data_is_saved()
+        Dim id = NewItem("I1 item", 1)
+        Dim f = OpenItem()
+        UI(Sub()
+               f.WKNTextBox.Focus() : f.WKNTextBox.Text = "I1WKN"
+               f.SkipCheckEdit.Focus() : f.SkipCheckEdit.Checked = True
+               f.TextEdit4.Focus() : f.TextEdit4.Text = "2.5"
+           End Sub)
+        CloseItem(f)
+        Assert.Equal("I1WKN", Sql("SELECT WKN FROM Items WHERE ID=" & id))
+        Assert.True(CBool(Sql("SELECT Skip FROM Items WHERE ID=" & id)))
+        Assert.Equal(2.5, CDbl(Sql("SELECT QuoteFactor FROM Items WHERE ID=" & id)))
+    End Sub
+
+    ' I2: the server form opened from the item window saves an edited server; the item keeps the
+    ' server chosen and names it with its ZID.
+    <Fact>
+    Public Sub Server_form_edits_and_item_takes_the_chosen_server()
+        Dim id = NewItem("I2 item", 1)
+        Sql("INSERT INTO Servers (ZID, Name, URL) VALUES (5, 'I2 server', 'https://i2.example/[&isin]')")
+        Dim sid = CInt(Sql("SELECT ServerID FROM Servers WHERE Name='I2 server'"))
+        Dim f = OpenItem()
+        Post(Sub() f.SimpleButton17.PerformClick())
+        Dim s = WaitForm(Of QC3x.Server)()
+        UI(Sub()
+               s.GridView1.SetRowCellValue(Enumerable.Range(0, s.GridView1.DataRowCount).First(Function(h) CInt(s.GridView1.GetRowCellValue(h, "ServerID")) = sid), "Name", "I2 server B")
+               s.SimpleButton1.PerformClick()
+           End Sub)
+        Assert.Equal("I2 server B", Sql("SELECT Name FROM Servers WHERE ServerID=" & sid))
+        UI(Sub()
+               f.ServerIDLookUpEdit.Focus()
+               f.ServerIDLookUpEdit.EditValue = sid
+           End Sub)
+        Assert.Contains("I2 server B   ZID:5", UI(Function() f.Label18.Text))
+        CloseItem(f)
+        Assert.Equal(sid, CInt(Sql("SELECT ServerID FROM Items WHERE ID=" & id)))
+        ' The source goes with its use, so that a later server list sync has nothing to ask.
+        Sql("UPDATE Items SET ServerID=NULL WHERE ID=" & id)
+        Sql("DELETE FROM Servers WHERE ServerID=" & sid)
+    End Sub
+
+    Private Sub AddTrans(f As QC3x.Item, type As Integer, shares As Double, price As Double, fee As Double)
+        UI(Sub()
+               Dim v = f.GridView3
+               v.FocusedColumn = v.Columns("Type") ' the user starts in the Type cell; the date defaults to now
+               v.AddNewRow()
+               v.SetRowCellValue(v.FocusedRowHandle, "Type", type)
+               v.SetRowCellValue(v.FocusedRowHandle, "Shares", shares)
+               v.SetRowCellValue(v.FocusedRowHandle, "Price", price)
+               v.SetRowCellValue(v.FocusedRowHandle, "Fee", fee)
+               v.UpdateCurrentRow()
+           End Sub)
+    End Sub
+
+    ' I4: a sell entered in the transactions grid is stored with negative shares; Delete removes it.
+    <Fact>
+    Public Sub Sell_is_stored_negative_and_deleted()
+        Dim id = NewItem("I4 item", 1)
+        Dim f = OpenItem()
+        AddTrans(f, enumTrans.Sell, 10, 5, 1)
+        Assert.Equal(-10.0, CDbl(Sql("SELECT Shares FROM Trans WHERE ID=" & id)))
+        UI(Sub()
+               f.XtraTabControl1.SelectedTabPage = f.XtraTabPage3
+               f.GridView3.FocusedRowHandle = 0
+               f.SimpleButton6.PerformClick()
+           End Sub)
+        Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM Trans WHERE ID=" & id)))
+        CloseItem(f)
+    End Sub
+
+    ' I4: a dividend keeps only its amount: shares and fee are stored as 0.
+    <Fact>
+    Public Sub Dividend_is_stored_without_shares_and_fee()
+        Dim id = NewItem("I4 div item", 1)
+        Dim f = OpenItem()
+        AddTrans(f, enumTrans.Div, 10, 30, 2)
+        CloseItem(f)
+        Assert.Equal("0/0/30", Sql("SELECT CAST(Shares AS INT) || '/' || CAST(Fee AS INT) || '/' || CAST(Price AS INT) FROM Trans WHERE ID=" & id))
+    End Sub
+
+    ' I5: the transactions grid is exported as text.
+    <Fact>
+    Public Sub Transactions_grid_is_exported_as_text()
+        NewItem("I5 item", 1)
+        Dim f = OpenItem()
+        AddTrans(f, enumTrans.Buy, 3, 7.25, 0)
+        UI(Sub()
+               f.XtraTabControl1.SelectedTabPage = f.XtraTabPage3
+               f.SimpleButton12.PerformClick()
+           End Sub)
+        CloseItem(f)
+        Assert.Contains("7.25", Export())
+    End Sub
+
+    ' I6: a quote edited in the history grid is saved; a deleted quote is removed.
+    <Fact>
+    Public Sub History_quote_is_edited_and_deleted()
+        Dim id = NewItem("I6 item", 3)
+        Dim f = OpenItem()
+        UI(Sub()
+               f.GridView1.FocusedRowHandle = 0
+               f.GridView1.SetRowCellValue(0, "Quote", 99.5)
+               f.GridView1.UpdateCurrentRow()
+           End Sub)
+        Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM Hist WHERE ID=" & id & " AND Quote=99.5")))
+        UI(Sub()
+               f.XtraTabControl1.SelectedTabPage = f.XtraTabPage4
+               f.GridView1.FocusedRowHandle = 1
+               f.SimpleButton5.PerformClick()
+           End Sub)
+        Assert.Equal(2, CInt(Sql("SELECT COUNT(*) FROM Hist WHERE ID=" & id)))
+        CloseItem(f)
+    End Sub
+
+    ' I6: a quote of 0 is refused; when the user does not correct it, the stored quote stays.
+    <Fact>
+    Public Sub Zero_quote_is_refused()
+        Dim id = NewItem("I6 zero item", 1)
+        Dim f = OpenItem()
+        UI(Sub()
+               f.GridView1.FocusedRowHandle = 0
+               f.GridView1.SetRowCellValue(0, "Quote", 0)
+           End Sub)
+        Post(Sub() f.GridView1.UpdateCurrentRow())
+        Answer("No")
+        WaitFor(Function() CDbl(f.GridView1.GetRowCellValue(0, "Quote")) = 11, "quote restored")
+        CloseItem(f)
+        Assert.Equal(11.0, CDbl(Sql("SELECT Quote FROM Hist WHERE ID=" & id)))
+    End Sub
+
+    ' I7: the history grid is exported as text.
+    <Fact>
+    Public Sub History_grid_is_exported_as_text()
+        NewItem("I7 item", 3)
+        Dim f = OpenItem()
+        UI(Sub()
+               f.XtraTabControl1.SelectedTabPage = f.XtraTabPage4
+               f.SimpleButton9.PerformClick()
+           End Sub)
+        CloseItem(f)
+        Assert.Contains("13.00", Export())
+    End Sub
+
+    ' I9: only the last quote of a day is kept.
+    <Fact>
+    Public Sub Intraday_quotes_are_reduced_to_the_last_of_the_day()
+        Dim id = NewItem("I9 item", 1)
+        Dim d = Today.AddDays(-1).ToString("yyyyMMdd")
+        Sql("INSERT INTO Hist (ID, QuoteDate, Quote) VALUES (" & id & ",'" & d & " 09:00:00',1); INSERT INTO Hist (ID, QuoteDate, Quote) VALUES (" & id & ",'" & d & " 12:00:00',2)")
+        Dim f = OpenItem()
+        UI(Sub()
+               f.XtraTabControl1.SelectedTabPage = f.XtraTabPage4
+               f.SimpleButton16.PerformClick()
+           End Sub)
+        CloseItem(f)
+        Assert.Equal(11.0, CDbl(Sql("SELECT SUM(Quote) FROM Hist WHERE ID=" & id)))
+    End Sub
+
+    ' I10: a 1:2 split halves the earlier quotes and doubles the earlier shares at half the price.
+    <Fact>
+    Public Sub Split_halves_quotes_and_doubles_shares()
+        Dim id = NewItem("I10 item", 1)
+        Sql("INSERT INTO Trans (ID, TransDate, Type, Shares, Price) VALUES (" & id & ",'" & Today.AddDays(-2).ToString("yyyyMMdd") & " 12:00:00',1,10,20)")
+        Dim f = OpenItem()
+        UI(Sub() f.XtraTabControl1.SelectedTabPage = f.XtraTabPage4)
+        Post(Sub() f.SimpleButton7.PerformClick())
+        Dim s = WaitForm(Of QC3x.SplitForm)()
+        UI(Sub()
+               s.TextEdit1.Text = "1"
+               s.TextEdit2.Text = "2"
+               s.SimpleButton1.PerformClick()
+           End Sub)
+        WaitFor(Function() Not s.Visible, "split closed")
+        CloseItem(f)
+        Assert.Equal(5.5, CDbl(Sql("SELECT Quote FROM Hist WHERE ID=" & id)))
+        Assert.Equal("20/10", Sql("SELECT CAST(Shares AS INT) || '/' || CAST(Price AS INT) FROM Trans WHERE ID=" & id))
+    End Sub
+
+    ' I12: the item window's Chart button opens the chart of this security.
+    <Fact>
+    Public Sub Item_chart_button_opens_its_chart()
+        Dim id = NewItem("I12 item")
+        Dim f = OpenItem()
+        Post(Sub() f.SimpleButton15.PerformClick())
+        Dim c = WaitForm(Of QC3x.Chart)()
+        WaitFor(Function() c.Dataset11.ChartHist.Rows.Count > 0, "chart drawn")
+        Assert.Contains("I12 item", UI(Function() c.Text))
+        CloseForm(c)
+        CloseItem(f)
+    End Sub
+
+    ' I13: a text file is uploaded into Docs, opened (written back to the cache folder; the shell
+    ' open then fails here) and deleted.
+    <Fact>
+    Public Sub Document_is_uploaded_opened_and_deleted()
+        Dim id = NewItem("I13 item", 1)
+        File.WriteAllText(Data & "I13.txt", "I13 content")
+        Dim f = OpenItem()
+        UI(Sub() f.XtraTabControl1.SelectedTabPage = f.XtraTabPage5)
+        Post(Sub() Controls(f.ButtonEdit1).OfType(Of Button).First().PerformClick())
+        Dim d = WaitForm(Of Form)("DialogForm")
+        UI(Sub()
+               d.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Data & "I13.txt"
+               CType(d.AcceptButton, Button).PerformClick()
+           End Sub)
+        WaitFor(Function() f.SimpleButton18.Enabled, "file chosen")
+        UI(Sub()
+               f.TextEdit2.Text = "I13 doc"
+               f.SimpleButton18.PerformClick()
+           End Sub)
+        Assert.Equal("I13 doc", Sql("SELECT Name FROM Docs WHERE ID=" & id))
+        UI(Sub()
+               f.GridView4.FocusedRowHandle = 0
+               f.GET_Document(f.GridView4)
+           End Sub)
+        Dim opened = Environment.GetFolderPath(Environment.SpecialFolder.InternetCache) & "/I13.txt" ' Mono: no cache folder, so the root
+        Assert.Equal("I13 content", File.ReadAllText(opened))
+        File.Delete(opened)
+        Post(Sub() f.SimpleButton19.PerformClick())
+        Answer("OK")
+        WaitFor(Function() CInt(Sql("SELECT COUNT(*) FROM Docs WHERE ID=" & id)) = 0, "document deleted")
+        CloseItem(f)
+    End Sub
+
+    ' I16: the main window's document grid offers the document types the item window builds.
+    <Fact>
+    Public Sub Main_window_document_types_come_from_the_item_window()
+        Assert.Equal({8, 6, 7, 1, 2, 3, 4, 5, 9}, UI(Function() Start().RepositoryItemImageComboBox1.Items.Cast(Of DevExpress.XtraEditors.Controls.ImageComboBoxItem).Select(Function(i) CInt(i.Value)).ToArray()))
+    End Sub
+End Class
