@@ -68,7 +68,7 @@ Public Module App
         Do
             Dim f = UI(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso (typeName Is Nothing OrElse x.GetType().Name = typeName)))
             If f IsNot Nothing Then Return f
-            Assert.True(Now < until, "no window " & If(typeName, GetType(T).Name) & UI(Function() " (open: " & String.Join(", ", Application.OpenForms.OfType(Of Form).Where(Function(x) x.Visible).Select(Function(x) x.GetType().Name)) & ")"))
+            Assert.True(Now < until, "no window " & If(typeName, GetType(T).Name) & UI(Function() " (open: " & String.Join(", ", Application.OpenForms.OfType(Of Form).Where(Function(x) x.Visible).Select(Function(x) x.GetType().Name)) & "; log: " & String.Join(" / ", File.ReadAllLines(Data & "QC.log").Reverse().Take(3).Reverse()) & ")"))
             Threading.Thread.Sleep(100)
         Loop
     End Function
@@ -87,8 +87,13 @@ Public Module App
     ' menus on the way, as they fill when they open), once a running job enabled it again.
     Sub Click(item As DevExpress.XtraBars.BarItem)
         WaitFor(Function() item.Enabled, "end of the running job (" & item.Name & " disabled)")
-        ' A dialog just closed ends its modal loop first.
-        WaitFor(Function() Not Application.OpenForms.OfType(Of Form).Any(Function(x) x.Modal AndAlso Not x.Visible), "end of a closed dialog")
+        ' First a dialog just closed leaves its message loop (one loop runs for the program and one for
+        ' each dialog shown), and a handler that lets events in (DoEvents) returns.
+        WaitFor(Function()
+                    Dim frames = New StackTrace().GetFrames().Select(Function(x) x.GetMethod().Name).ToArray()
+                    Return frames.Count(Function(x) x = "RunLoop") <= 1 + Application.OpenForms.OfType(Of Form).Count(Function(x) x.Modal AndAlso x.Visible) AndAlso
+                           Not frames.Contains("DoEvents")
+                End Function, "end of a running handler")
         Dim v = UI(Function() Entries(Main).FirstOrDefault(Function(x) TypeOf x.Tag Is DevExpress.XtraBars.BarItemLink AndAlso CType(x.Tag, DevExpress.XtraBars.BarItemLink).Item Is item))
         Assert.True(v IsNot Nothing, "no menu or toolbar entry for " & item.Name)
         Post(Sub()
