@@ -9,21 +9,10 @@ Public Class ChartItemTests
     ' the last days (10, 11, 12, ... at 17:30); returns its ID.
     Private Function NewItem(name As String, Optional days As Integer = 40) As Integer
         If Not DepotMade Then
-            Click(UI(Function() Start().BarButtonItem9))
-            Dim d = WaitForm(Of QC3x.Depotname)()
-            UI(Sub()
-                   d.TextEdit1.Text = "Chart/Item tests"
-                   d.SimpleButton1.PerformClick()
-               End Sub)
+            NewDepot("Chart/Item tests")
             DepotMade = True
         End If
-        WaitFor(Function()
-                    Dim t = Start().XtraTabControl1
-                    For i = 0 To t.TabPages.Count - 1
-                        If t.TabPages(i).Text = "Chart/Item tests" Then t.SelectedTabPageIndex = i : Return True
-                    Next
-                    Return False
-                End Function, "portfolio tab")
+        UI(Sub() Start().XtraTabControl1.SelectedTabPageIndex = Enumerable.Range(0, Start().XtraTabControl1.TabPages.Count).First(Function(i) Start().XtraTabControl1.TabPages(i).Text = "Chart/Item tests"))
         Dim id = AddItem(name)
         For i = days To 1 Step -1
             Sql("INSERT INTO Hist (ID, QuoteDate, Quote, Volume) VALUES (" & id & ",'" & Today.AddDays(-i).ToString("yyyyMMdd") & " 17:30:00'," & (10 + i Mod 7) & ",1000)")

@@ -135,6 +135,18 @@ Public Module App
         Next
     End Function
 
+    ' A portfolio through "new portfolio" (its tab is selected afterwards); returns its DepotID.
+    Function NewDepot(name As String) As Integer
+        Click(UI(Function() Start().BarButtonItem9))
+        Dim f = WaitForm(Of QC3x.Depotname)()
+        UI(Sub()
+               f.TextEdit1.Text = name
+               f.SimpleButton1.PerformClick()
+           End Sub)
+        WaitFor(Function() Start().XtraTabControl1.SelectedTabPage?.Text = name, "tab " & name)
+        Return CInt(Sql("SELECT DepotID FROM Depots WHERE DepotName='" & name & "'"))
+    End Function
+
     ' A security in the selected portfolio through "add security"; returns its ID.
     Function AddItem(name As String) As Integer
         Click(UI(Function() Start().BarButtonItem12))

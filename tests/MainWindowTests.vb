@@ -1,18 +1,5 @@
 <Collection("QC"), Tidy>
 Public Class MainWindowTests
-    ' A portfolio through "new portfolio" (its tab is selected afterwards); returns its DepotID.
-    Private Function NewDepot(name As String) As Integer
-        WaitFor(Function() Start().XtraTabControl1.Enabled, "end of a running job")
-        Click(UI(Function() Start().BarButtonItem9))
-        Dim f = WaitForm(Of QC3x.Depotname)()
-        UI(Sub()
-               f.TextEdit1.Text = name
-               f.SimpleButton1.PerformClick()
-           End Sub)
-        WaitFor(Function() Start().XtraTabControl1.SelectedTabPage?.Text = name, "tab " & name)
-        Return CInt(Sql("SELECT DepotID FROM Depots WHERE DepotName='" & name & "'"))
-    End Function
-
     Private Sub SelectTab(name As String)
         UI(Sub() Start().XtraTabControl1.SelectedTabPageIndex = Tabs().IndexOf(name))
     End Sub
