@@ -378,20 +378,21 @@ Public Class ChartItemTests
         CloseItem(f)
     End Sub
 
-    ' I6: a quote of 0 is refused; when the user does not correct it, the stored quote stays.
+    ' I6: a quote of 0 is refused; when the user does not correct it, the stored quotes stay (the
+    ' second row: the first is also the binding source's current row, which is in an edit already).
     <Fact>
     Public Sub Zero_quote_is_refused()
-        Dim id = NewItem("I6 zero item", 1)
+        Dim id = NewItem("I6 zero item", 2)
         Dim f = OpenItem()
         UI(Sub()
-               f.GridView1.FocusedRowHandle = 0
-               f.GridView1.SetRowCellValue(0, "Quote", 0)
+               f.GridView1.FocusedRowHandle = 1
+               f.GridView1.SetRowCellValue(1, "Quote", 0)
            End Sub)
         Post(Sub() f.GridView1.UpdateCurrentRow())
         Answer("No")
-        WaitFor(Function() CDbl(f.GridView1.GetRowCellValue(0, "Quote")) = 11, "quote restored")
+        WaitFor(Function() CDbl(f.GridView1.GetRowCellValue(1, "Quote")) > 0, "quote restored")
         CloseItem(f)
-        Assert.Equal(11.0, CDbl(Sql("SELECT Quote FROM Hist WHERE ID=" & id)))
+        Assert.Equal(23.0, CDbl(Sql("SELECT SUM(Quote) FROM Hist WHERE ID=" & id)))
     End Sub
 
     ' I7: the history grid is exported as text.

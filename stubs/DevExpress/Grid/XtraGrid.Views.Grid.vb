@@ -595,6 +595,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 ElseIf TypeOf value Is String AndAlso t IsNot GetType(String) AndAlso t IsNot GetType(Object) Then
                     value = Convert.ChangeType(value, t)
                 End If
+                ' A row edit first (as the grid does), so that CancelRowEdit can undo the value.
+                If o IsNot NewRow Then TryCast(o, IEditableObject)?.BeginEdit()
                 pd.SetValue(o, value)
                 If o IsNot NewRow Then
                     If rowHandle = _focused Then _editRow = o Else TryCast(o, IEditableObject)?.EndEdit()
