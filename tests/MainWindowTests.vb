@@ -371,9 +371,12 @@ Public Class MainWindowTests
         Click(UI(Function() Start().BarButtonItem32))
         Click(UI(Function() Start().BarButtonItem33))
         WaitFor(Function() File.Exists(docs & "htm"), "exports")
-        Assert.True(New FileInfo(docs & "xlsx").Length > 0)
-        Assert.Contains("J31 item", File.ReadAllText(docs & "txt"))
-        Assert.Contains("J31 item", File.ReadAllText(docs & "htm"))
+        ' The Trend column's sparkline has no text.
+        Dim xlsx = String.Join(" ", MiniExcelLibs.MiniExcel.Query(docs & "xlsx").Cast(Of IDictionary(Of String, Object)).SelectMany(Function(r) r.Values))
+        For Each s In {xlsx, File.ReadAllText(docs & "txt"), File.ReadAllText(docs & "htm")}
+            Assert.Contains("J31 item", s)
+            Assert.DoesNotContain("System.Double[]", s)
+        Next
         Settle()
     End Sub
 

@@ -557,7 +557,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return GetRowCellDisplayText(FocusedRowHandle, FocusedColumn)
         End Function
 
-        ' Text of a value as the cell shows it: lookup and image combo items by their text, else the column format.
+        ' Text of a value as the cell shows it: lookup and image combo items by their text, none for a sparkline, else the column format.
         Friend Function DisplayText(c As GridColumn, v As Object) As String
             If c Is Nothing Then Return If(GridUtil.IsNull(v), "", v.ToString)
             Dim ri As Object = c.ColumnEdit
@@ -574,6 +574,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                         For Each it In ri.Items
                             If GridUtil.CompareValues(it.Value, v) = 0 Then Return CStr(it.Description)
                         Next
+                    ElseIf TypeOf ri Is RepositoryItemSparklineEdit Then
+                        Return ""
                     End If
                 Catch
                 End Try
