@@ -159,17 +159,20 @@ Public Class ChartItemTests
         CloseForm(f)
     End Sub
 
-    ' C7: the dark background is saved and recolours the chart.
+    ' C7: "trading days only" is saved and leaves out weekends: Friday to Monday is as wide as Thursday to Friday.
     <Fact>
-    Public Sub Dark_background_is_saved_and_applied()
+    Public Sub Trading_days_only_is_saved_and_applied()
         NewItem("C7 item")
+        UI(Sub() Config.Chart_Workdaysonly = False)
         Dim f = OpenChart()
-        Dim was = UI(Function() Config.Chart_Dark)
-        ClickIn(f, f.BarToggleSwitchItem2)
-        WaitFor(Function() Config.Chart_Dark <> was, "dark toggled")
-        Assert.Contains("chart_dark=" & (Not was).ToString(), File.ReadAllText(Data & "QC.ini"))
-        ClickIn(f, f.BarToggleSwitchItem2)
-        WaitFor(Function() Config.Chart_Dark = was, "dark back")
+        ClickIn(f, f.BarToggleSwitchItem17)
+        WaitFor(Function() Config.Chart_Workdaysonly, "trading days on")
+        Assert.Contains("chart_workdaysonly=True", File.ReadAllText(Data & "QC.ini"))
+        Dim fri = Today.AddDays(-7 - (Today.DayOfWeek + 2) Mod 7)
+        Dim x = Function(d As Date) Diagram(f).DiagramToPoint(d, 10).Point.X
+        WaitFor(Function() x(fri) > x(fri.AddDays(-1)) AndAlso Math.Abs(x(fri.AddDays(3)) - 2 * x(fri) + x(fri.AddDays(-1))) <= 1, "weekend left out")
+        ClickIn(f, f.BarToggleSwitchItem17)
+        WaitFor(Function() Not Config.Chart_Workdaysonly, "trading days off")
         CloseForm(f)
     End Sub
 

@@ -121,13 +121,27 @@ Namespace DevExpress.XtraCharts
 
         Private ReadOnly panes As New List(Of Pane), hits As New List(Of Hit), drawnSeries As New List(Of Drawn)
         Private ReadOnly legendHits As New List(Of KeyValuePair(Of Object, RectangleF))
-        Private plot As Rectangle, x0, x1, wx0, wx1 As Double, isDate As Boolean
+        Private plot As Rectangle, x0, x1, wx0, wx1 As Double, isDate As Boolean, workdays As Boolean
         Private mouse As New Point(-1, -1)
         Private Shared ReadOnly DefaultColors As Color() = {Color.SteelBlue, Color.IndianRed, Color.SeaGreen, Color.DarkOrange, Color.MediumPurple, Color.Goldenrod, Color.Teal, Color.Sienna}
 
         Private Function XP(x As Double) As Single
             If Double.IsNaN(x) Then x = x1
-            Return CSng(Math.Max(-100000.0, Math.Min(100000.0, plot.Left + (x - x0) / (x1 - x0) * plot.Width)))
+            Return CSng(Math.Max(-100000.0, Math.Min(100000.0, plot.Left + (Wd(x) - Wd(x0)) / (Wd(x1) - Wd(x0)) * plot.Width)))
+        End Function
+
+        ' On a workdays-only date axis Saturdays and Sundays take no room: X counts the weekdays since
+        ' Monday 1 January 1900 (OLE date 2), and a time in a weekend counts as the Monday after it.
+        Private Function Wd(x As Double) As Double
+            If Not workdays Then Return x
+            Dim wk = Math.Floor((x - 2) / 7)
+            Return wk * 5 + Math.Min(x - 2 - wk * 7, 5)
+        End Function
+
+        Private Function UnWd(w As Double) As Double
+            If Not workdays Then Return w
+            Dim wk = Math.Floor(w / 5)
+            Return 2 + wk * 7 + w - wk * 5
         End Function
 
         Private Sub EnsureLayout()
@@ -140,7 +154,7 @@ Namespace DevExpress.XtraCharts
         Friend Function PointToDiagram(p As Point) As DiagramCoordinates
             EnsureLayout()
             If panes.Count = 0 Then Return New DiagramCoordinates
-            Dim a = x0 + (p.X - plot.Left) / plot.Width * (x1 - x0)
+            Dim a = UnWd(Wd(x0) + (p.X - plot.Left) / plot.Width * (Wd(x1) - Wd(x0)))
             Return New DiagramCoordinates With {.DateTimeArgument = Date.FromOADate(a), .NumericalValue = panes(0).V(p.Y)}
         End Function
 
@@ -300,12 +314,13 @@ Namespace DevExpress.XtraCharts
             End Select
         End Function
 
-        ' The points to plot; on a manual date scale those within one measure unit are merged by the aggregate function.
+        ' The points to plot (none on a Saturday or Sunday on a workdays-only axis); on a manual date scale those within one measure unit are merged by the aggregate function.
         Private Function Prepare(s As Series, opts As DateTimeScaleOptions) As List(Of RP)
             Dim l As New List(Of RP)
             For Each p In s.Points
                 If p.Values Is Nothing OrElse p.Values.Length = 0 Then Continue For
                 Dim x = ToNum(p.Argument)
+                If opts.WorkdaysOnly AndAlso TypeOf p.Argument Is Date AndAlso {DayOfWeek.Saturday, DayOfWeek.Sunday}.Contains(CDate(p.Argument).DayOfWeek) Then Continue For
                 If Not Double.IsNaN(x) Then l.Add(New RP With {.X = x, .V = p.Values, .P = p})
             Next
             Dim xv = TryCast(s.View, XYDiagramSeriesViewBase)
@@ -419,10 +434,12 @@ Namespace DevExpress.XtraCharts
             If xy.AxisX.WholeRange.IsSet AndAlso Not Double.IsNaN(ToNum(xy.AxisX.WholeRange.MinValue) + ToNum(xy.AxisX.WholeRange.MaxValue)) Then x0 = ToNum(xy.AxisX.WholeRange.MinValue) : x1 = ToNum(xy.AxisX.WholeRange.MaxValue)
             If x1 <= x0 Then x0 -= 1 : x1 += 1
             wx0 = x0 : wx1 = x1
+            workdays = isDate AndAlso opts.WorkdaysOnly
             If xy.AxisX.VisualRange.IsSet Then
                 Dim a = Math.Max(wx0, ToNum(xy.AxisX.VisualRange.MinValue)), b = Math.Min(wx1, ToNum(xy.AxisX.VisualRange.MaxValue))
                 If b > a Then x0 = a : x1 = b
             End If
+            If Wd(x1) <= Wd(x0) Then workdays = False
 
             ' value range of each pane
             For Each pn In panes
@@ -547,7 +564,8 @@ Namespace DevExpress.XtraCharts
                 Dim k = CInt(Math.Max(1, Math.Ceiling(80 * (x1 - x0) / Math.Max(plot.Width, 1) / ud)))
                 Dim d = Floor(Date.FromOADate(x0), unit)
                 While d.ToOADate <= x1 AndAlso ticks.Count < 500
-                    If d.ToOADate >= x0 Then ticks.Add(d.ToOADate)
+                    Dim t = UnWd(Wd(d.ToOADate)) ' on a workdays-only axis a weekend tick is the Monday after it
+                    If t >= x0 AndAlso t <= x1 AndAlso Not ticks.Contains(t) Then ticks.Add(t)
                     d = AddUnit(d, unit, k)
                 End While
             Else
