@@ -24,12 +24,15 @@ Public Module App
     Public Thread As Threading.Thread
     Public ReadOnly Data As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "/"
     Public ReadOnly Web As String = Environment.GetEnvironmentVariable("QC_TEST_WEB") & "/"
+    Public QuoteFormat As String ' of the main grid's Quote column once the program has started
 
     Sub Launch()
         If Main IsNot Nothing Then Exit Sub
         File.WriteAllText(Data & "QC.ini", "QuoteCompiler Ini File" & vbLf & vbLf & "[Download]" & vbLf & "useproxy=True" & vbLf &
                           "proxyname=127.0.0.1" & vbLf & "proxyport=" & Environment.GetEnvironmentVariable("QC_TEST_WEBPORT") & vbLf &
-                          "[Email]" & vbLf & "language=0" & vbLf)
+                          "[Email]" & vbLf & "language=0" & vbLf & "quote_decimal_main=4" & vbLf)
+        ' A grid layout saved in an earlier session, holding the quote format the grid stand-in once kept in it.
+        File.WriteAllText(Data & "Layout.xml", File.ReadAllText(Application.StartupPath & "/Layout2.xml").Replace("FieldName=""Quote""", "FieldName=""Quote"" FormatType=""Numeric"" FormatString=""0.00"""))
         Thread = New Threading.Thread(Sub() My.MyApplication.Main(New String() {}))
         Thread.SetApartmentState(Threading.ApartmentState.STA)
         Thread.IsBackground = True
@@ -41,6 +44,7 @@ Public Module App
             Main = Application.OpenForms.OfType(Of QC3x.Start)().FirstOrDefault()
         Loop
         Threading.Thread.Sleep(1000)
+        QuoteFormat = UI(Function() Start().colQuote.DisplayFormat.FormatString)
     End Sub
 
     ' Runs code on the program's UI thread and returns its result.

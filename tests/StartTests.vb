@@ -1,8 +1,10 @@
 <Collection("QC"), Tidy>
 Public Class StartTests
-    ' J44: the first start creates the database (Ini_DB at the current version) and the main window loads.
+    ' J44: the first start creates the database (Ini_DB at the current version) and the main window loads,
+    ' its quotes with the 4 decimals of QC.ini after the saved grid layout was restored.
     <Fact>
     Public Sub First_start_creates_the_database_and_loads_the_main_window()
+        Assert.Equal("0.0000", QuoteFormat.Trim())
         Assert.Equal(52L, CLng(Sql("SELECT Version FROM DBstatus")))
         Assert.Equal(0, CInt(Sql("SELECT CurID FROM Currencies WHERE Currency='EUR'")))
         Assert.True(UI(Function() Start().Visible AndAlso Start().XtraTabControl1.TabPages.Count >= 1))

@@ -5,8 +5,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
     '   <?xml version="1.0" encoding="utf-8"?>
     '   <GridLayout Filter="criteria" ShowGroupPanel="True" ShowFooter="True" ShowFilterPanelMode="Default|ShowAlways|Never">
     '     <Column Name="colItem" FieldName="Item" VisibleIndex="0" Width="120" SortOrder="None|Ascending|Descending"
-    '             SortIndex="-1" GroupIndex="-1" Filter="[Item] = 'x'" FormatType="None|Numeric|DateTime|Custom" FormatString="n2" />
+    '             SortIndex="-1" GroupIndex="-1" Filter="[Item] = 'x'" />
     '   </GridLayout>
+    ' As DevExpress with the default OptionsLayout: column layout, view options and data settings; column
+    ' options and appearance such as DisplayFormat are not kept (an older file's FormatType/FormatString is ignored).
     ' A Column element matches the view's column by Name, else by FieldName. Only the listed columns with a
     ' VisibleIndex of 0 or more are shown, in VisibleIndex order; unlisted columns are hidden and unsorted.
     ' Filter attributes use the filter criteria syntax ([Field] op value, And, Or, Not, In, Like, Is Null).
@@ -31,8 +33,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 el.SetAttribute("SortIndex", c.SortIndex.ToString)
                 el.SetAttribute("GroupIndex", c.GroupIndex.ToString)
                 el.SetAttribute("Filter", c.FilterInfo.FilterString)
-                el.SetAttribute("FormatType", c.DisplayFormat.FormatType.ToString)
-                el.SetAttribute("FormatString", c.DisplayFormat.FormatString)
                 root.AppendChild(el)
             Next
             d.Save(xmlFile)
@@ -65,8 +65,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If A(el, "SortIndex") IsNot Nothing AndAlso c.SortOrder <> ColumnSortOrder.None Then c.SortIndex = CInt(A(el, "SortIndex"))
                 If A(el, "GroupIndex") IsNot Nothing Then c.GroupIndex = CInt(A(el, "GroupIndex"))
                 If If(A(el, "Filter"), "") <> "" Then c.FilterInfo = New ColumnFilterInfo(A(el, "Filter"))
-                If A(el, "FormatType") IsNot Nothing Then c.DisplayFormat.FormatType = CType([Enum].Parse(GetType(FormatType), A(el, "FormatType")), FormatType)
-                If A(el, "FormatString") IsNot Nothing Then c.DisplayFormat.FormatString = A(el, "FormatString")
             Next
             Dim i = 0
             For Each t In order.OrderBy(Function(x) x.Item1)
