@@ -245,7 +245,7 @@ Naechst:
     End Sub
 
     Private Sub Start_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
-        If e.Control = True And e.KeyValue = Keys.C Then
+        If e.Control = True And e.KeyCode = Keys.C Then
             If GridView1.IsFocusedView Then
                 set_Clipboard(GridView1.GetFocusedDisplayText())
             End If

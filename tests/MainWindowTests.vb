@@ -296,14 +296,17 @@ Public Class MainWindowTests
         Assert.Equal("J25 text", File.ReadAllText(f))
     End Sub
 
-    ' J26: copy cell from the menu (Ctrl+C: Mono's KeyValue carries the modifier bits, so the
-    ' program's key test does not match here).
+    ' J26: copy cell with Ctrl+C in the grid (the window previews its keys) and from the menu.
     <Fact>
     Public Sub Copy_cell_puts_text_on_clipboard()
         NewDepot("J26")
         AddItem("J26 item")
         Focus("J26 item")
         UI(Sub() Start().GridView1.FocusedColumn = Start().colItem)
+        UI(Sub() Start().GridControl1.Focus())
+        Raise(UI(Function() Start()), "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.C))
+        WaitFor(Function() Clipboard.GetText() = "J26 item", "clipboard (Ctrl+C)")
+        UI(Sub() Clipboard.SetText("-"))
         Click(UI(Function() Start().BarButtonItem51))
         WaitFor(Function() Clipboard.GetText() = "J26 item", "clipboard")
     End Sub
