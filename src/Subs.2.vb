@@ -65,7 +65,6 @@ Partial Module Subs
             Else
                 deflang("en-UK")
             End If
-            Start.Init_Chart2()
 
             ' Blank lines and lines starting with ' are skipped. Column 0 is the numeric q index,
             ' and language n sits in column n + 1. Example: with Config.Language = 1, the line
@@ -79,6 +78,7 @@ Partial Module Subs
                 ' Keeps the window responsive while a long file is read.
                 Application.DoEvents()
             Loop
+            Start.Init_Chart2()
 
             ' Runs after the loop so the chart is redrawn with the new texts, and only once
             ' loading has finished.

@@ -189,6 +189,7 @@ Public Class MiscTests
         WaitFor(Function() Config.Language = 1 AndAlso Start().BarSubItem1.Caption = "Datei" AndAlso Not Splash(), "German")
         Assert.Contains("language=1", File.ReadAllText(file_Ini))
         Assert.Equal("de-DE", UI(Function() Threading.Thread.CurrentThread.CurrentCulture.Name))
+        Assert.Equal("Dunkler Hintergrund", UI(Function() Start().CheckEdit3.Text))
         Click(UI(Function() Start().BarButtonItem7))
         WaitFor(Function() Config.Language = 0 AndAlso Start().BarSubItem1.Caption = before AndAlso Not Splash(), "English again")
     End Sub
