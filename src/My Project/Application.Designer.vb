@@ -16,6 +16,19 @@ Namespace My
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.QC3x.Start
+            ' Application.Exit in a dialog (reset settings or layouts, QCI import; Mono's own after an
+            ' unhandled error, as in the update dialog's Download) ends Mono's modal loop with the quit
+            ' message. Windows posts it again for the main loop; Mono does not, and the main loop waited
+            ' on with no window. Once the main form is gone, that loop ends here (with no main form,
+            ' Mono posts the quit to the thread's queue).
+            Dim f = Me.MainForm
+            AddHandler Global.System.Windows.Forms.Application.Idle,
+                Sub()
+                    If f.IsDisposed Then
+                        Me.ApplicationContext.MainForm = Nothing
+                        Global.System.Windows.Forms.Application.ExitThread()
+                    End If
+                End Sub
         End Sub
     End Class
 End Namespace
