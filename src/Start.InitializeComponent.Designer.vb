@@ -1623,7 +1623,7 @@ Partial Class Start
         Me.Controls.Add(Me.barDockControlTop)
         Me.KeyPreview = True
         Me.Name = "Start"
-        Me.Text = "QuoteCompiler"
+        Me.Text = "QC"
         CType(Me.QCDataSet, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Dataset11, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DocsBindingSource, System.ComponentModel.ISupportInitialize).EndInit()

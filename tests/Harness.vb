@@ -27,7 +27,7 @@ Public Module App
 
     Sub Launch()
         If Main IsNot Nothing Then Exit Sub
-        File.WriteAllText(Data & "QC.ini", "QuoteCompiler Ini File" & vbLf & vbLf & "[Download]" & vbLf & "useproxy=True" & vbLf &
+        File.WriteAllText(Data & "QC.ini", "QC Ini File" & vbLf & vbLf & "[Download]" & vbLf & "useproxy=True" & vbLf &
                           "proxyname=127.0.0.1" & vbLf & "proxyport=" & Environment.GetEnvironmentVariable("QC_TEST_WEBPORT") & vbLf &
                           "[Email]" & vbLf & "language=0" & vbLf)
         Thread = New Threading.Thread(Sub() My.MyApplication.Main(New String() {}))

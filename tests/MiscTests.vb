@@ -217,7 +217,7 @@ Public Class MiscTests
         UI(Sub()
                Dim keep = Config
                Try
-                   File.WriteAllText(file_Ini, "QuoteCompiler Ini File" & vbLf)
+                   File.WriteAllText(file_Ini, "QC Ini File" & vbLf)
                    load_Configfile()
                    Assert.Equal("<>", Config.exportname_quicken)
                    Assert.True(Config.Ticker_DisplayTime >= 1 AndAlso Config.WindowWidth > 0 AndAlso Config.Ticker_url.Length = TickerMax + 1)
@@ -294,7 +294,7 @@ Public Class MiscTests
     <Fact>
     Public Sub Import_QCI_cancelled_keeps_the_file()
         Dim qci = Tmp & "other.ini"
-        File.WriteAllText(qci, "QuoteCompiler Ini File" & vbLf)
+        File.WriteAllText(qci, "QC Ini File" & vbLf)
         InSettings(Sub(f)
                        Post(Sub() f.SimpleButton13.PerformClick())
                        FileDialog(qci)
