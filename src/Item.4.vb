@@ -55,8 +55,39 @@ Partial Public Class Item
     End Sub
 
 
+    ' Tries each history source of Hist_Quotes (1 Yahoo, 2 Ariva, 3 stock-world) for the last week,
+    ' with the symbol and URL Hist_Quotes builds, and logs for each whether quotes came back.
+    ' Nothing is stored.
     Private Sub Check_Hist_Sources(ByVal rowi As QCDataSet.QCviewRow)
-
+        Dim S3 As String = "", Symb As String, ok As Boolean, R1 As Integer
+        Dim Dat1 As Date = Today.AddDays(-7)
+        Dim UnixZero As New Date(1970, 1, 1)
+        Dim Report = Sub(n As Integer, name As String, good As Boolean)
+                         If good Then Log(q(490) & " " & n & " " & name & ": ok") Else LogErr(q(490) & " " & n & " " & name & ": " & q(340))
+                     End Sub
+        Log(q(492) & " " & rowi.Item)
+        ' Yahoo: the ticker, else the ISIN; quotes are CSV rows that start with a date.
+        Symb = rowi.TICKER
+        If Symb = "" Then Symb = rowi.ISIN
+        DL2("https://query1.finance.yahoo.com/v7/finance/download/" & Symb & "?period1=" & CLng(Dat1.Subtract(UnixZero).TotalSeconds) & "&period2=" & CLng(Today.Subtract(UnixZero).TotalSeconds) & "&interval=1d&events=history", S3)
+        Report(1, "Yahoo", S3 Like "*####-##-##,*")
+        ' Ariva and stock-world: the WKN, else the ISIN, else the ticker.
+        Symb = rowi.WKN
+        If Symb = "" Then Symb = rowi.ISIN
+        If Symb = "" Then Symb = rowi.TICKER
+        ' Ariva: this month's page at the item's exchange (its boerse_id as Hist_Quotes picks it).
+        Dim Exch = Split("6,1,5,4,0,17,85,58,170,130,39,12,34,48,131,207,162,16,21,41,83,83", ",")
+        DL2("https://www.ariva.de/quote/historic.m?a=" & Symb & "&go=1&boerse_id=" & If(rowi.StockExchange >= 0 And rowi.StockExchange <= UBound(Exch), Exch(rowi.StockExchange), "6") & "&month=" & Format(DateSerial(Year(Today), Month(Today) + 1, 0), "yyyy-MM-dd") & "&currency=" & Start.QCDataSet.Currencies.FindByCurID(rowi.CurID).Currency & "&clean_split=1&clean_bezug=1", S3)
+        Report(2, "Ariva", InStr(S3, "Historische Kurse (") > 1 And InStr(S3, "arrow0") > 1)
+        ' stock-world: the profile page names the id of the history pages.
+        DL2("http://www.stock-world.de/detail/profile.m?a=" & Symb, S3)
+        R1 = InStr(S3, "secu=")
+        ok = False
+        If InStr(S3, "Profil anzeigen") > 1 And R1 > 1 Then
+            DL2("http://www.stock-world.de/detail/" & Mid(S3, R1 + 5, InStr(R1 + 5, S3, """") - R1 - 5) & "-Historisch.html?page=0", S3)
+            ok = InStr(S3, ">Schluss<") > 1
+        End If
+        Report(3, "stock-world", ok)
     End Sub
 
 End Class

@@ -442,6 +442,27 @@ Public Class ChartItemTests
         Assert.Equal("20/10", Sql("SELECT CAST(Shares AS INT) || '/' || CAST(Price AS INT) FROM Trans WHERE ID=" & id))
     End Sub
 
+    ' I11: "Check" tries the three history sources: Yahoo (a CSV served for the ticker) works,
+    ' Ariva and stock-world (nothing served) fail; no quote is stored.
+    <Fact>
+    Public Sub Check_reports_each_history_source()
+        Dim id = NewItem("I11 item", 1)
+        Serve("https://query1.finance.yahoo.com/v7/finance/download/I11TICK", "Date,Open,High,Low,Close,Adj Close,Volume" & vbLf & Today.AddDays(-1).ToString("yyyy-MM-dd") & ",10,12,9,11.5,11.5,700" & vbLf)
+        Dim f = OpenItem()
+        UI(Sub()
+               f.TICKERTextBox.Focus() : f.TICKERTextBox.Text = "I11TICK"
+               f.WKNTextBox.Focus()
+               f.XtraTabControl1.SelectedTabPage = f.XtraTabPage4
+               f.SimpleButton22.PerformClick()
+           End Sub)
+        Dim log = File.ReadAllText(file_Log)
+        Assert.Contains(q(490) & " 1 Yahoo: ok", log)
+        Assert.Contains(q(490) & " 2 Ariva: " & q(340), log)
+        Assert.Contains(q(490) & " 3 stock-world: " & q(340), log)
+        Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM Hist WHERE ID=" & id)))
+        CloseItem(f)
+    End Sub
+
     ' I12: the item window's Chart button opens the chart of this security.
     <Fact>
     Public Sub Item_chart_button_opens_its_chart()
