@@ -28,7 +28,7 @@ Public Module App
 
     Sub Launch()
         If Main IsNot Nothing Then Exit Sub
-        File.WriteAllText(Data & "QC.ini", "QuoteCompiler Ini File" & vbLf & vbLf & "[Download]" & vbLf & "useproxy=True" & vbLf &
+        File.WriteAllText(Data & "QC.ini", "QC Ini File" & vbLf & vbLf & "[Download]" & vbLf & "useproxy=True" & vbLf &
                           "proxyname=127.0.0.1" & vbLf & "proxyport=" & Environment.GetEnvironmentVariable("QC_TEST_WEBPORT") & vbLf &
                           "[Email]" & vbLf & "language=0" & vbLf & "quote_decimal_main=4" & vbLf)
         ' A grid layout saved in an earlier session, holding the quote format the grid stand-in once kept in it.

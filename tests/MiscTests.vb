@@ -189,6 +189,7 @@ Public Class MiscTests
         WaitFor(Function() Config.Language = 1 AndAlso Start().BarSubItem1.Caption = "Datei" AndAlso Not Splash(), "German")
         Assert.Contains("language=1", File.ReadAllText(file_Ini))
         Assert.Equal("de-DE", UI(Function() Threading.Thread.CurrentThread.CurrentCulture.Name))
+        Assert.Equal("Dunkler Hintergrund", UI(Function() Start().CheckEdit3.Text))
         Click(UI(Function() Start().BarButtonItem7))
         WaitFor(Function() Config.Language = 0 AndAlso Start().BarSubItem1.Caption = before AndAlso Not Splash(), "English again")
     End Sub
@@ -216,7 +217,7 @@ Public Class MiscTests
         UI(Sub()
                Dim keep = Config
                Try
-                   File.WriteAllText(file_Ini, "QuoteCompiler Ini File" & vbLf)
+                   File.WriteAllText(file_Ini, "QC Ini File" & vbLf)
                    load_Configfile()
                    Assert.Equal("<>", Config.exportname_quicken)
                    Assert.True(Config.Ticker_DisplayTime >= 1 AndAlso Config.WindowWidth > 0 AndAlso Config.Ticker_url.Length = TickerMax + 1)
@@ -293,7 +294,7 @@ Public Class MiscTests
     <Fact>
     Public Sub Import_QCI_cancelled_keeps_the_file()
         Dim qci = Tmp & "other.ini"
-        File.WriteAllText(qci, "QuoteCompiler Ini File" & vbLf)
+        File.WriteAllText(qci, "QC Ini File" & vbLf)
         InSettings(Sub(f)
                        Post(Sub() f.SimpleButton13.PerformClick())
                        FileDialog(qci)
