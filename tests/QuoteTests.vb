@@ -185,12 +185,23 @@ Public Class QuoteTests
                    c.Checked = c Is f.CheckEdit23
                Next
                f.CheckEdit33.Checked = True
-               f.CheckEdit34.Checked = False
+               f.CheckEdit34.Checked = True
                f.SimpleButton1.PerformClick()
            End Sub)
         WaitFor(Function() QC3x.Module1.TickerLabel(1).Text = "Mon, 14 Dec 2026 17:40:00 +0100 : First headline", "ticker text")
         Assert.Equal("https://news-j45.example/1", UI(Function() QC3x.Module1.TickerLabel(1).ToolTip))
         Assert.StartsWith("J45 News", UI(Function() QC3x.Module1.TickerLabel(0).Text))
+        ' After another Settings › OK (each runs ResizeForm) the strip still lies on the ticker bar's row.
+        Click(UI(Function() Start().BarButtonItem20))
+        f = WaitForm(Of QC3x.Configform)()
+        UI(Sub() f.SimpleButton1.PerformClick())
+        Dim x = UI(Function() QC3x.Module1.TickerLabel(0).Left)
+        WaitFor(Function() QC3x.Module1.TickerLabel(0).Left <> x, "ticker scrolls")
+        Assert.Equal(UI(Function() Start().barDockControlTop.Bottom), UI(Function() Start().Label2.Bottom))
+        UI(Sub()
+               QC3x.Module1.Config.Ticker_on = False
+               Start().init_RSS_Timer(False)
+           End Sub)
     End Sub
 
     ' J2: Update List updates the rows of the portfolio shown, not those of other portfolios.

@@ -1030,6 +1030,11 @@ Namespace DevExpress.XtraBars
             For Each d In c.OfType(Of BarDockControl).Where(Function(x) Not TypeOf x Is StandaloneBarDockControl)
                 d.SendToBack()
             Next
+            ' Mono stacks a window sent back below the one before it, which an empty (unmapped) dock leaves
+            ' where it was: the windows are raised again in their order, so the one sent back shows.
+            For Each x In CType(sender, Control).Controls.OfType(Of Control).Reverse().ToList()
+                x.BringToFront()
+            Next
         End Sub
 
         Private Sub ChildLayout(sender As Object, e As LayoutEventArgs)

@@ -26,6 +26,18 @@ Namespace DevExpress.XtraEditors
             ResumeLayout()
             MyBase.OnShown(e)
         End Sub
+        ' Mono's undocking puts back a control's bounds but leaves its window where it was docked (and a
+        ' Top set to those bounds then does nothing); moved there and back, the window follows them.
+        Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
+            MyBase.OnControlAdded(e)
+            AddHandler e.Control.DockChanged, AddressOf ChildDockChanged
+        End Sub
+        Private Shared Sub ChildDockChanged(sender As Object, e As EventArgs)
+            Dim c = CType(sender, Control)
+            If c.Dock <> DockStyle.None OrElse Not c.IsHandleCreated Then Return
+            c.Top += 1
+            c.Top -= 1
+        End Sub
         ' Mono cancels a close when a validation fails; a WinForms dialog closes all the same.
         Protected Overrides Sub OnClosing(e As ComponentModel.CancelEventArgs)
             e.Cancel = False
