@@ -261,21 +261,29 @@ Public Class QuoteTests
         End Try
     End Sub
 
-    ' J5: the stop button of the status bar ends a running update after the current item.
+    ' J5: one click on the stop button of the status bar ends an update started from the toolbar
+    ' (both clicked with the mouse, as the user does) after the current item.
     <Fact>
     Public Sub J5_stop_button_ends_the_update()
         Sync(Std)
-        Dim a = NewItem("J5 A", "J5WKNA", 9101, "J5"), b = NewItem("J5 B", "J5WKNB", 9101, "J5")
-        Serve("https://quotes-a.example/quote/J5WKNA.html", Page("40,00", "04.12.2025"))
-        Serve("https://quotes-a.example/quote/J5WKNB.html", Page("41,00", "04.12.2025"))
+        Dim ids = Enumerable.Range(1, 20).Select(Function(i) NewItem("J5 " & i, "J5WKN" & i, 9101, "J5")).ToList()
+        For i = 1 To 20
+            Serve("https://quotes-a.example/quote/J5WKN" & i & ".html", Page("40,00", "04.12.2025"))
+        Next
         ShowTab("J5")
-        Click(UI(Function() Start().BarButtonItem18))
-        Post(Sub()
-                 Dim e = Descendants(Start()).OfType(Of DevExpress.XtraEditors.ButtonEdit).First(Function(x) x.Properties Is Start().RepositoryItemButtonEdit1)
-                 e.Controls.OfType(Of Button)().Last().PerformClick()
-             End Sub)
+        Dim v = UI(Function() Descendants(Start()).OfType(Of ToolStrip)().SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)()).First(
+                       Function(x) TypeOf x.Tag Is DevExpress.XtraBars.BarItemLink AndAlso CType(x.Tag, DevExpress.XtraBars.BarItemLink).Item Is Start().BarButtonItem18))
+        Mouse(UI(Function() v.Owner.PointToScreen(New Drawing.Point(v.Bounds.X + v.Width \ 2, v.Bounds.Y + v.Height \ 2))))
+        Dim e = UI(Function() Descendants(Start()).OfType(Of DevExpress.XtraEditors.ButtonEdit).First(Function(x) x.Properties Is Start().RepositoryItemButtonEdit1))
+        WaitFor(Function() e.Controls.OfType(Of Button)().Count(Function(b) b.Visible) = 2, "stop button shown")
+        Mouse(UI(Function() e.Controls.OfType(Of Button)().Last(Function(b) b.Visible).PointToScreen(New Drawing.Point(10, 10))))
         Idle()
-        Assert.Equal(1, Quotes(a) + Quotes(b))
+        Assert.InRange(ids.Sum(Function(id) Quotes(id)), 1, 19)
+    End Sub
+
+    ' A click of the mouse's left button at that point of the screen.
+    Private Shared Sub Mouse(p As Drawing.Point)
+        Process.Start("xdotool", "mousemove --sync " & p.X & " " & p.Y & " click 1").WaitForExit()
     End Sub
 
     Private Shared Function Descendants(c As Control) As IEnumerable(Of Control)

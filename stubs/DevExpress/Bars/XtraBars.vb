@@ -578,7 +578,12 @@ Namespace DevExpress.XtraBars
             Dim v = CreateView(kind)
             v.Tag = link
             AddHandler v.MouseDown, Sub(s, e) If e.Button = MouseButtons.Left Then Press(link)
-            AddHandler v.Click, Sub(s, e) Click(link)
+            AddHandler v.Click, Sub(s, e)
+                                    ' Mono lets the strip keep the mouse until the click returns; a job that
+                                    ' runs in ItemClick (DoEvents) must leave it to the other controls.
+                                    If v.Owner IsNot Nothing Then v.Owner.Capture = False
+                                    Click(link)
+                                End Sub
             Views.Add(v)
             target.Add(v)
             ApplyTo(v)

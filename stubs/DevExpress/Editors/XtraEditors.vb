@@ -413,30 +413,41 @@ Namespace DevExpress.XtraEditors
             End Select
         End Function
         ' Editors hosting a combo box or picker show their own drop-down arrow; the others get buttons.
+        ' A button's control stays while the button is listed, so a click queued for it is not lost.
         Protected Friend Overrides Sub Sync()
             MyBase.Sync()
             If Box Is Nothing OrElse Building Then Return
             Building = True
             Try
-                For Each c In Shown
-                    Controls.Remove(c) : c.Dispose()
-                Next
-                Shown.Clear()
                 Dim hide = Properties.TextEditStyle = TextEditStyles.HideTextEditor
                 Box.Visible = Not hide
-                For Each b In Properties.Buttons
+                Dim bs = Properties.Buttons.Cast(Of EditorButton).ToList()
+                If Not Shown.Select(Function(c) c.Tag).SequenceEqual(bs) Then
+                    For Each c In Shown
+                        Controls.Remove(c) : c.Dispose()
+                    Next
+                    Shown.Clear()
+                    For Each b In bs
+                        Dim eb = b
+                        Dim c As New Button With {.Width = 20, .TabStop = False, .Tag = b}
+                        AddHandler c.Paint, Sub(s, e) TextRenderer.DrawText(e.Graphics, If(c.Image Is Nothing, Glyph(eb), eb.Caption), c.Font, c.ClientRectangle, If(c.Enabled, c.ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+                        AddHandler c.Click, Sub() OnButtonClick(eb)
+                        Controls.Add(c)
+                        Shown.Add(c)
+                    Next
+                End If
+                Dim first = True
+                For Each c As Button In Shown
+                    Dim b = CType(c.Tag, EditorButton)
+                    c.Visible = b.Visible
                     If Not b.Visible Then Continue For
                     Properties.RaiseCustomDrawButton(Me, New CustomDrawButtonEventArgs(b))
-                    Dim eb = b
-                    Dim c As New Button With {.Width = 20, .TabStop = False, .Enabled = b.Enabled,
-                        .Dock = If(hide AndAlso Shown.Count = 0, DockStyle.Fill, DockStyle.Right),
-                        .Image = ImageCollection.ImageOf(b.ImageOptions.ImageList, b.ImageOptions.ImageIndex)}
-                    Dim g = If(c.Image Is Nothing, Glyph(b), b.Caption)
-                    AddHandler c.Paint, Sub(s, e) TextRenderer.DrawText(e.Graphics, g, c.Font, c.ClientRectangle, If(c.Enabled, c.ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
-                    If b.ToolTip <> "" Then Tips.SetToolTip(c, b.ToolTip)
-                    AddHandler c.Click, Sub() OnButtonClick(eb)
-                    Controls.Add(c)
-                    Shown.Add(c)
+                    c.Enabled = b.Enabled
+                    c.Dock = If(hide AndAlso first, DockStyle.Fill, DockStyle.Right)
+                    c.Image = ImageCollection.ImageOf(b.ImageOptions.ImageList, b.ImageOptions.ImageIndex)
+                    Tips.SetToolTip(c, If(b.ToolTip <> "", b.ToolTip, Nothing))
+                    c.Invalidate()
+                    first = False
                 Next
             Finally
                 Building = False
