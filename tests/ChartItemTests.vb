@@ -111,11 +111,12 @@ Public Class ChartItemTests
         Assert.True(UI(Function() Start().Dataset11.ChartHist.Rows.Count) >= 1)
     End Sub
 
-    ' C3: a preset range redraws from that start and is saved.
+    ' C3: a preset range redraws from that start and is saved; its combo shows at the window's default size.
     <Fact>
     Public Sub Time_range_preset_is_drawn_and_saved()
         NewItem("C3 item", 120)
         Dim f = OpenChart()
+        Assert.Equal(ToolStripItemPlacement.Main, UI(Function() Entry(f, f.BarEditItem3).Placement))
         Dim ed = BarEditor(f, f.BarEditItem3)
         UI(Sub() ed.EditValue = q(367))
         WaitFor(Function() Config.Chart_Range = 4, "range 3 months")

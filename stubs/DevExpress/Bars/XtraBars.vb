@@ -1061,6 +1061,18 @@ Namespace DevExpress.XtraBars
             Return If(vertical, New Size(b + s.Padding.Horizontal, a + s.Padding.Vertical), New Size(a + s.Padding.Horizontal, b + s.Padding.Vertical))
         End Function
 
+        ' The links that do not fit go to the overflow button, the last first (the strip's own layout
+        ' may take the first).
+        Private Shared Sub Overflow(s As ToolStrip, w As Integer, fits As Boolean)
+            If Not fits Then s.CanOverflow = True
+            Dim used = If(s.GripStyle = ToolStripGripStyle.Visible, 10, 0) + s.Padding.Horizontal + If(fits, 0, s.OverflowButton.GetPreferredSize(Size.Empty).Width)
+            For Each i As ToolStripItem In s.Items
+                If Not i.Available Then Continue For
+                used += i.GetPreferredSize(Size.Empty).Width + i.Margin.Horizontal
+                i.Overflow = If(used > w, ToolStripItemOverflow.Always, ToolStripItemOverflow.AsNeeded)
+            Next
+        End Sub
+
         Protected Overrides Sub OnLayout(e As LayoutEventArgs)
             MyBase.OnLayout(e)
             If _busy Then Exit Sub
@@ -1080,7 +1092,8 @@ Namespace DevExpress.XtraBars
                             s.SetBounds(pos, x, p.Width, hgt) : x += hgt : thick = Math.Max(thick, p.Width)
                         Else
                             Dim w = If(whole, Math.Max(Width - x, p.Width), p.Width)
-                            If Width > 0 Then w = Math.Max(Math.Min(w, Width - x), 24) ' links that do not fit go to the overflow button
+                            If Width > 0 Then w = Math.Max(Math.Min(w, Width - x), 24)
+                            Overflow(s, w, w >= p.Width)
                             s.SetBounds(x, pos, w, p.Height) : x += w : thick = Math.Max(thick, p.Height)
                         End If
                     Next
