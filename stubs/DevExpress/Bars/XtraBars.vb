@@ -578,7 +578,12 @@ Namespace DevExpress.XtraBars
             Dim v = CreateView(kind)
             v.Tag = link
             AddHandler v.MouseDown, Sub(s, e) If e.Button = MouseButtons.Left Then Press(link)
-            AddHandler v.Click, Sub(s, e) Click(link)
+            AddHandler v.Click, Sub(s, e)
+                                    ' Mono lets the strip keep the mouse until the click returns; a job that
+                                    ' runs in ItemClick (DoEvents) must leave it to the other controls.
+                                    If v.Owner IsNot Nothing Then v.Owner.Capture = False
+                                    Click(link)
+                                End Sub
             Views.Add(v)
             target.Add(v)
             ApplyTo(v)
@@ -1030,6 +1035,11 @@ Namespace DevExpress.XtraBars
             For Each d In c.OfType(Of BarDockControl).Where(Function(x) Not TypeOf x Is StandaloneBarDockControl)
                 d.SendToBack()
             Next
+            ' Mono stacks a window sent back below the one before it, which an empty (unmapped) dock leaves
+            ' where it was: the windows are raised again in their order, so the one sent back shows.
+            For Each x In CType(sender, Control).Controls.OfType(Of Control).Reverse().ToList()
+                x.BringToFront()
+            Next
         End Sub
 
         Private Sub ChildLayout(sender As Object, e As LayoutEventArgs)
@@ -1051,6 +1061,18 @@ Namespace DevExpress.XtraBars
             Return If(vertical, New Size(b + s.Padding.Horizontal, a + s.Padding.Vertical), New Size(a + s.Padding.Horizontal, b + s.Padding.Vertical))
         End Function
 
+        ' The links that do not fit go to the overflow button, the last first (the strip's own layout
+        ' may take the first).
+        Private Shared Sub Overflow(s As ToolStrip, w As Integer, fits As Boolean)
+            If Not fits Then s.CanOverflow = True
+            Dim used = If(s.GripStyle = ToolStripGripStyle.Visible, 10, 0) + s.Padding.Horizontal + If(fits, 0, s.OverflowButton.GetPreferredSize(Size.Empty).Width)
+            For Each i As ToolStripItem In s.Items
+                If Not i.Available Then Continue For
+                used += i.GetPreferredSize(Size.Empty).Width + i.Margin.Horizontal
+                i.Overflow = If(used > w, ToolStripItemOverflow.Always, ToolStripItemOverflow.AsNeeded)
+            Next
+        End Sub
+
         Protected Overrides Sub OnLayout(e As LayoutEventArgs)
             MyBase.OnLayout(e)
             If _busy Then Exit Sub
@@ -1070,7 +1092,8 @@ Namespace DevExpress.XtraBars
                             s.SetBounds(pos, x, p.Width, hgt) : x += hgt : thick = Math.Max(thick, p.Width)
                         Else
                             Dim w = If(whole, Math.Max(Width - x, p.Width), p.Width)
-                            If Width > 0 Then w = Math.Max(Math.Min(w, Width - x), 24) ' links that do not fit go to the overflow button
+                            If Width > 0 Then w = Math.Max(Math.Min(w, Width - x), 24)
+                            Overflow(s, w, w >= p.Width)
                             s.SetBounds(x, pos, w, p.Height) : x += w : thick = Math.Max(thick, p.Height)
                         End If
                     Next
