@@ -39,6 +39,7 @@ Partial Public Class Start
         file = FreeFile()
 
         'Lies Dateien
+        Err.Clear()
         FileOpen(file, file_Lng, OpenMode.Input)
 
         ' With On Error Resume Next active, a failed FileOpen leaves Err set and the whole

@@ -185,7 +185,12 @@ Public Class MiscTests
     <Fact>
     Public Sub Language_button_switches_the_language()
         Dim before = UI(Function() Start().BarSubItem1.Caption)
+        ' The value chart's timer may tick while the switch lets events in: its colour routine skips
+        ' a missing title under On Error Resume Next and leaves that error set. (An empty portfolio:
+        ' the grid's cell style handler would clear it.)
+        ShowDepot(NewDepot("Misc lang"))
         Click(UI(Function() Start().BarButtonItem7))
+        Post(Sub() Start().set_chart2_colors(Start().ChartControl1))
         WaitFor(Function() Config.Language = 1 AndAlso Start().BarSubItem1.Caption = "Datei" AndAlso Not Splash(), "German")
         Assert.Contains("language=1", File.ReadAllText(file_Ini))
         Assert.Equal("de-DE", UI(Function() Threading.Thread.CurrentThread.CurrentCulture.Name))
