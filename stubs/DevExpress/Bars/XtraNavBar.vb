@@ -18,7 +18,7 @@ Namespace DevExpress.XtraNavBar
     Public Class NavBarControl
         Inherits Global.System.Windows.Forms.Panel
         Implements ComponentModel.ISupportInitialize
-        Private _init As Boolean
+        Private _init As Boolean, _boldOf As Font, _bold As Font
         Private ReadOnly _parts As New List(Of Control)
         Public ReadOnly Property Groups As NavBarGroupCollection
         Public ReadOnly Property Items As New List(Of NavBarItem)
@@ -51,7 +51,7 @@ Namespace DevExpress.XtraNavBar
             For Each g In Groups
                 Dim grp = g
                 Dim head As New Button With {.Text = If(grp.Expanded, "▾ ", "▸ ") & grp.Caption, .FlatStyle = FlatStyle.Flat, .TextAlign = ContentAlignment.MiddleLeft,
-                    .Height = 24, .BackColor = SystemColors.Control, .Font = New Font(Font, FontStyle.Bold), .Tag = grp}
+                    .Height = 24, .BackColor = SystemColors.Control, .Font = Fonts.Bold(Me, Font, _boldOf, _bold), .Tag = grp}
                 AddHandler head.Click, Sub(s, e) grp.Expanded = Not grp.Expanded
                 _parts.Add(head)
                 If grp.GroupStyle <> NavBarGroupStyle.ControlContainer Then

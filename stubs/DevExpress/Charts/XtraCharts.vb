@@ -475,9 +475,25 @@ Namespace DevExpress.XtraCharts
         Public Property WorkdaysOnly As Boolean
     End Class
 
+    ' A chart element with a font: it starts with one shared by all and holds a font set on it
+    ' (see Fonts), so that none is left to the finalizer.
+    Public MustInherit Class ChartTextElement
+        Inherits ChartElement
+        Private Shared ReadOnly Tahoma8 As New Font("Tahoma", 8), Tahoma12 As New Font("Tahoma", 12)
+        Private _font As Font = If(TypeOf Me Is ChartTitle, Tahoma12, Tahoma8)
+        Public Property Font As Font
+            Get
+                Return _font
+            End Get
+            Set(value As Font)
+                Fonts.Replace(Me, _font, value) : _font = value
+            End Set
+        End Property
+    End Class
+
     Public Class AxisLabel
+        Inherits ChartTextElement
         Public Property TextPattern As String = ""
-        Public Property Font As Font = New Font("Tahoma", 8)
         Public Property TextColor As Color = Color.Empty
         Public Property EnableAntialiasing As DefaultBoolean
         Public Property MaxWidth As Integer
@@ -639,21 +655,21 @@ Namespace DevExpress.XtraCharts
     End Class
 
     Public Class ChartTitle
+        Inherits ChartTextElement
         Public Property Text As String = ""
-        Public Property Font As Font = New Font("Tahoma", 12)
         Public Property Alignment As StringAlignment = StringAlignment.Center
         Public Property Dock As ChartTitleDockStyle
         Public Property TextColor As Color = Color.Empty
     End Class
 
     Public Class Legend
+        Inherits ChartTextElement
         Private _visibility As DefaultBoolean = DefaultBoolean.Default
         Public Property AlignmentHorizontal As LegendAlignmentHorizontal = LegendAlignmentHorizontal.RightOutside
         Public Property MarkerMode As LegendMarkerMode = LegendMarkerMode.Marker
         Public Property MarkerOffset As Integer
         Public Property MarkerSize As Size = New Size(20, 14)
         Public Property Name As String = ""
-        Public Property Font As Font = New Font("Tahoma", 8)
         Public Property BackColor As Color = Color.Empty
         Public Property TextColor As Color = Color.Empty
         Public Property Visibility As DefaultBoolean

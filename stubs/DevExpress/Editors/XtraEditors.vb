@@ -88,6 +88,17 @@ Namespace DevExpress.XtraEditors
                 Tips.SetToolTip(Me, value)
             End Set
         End Property
+        ' A font set on the label itself (the designer's New Font) is held as its appearance's are.
+        Public Overrides Property Font As Font
+            Get
+                Return MyBase.Font
+            End Get
+            Set(value As Font)
+                Dim old = MyBase.Font
+                MyBase.Font = value
+                Fonts.Replace(Me, old, value)
+            End Set
+        End Property
     End Class
 
     Public Class BaseEdit
@@ -1264,8 +1275,7 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
             e.Graphics.FillRectangle(SystemBrushes.ControlLight, 0, 0, Width, Band)
-            If _boldOf IsNot Font Then _boldOf = Font : _bold = New Font(Font, FontStyle.Bold)
-            TextRenderer.DrawText(e.Graphics, Text, _bold, New Rectangle(6, 0, Width - 8, Band), ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+            TextRenderer.DrawText(e.Graphics, Text, Fonts.Bold(Me, Font, _boldOf, _bold), New Rectangle(6, 0, Width - 8, Band), ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
             ControlPaint.DrawBorder(e.Graphics, ClientRectangle, SystemColors.ControlDark, ButtonBorderStyle.Solid)
         End Sub
     End Class

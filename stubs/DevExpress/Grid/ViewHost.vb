@@ -411,8 +411,7 @@ Namespace DevExpress.XtraGrid
             For Each fr In v.FormatRules
                 If fr.Rule IsNot Nothing AndAlso If(fr.ColumnApplyTo, fr.Column) Is c Then fr.Rule.Apply(v, fr.Column, v.RowValue(o, fr.Column), cp)
             Next
-            Dim a As New AppearanceObject With {.BackColor = cp.BackColor, .ForeColor = cp.ForeColor, .Font = cp.Font}
-            Dim cp0 = cp.Font
+            Dim a As New AppearanceObject(cp.Font) With {.BackColor = cp.BackColor, .ForeColor = cp.ForeColor}
             a.TextOptions.HAlignment = cp.Align
             v.RaiseRowCellStyle(New RowCellStyleEventArgs(h, c, a))
             cp.BackColor = If(a.BackColor.IsEmpty OrElse a.BackColor.A = 0, rowBack, a.BackColor)
@@ -454,7 +453,7 @@ Namespace DevExpress.XtraGrid
             If focusedRow AndAlso ContainsFocus AndAlso Editor Is Nothing AndAlso c Is v.FocusedColumn AndAlso v.OptionsSelection.EnableAppearanceFocusedCell AndAlso v.FocusRectStyle = DrawFocusRectStyle.CellFocus Then ControlPaint.DrawFocusRectangle(g, New Rectangle(r.X + 1, r.Y + 1, r.Width - 3, r.Height - 3))
             ' A font the handler made for this cell alone is freed here, on the UI thread: Mono's GDI+
             ' breaks when its finalizer frees fonts while this thread draws.
-            If a.Font IsNot cp0 AndAlso a.Font IsNot Nothing Then a.Font.Dispose()
+            Fonts.Free(a, a.Font)
         End Sub
 
         Private Shared Function IsButtonEdit(ri As RepositoryItem) As Boolean
@@ -531,8 +530,7 @@ Namespace DevExpress.XtraGrid
         ' which Mono's GDI+ does not take from another thread.
         Private _boldOf As Font, _bold As Font
         Private Function Bold(f As Font) As Font
-            If f IsNot _boldOf Then _boldOf = f : _bold = New Font(f, FontStyle.Bold)
-            Return _bold
+            Return Fonts.Bold(Me, f, _boldOf, _bold)
         End Function
 
         Private Sub DrawGroupFooter(g As Graphics, gi As GroupInfo, y As Integer, cw As Integer, lineC As Pen)

@@ -53,12 +53,20 @@ Namespace DevExpress.Utils
                 _fore = value : Options.UseForeColor = True : RaiseEvent Changed(Me, EventArgs.Empty)
             End Set
         End Property
+        Public Sub New()
+        End Sub
+        ' With a font it only borrows (a cell's font, which its row or column holds).
+        Friend Sub New(font As Font)
+            _font = font
+        End Sub
         Public Property Font As Font
             Get
                 Return _font
             End Get
             Set(value As Font)
+                Dim old = _font
                 _font = value : Options.UseFont = True : RaiseEvent Changed(Me, EventArgs.Empty)
+                Fonts.Replace(Me, old, value)
             End Set
         End Property
         Public Property BorderColor As Color = Color.Empty
@@ -72,6 +80,44 @@ Namespace DevExpress.Utils
             If Options.UseBackColor AndAlso Not _back.IsEmpty Then c.BackColor = _back
         End Sub
     End Class
+
+    ' Fonts the stand-in's objects hold, made by them or handed to them (the program's New Font):
+    ' each is disposed here, on the UI thread, when its holder replaces it or is gone. Mono's GDI+
+    ' aborts the process when its finalizer thread frees a font while the UI thread draws.
+    Friend Module Fonts
+        Private ReadOnly Held As New List(Of KeyValuePair(Of WeakReference, Font))
+        Private Swept As Integer
+        ' holder now holds value in place of old, which is freed.
+        Friend Sub Replace(holder As Object, old As Font, value As Font)
+            If old Is value Then Exit Sub
+            SyncLock Held
+                If value IsNot Nothing AndAlso value IsNot Global.System.Windows.Forms.Control.DefaultFont Then Held.Add(New KeyValuePair(Of WeakReference, Font)(New WeakReference(holder), value))
+                Free(holder, old)
+                ' The fonts of holders that have gone, once the list has doubled since the last look.
+                If Held.Count > 2 * Swept + 16 Then
+                    For Each h In Held.Where(Function(x) Not x.Key.IsAlive).ToList()
+                        Free(Nothing, h.Value)
+                    Next
+                    Swept = Held.Count
+                End If
+            End SyncLock
+        End Sub
+        ' A bold font of f, which holder keeps in made until f changes.
+        Friend Function Bold(holder As Object, f As Font, ByRef madeOf As Font, ByRef made As Font) As Font
+            If f IsNot madeOf Then
+                Dim old = made
+                madeOf = f : made = New Font(f, FontStyle.Bold)
+                Replace(holder, old, made)
+            End If
+            Return made
+        End Function
+        ' Disposes f if holder held it (Nothing: a holder that has gone) and no other holder does.
+        Friend Sub Free(holder As Object, f As Font)
+            SyncLock Held
+                If Held.RemoveAll(Function(x) x.Value Is f AndAlso x.Key.Target Is holder) > 0 AndAlso Not Held.Any(Function(x) x.Value Is f) Then f.Dispose()
+            End SyncLock
+        End Sub
+    End Module
 
     ' How a value is turned into text: FormatString is a .NET format ("n2", "dd.MM.yyyy" or "{0:n2}").
     Public Class FormatInfo
