@@ -462,19 +462,15 @@ Public Class ChartItemTests
         Dim id = NewItem("I13 item", 1)
         File.WriteAllText(Data & "I13.txt", "I13 content")
         Dim f = OpenItem()
-        UI(Sub() f.XtraTabControl1.SelectedTabPage = f.XtraTabPage5)
-        Post(Sub() Controls(f.ButtonEdit1).OfType(Of Button).First().PerformClick())
-        Dim d = WaitForm(Of Form)("DialogForm")
         UI(Sub()
-               d.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Data & "I13.txt"
-               CType(d.AcceptButton, Button).PerformClick()
-           End Sub)
-        WaitFor(Function() f.SimpleButton18.Enabled, "file chosen")
-        UI(Sub()
+               f.XtraTabControl1.SelectedTabPage = f.XtraTabPage5
                f.TextEdit2.Text = "I13 doc"
-               f.SimpleButton18.PerformClick()
            End Sub)
-        Assert.Equal("I13 doc", Sql("SELECT Name FROM Docs WHERE ID=" & id))
+        MouseClick(UI(Function() Controls(f.ButtonEdit1).OfType(Of Button).First()))
+        FileDialog(Data & "I13.txt")
+        WaitFor(Function() f.SimpleButton18.Enabled, "file chosen")
+        MouseClick(f.SimpleButton18) ' right after the file dialog closed
+        WaitFor(Function() CStr(Sql("SELECT Name FROM Docs WHERE ID=" & id)) = "I13 doc", "document uploaded")
         UI(Sub()
                f.GridView4.FocusedRowHandle = 0
                f.GET_Document(f.GridView4)

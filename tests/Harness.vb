@@ -83,27 +83,60 @@ Public Module App
                   End Function)
     End Function
 
+    ' Fills the open file dialog (Mono's) with a path and confirms it.
+    Sub FileDialog(file As String)
+        Dim f = WaitForm(Of Form)("DialogForm")
+        UI(Sub()
+               Dim l = f.Controls.OfType(Of Label).First(Function(x) x.Text = "File name:")
+               f.Controls.OfType(Of ComboBox).Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) Math.Abs(c.Top - l.Top)).First().Text = file
+               f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+           End Sub)
+    End Sub
+
     ' Clicks a bar item as the user does, through one of its menu or toolbar entries (opening the
     ' menus on the way, as they fill when they open), once a running job enabled it again.
     Sub Click(item As DevExpress.XtraBars.BarItem)
         WaitFor(Function() item.Enabled, "end of the running job (" & item.Name & " disabled)")
-        ' First a dialog just closed leaves its message loop (one loop runs for the program and one for
-        ' each dialog shown), and a handler that lets events in (DoEvents) returns.
+        Idle()
+        Dim v = UI(Function() Entries(Main).FirstOrDefault(Function(x) TypeOf x.Tag Is DevExpress.XtraBars.BarItemLink AndAlso CType(x.Tag, DevExpress.XtraBars.BarItemLink).Item Is item))
+        Assert.True(v IsNot Nothing, "no menu or toolbar entry for " & item.Name)
+        Post(Sub()
+                 For Each s In Main.Controls.OfType(Of Control).SelectMany(Function(c) Descendants(c)).OfType(Of ToolStrip)()
+                     HideMenus(s.Items)
+                 Next
+                 v.PerformClick()
+             End Sub)
+    End Sub
+
+    ' Closes the menus opened on the way, the inner ones first, before the click opens a window
+    ' (they would stay open over it while it is shown).
+    Private Sub HideMenus(items As ToolStripItemCollection)
+        For Each d In items.OfType(Of ToolStripDropDownItem)()
+            HideMenus(d.DropDownItems)
+            d.HideDropDown()
+        Next
+    End Sub
+
+    ' Waits until a dialog just closed left its message loop (one loop runs for the program and one
+    ' for each dialog shown), and a handler that lets events in (DoEvents) returned.
+    Private Sub Idle()
         WaitFor(Function()
                     Dim frames = New StackTrace().GetFrames().Select(Function(x) x.GetMethod().Name).ToArray()
                     Return frames.Count(Function(x) x = "RunLoop") <= 1 + Application.OpenForms.OfType(Of Form).Count(Function(x) x.Modal AndAlso x.Visible) AndAlso
                            Not frames.Contains("DoEvents")
                 End Function, "end of a running handler")
-        Dim v = UI(Function() Entries(Main).FirstOrDefault(Function(x) TypeOf x.Tag Is DevExpress.XtraBars.BarItemLink AndAlso CType(x.Tag, DevExpress.XtraBars.BarItemLink).Item Is item))
-        Assert.True(v IsNot Nothing, "no menu or toolbar entry for " & item.Name)
-        Post(Sub()
-                 v.PerformClick()
-                 For Each s In Main.Controls.OfType(Of Control).SelectMany(Function(c) Descendants(c)).OfType(Of ToolStrip)()
-                     For Each d In s.Items.OfType(Of ToolStripDropDownItem)()
-                         d.HideDropDown()
-                     Next
-                 Next
-             End Sub)
+    End Sub
+
+    ' Clicks a control with the mouse as a user does: a real X click (xdotool) at a point of it, its middle by default.
+    Sub MouseClick(c As Control, Optional at As Drawing.Point? = Nothing)
+        Idle()
+        Dim p = UI(Function() c.PointToScreen(If(at, New Drawing.Point(c.Width \ 2, c.Height \ 2))))
+        Xdotool("mousemove " & p.X & " " & p.Y & " click 1")
+    End Sub
+
+    ' Real X input through xdotool, e.g. "type 5/1/2020" or "key Return" (for the focused control).
+    Sub Xdotool(args As String)
+        Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdotool", args) With {.UseShellExecute = False}).WaitForExit()
     End Sub
 
     Private Function Descendants(c As Control) As IEnumerable(Of Control)

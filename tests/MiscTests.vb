@@ -44,16 +44,6 @@ Public Class MiscTests
         Return f
     End Function
 
-    ' Fills the open file dialog (Mono's) with a path and confirms it.
-    Private Sub FileDialog(file As String)
-        Dim f = WaitForm(Of Form)("DialogForm")
-        UI(Sub()
-               Dim l = f.Controls.OfType(Of Label).First(Function(x) x.Text = "File name:")
-               f.Controls.OfType(Of ComboBox).Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) Math.Abs(c.Top - l.Top)).First().Text = file
-               f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
-           End Sub)
-    End Sub
-
     Private Function Splash() As Boolean
         Return Application.OpenForms.OfType(Of SplashScreen1).Any(Function(x) x.Visible)
     End Function

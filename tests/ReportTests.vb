@@ -120,7 +120,7 @@ Public Class ReportTests
                RemoveHandler Start().BarEditItem2.EditValueChanged, AddressOf Logged
                AddHandler Start().BarEditItem2.EditValueChanged, AddressOf Logged
            End Sub)
-        Press(f.SimpleButton1, True)
+        MouseClick(f.SimpleButton1) ' right after the file dialog closed
     End Sub
 
     Private Shared Sub Logged(sender As Object, e As EventArgs)

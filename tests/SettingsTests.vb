@@ -270,7 +270,8 @@ Public Class SettingsTests
         Return UI(Function() CStr(DT1.Rows(i)(0)))
     End Function
 
-    ' A9: "export now" writes the focused portfolio's securities in the active template to its file.
+    ' A9: "export now", clicked right after its file was chosen, writes the focused portfolio's
+    ' securities in the active template to that file.
     <Fact>
     Public Sub Export_now_writes_the_template_file()
         Quote(NewItem("Item A9x"), Now.AddDays(-1))
@@ -280,11 +281,13 @@ Public Class SettingsTests
         UI(Sub()
                f.RadioGroup1.SelectedIndex = 2
                f.TextEdit9.Text = "[&Name]|[&WKN]"
-               Config.exportfile3 = target
            End Sub)
         Ok(f)
         f = Open(UI(Function() Start().BarButtonItem24))
-        UI(Sub() f.SimpleButton8.PerformClick())
+        MouseClick(UI(Function() f.ButtonEdit15.Controls.OfType(Of Button).First()))
+        FileDialog(target)
+        MouseClick(f.SimpleButton8)
+        WaitFor(Function() File.Exists(target), "export written")
         Ok(f)
         Assert.Contains("Item A9x|W", File.ReadAllText(target))
     End Sub
@@ -442,11 +445,12 @@ Public Class SettingsTests
         Post(Sub() f.SimpleButton6.PerformClick())
         Answer("Cancel")
         Assert.Equal(2, CInt(Sql("SELECT COUNT(*) FROM Hist WHERE ID=" & item)))
-        Post(Sub() f.SimpleButton6.PerformClick())
+        MouseClick(f.SimpleButton6) ' right after the box closed
         Answer("OK")
         WaitFor(Function() CInt(Sql("SELECT COUNT(*) FROM Hist WHERE ID=" & item)) = 1, "future quote deleted")
         Assert.True(CDate(Sql("SELECT QuoteDate FROM Hist WHERE ID=" & item)) < Now)
-        Ok(f)
+        MouseClick(f.SimpleButton1)
+        WaitFor(Function() Not f.Visible, "settings closed")
     End Sub
 
     ' A20: quotes in a date range are deleted (all portfolios).

@@ -26,6 +26,19 @@ Namespace DevExpress.XtraEditors
             ResumeLayout()
             MyBase.OnShown(e)
         End Sub
+        ' ShowDialog disables the other windows while its window is open. Windows gives the focus back
+        ' to the window that had it when the modal window closes; Mono, with no window manager, does
+        ' not, and a click then makes a control active without focusing it (a button ignores it).
+        Private _hadFocus As Boolean
+        Protected Overrides Sub OnEnabledChanged(e As EventArgs)
+            MyBase.OnEnabledChanged(e)
+            If Not Enabled Then
+                _hadFocus = ContainsFocus
+            ElseIf _hadFocus Then
+                _hadFocus = False
+                BeginInvoke(New MethodInvoker(Sub() If Enabled AndAlso Visible AndAlso Not ContainsFocus Then Call If(ActiveControl, Me).Focus()))
+            End If
+        End Sub
         ' Mono cancels a close when a validation fails; a WinForms dialog closes all the same.
         Protected Overrides Sub OnClosing(e As ComponentModel.CancelEventArgs)
             e.Cancel = False
@@ -492,6 +505,7 @@ Namespace DevExpress.XtraEditors
             Dim v = PopupResult()
             p.Controls.Clear()
             p.Dispose()
+            If FindForm() IsNot Nothing AndAlso Not FindForm().ContainsFocus Then Focus()
             EditValue = v
             Properties.RaiseClosed(Me)
         End Sub
@@ -1188,10 +1202,11 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
         ' As in WinForms, a mouse click does not happen while the focused editor refuses its value
-        ' (its Validating cancelled, so the button did not get the focus).
+        ' (its Validating cancelled, so the button did not get the focus). Mono does not focus a
+        ' clicked button in a window that lost the focus to another (a drop-down): it takes it here.
         Private _refused As Boolean
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
-            _refused = CanSelect AndAlso Not Focused
+            _refused = CanSelect AndAlso Not Focused AndAlso Not Focus()
             MyBase.OnMouseUp(e)
             _refused = False
         End Sub
