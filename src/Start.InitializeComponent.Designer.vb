@@ -1301,6 +1301,7 @@ Partial Class Start
         '
         'RepositoryItemPopupContainerEdit1
         '
+        Me.RepositoryItemPopupContainerEdit1.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.RepositoryItemPopupContainerEdit1.PopupControl = Me.PopupContainerControl1
         '
         'PopupContainerControl1

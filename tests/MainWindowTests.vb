@@ -277,8 +277,8 @@ Public Class MainWindowTests
         Assert.Contains(UI(Function() QC3x.Module1.q(477)) & ": https://quotes.example/j24", File.ReadAllText(Data & "QC.log"))
     End Sub
 
-    ' J25: the documents popup lists the focused item's documents; a double click writes one out
-    ' for the shell to open.
+    ' J25: the drop-down button of the Documents cell (shown from the column chooser) opens the popup
+    ' of the focused item's documents; a double click writes one out for the shell to open.
     <Fact>
     Public Sub Documents_of_focused_item_open()
         NewDepot("J25")
@@ -289,11 +289,27 @@ Public Class MainWindowTests
         Focus("J25 other")
         Focus("J25 item")
         Assert.Equal(1, UI(Function() Start().GridView6.RowCount))
+        Dim g = UI(Function()
+                       Start().colDocs1.Visible = True
+                       Start().GridView1.FocusedColumn = Start().colDocs1
+                       Start().GridControl1.Focus()
+                       Return Start().GridControl1.PointToScreen(New Drawing.Point(Start().GridControl1.Width \ 2, Start().GridControl1.Height \ 2))
+                   End Function)
+        Xdotool("mousemove " & g.X & " " & g.Y & " key F2")
+        Dim b As Button = Nothing
+        WaitFor(Function()
+                    b = Start().GridControl1.Controls.OfType(Of Control).SelectMany(Function(c) c.Controls.OfType(Of DevExpress.XtraEditors.PopupContainerEdit)).SelectMany(Function(c) c.Controls.OfType(Of Button)).FirstOrDefault()
+                    Return b IsNot Nothing
+                End Function, "documents cell editor")
+        MouseClick(b)
+        WaitFor(Function() Start().DocsGridControl.Visible, "documents popup")
         Dim f = Environment.GetFolderPath(Environment.SpecialFolder.InternetCache) & "/j25.txt"
         File.Delete(f)
         UI(Sub() Start().GridView6.FocusedRowHandle = 0)
         Raise(UI(Function() Start().GridView6), "RaiseDoubleClick")
         Assert.Equal("J25 text", File.ReadAllText(f))
+        MouseClick(b)
+        UI(Sub() Start().colDocs1.Visible = False)
     End Sub
 
     ' J26: copy cell from the menu (Ctrl+C: Mono's KeyValue carries the modifier bits, so the
