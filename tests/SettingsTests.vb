@@ -305,7 +305,8 @@ Public Class SettingsTests
                f.TextEdit26.Text = "[&Date];[&Quote]"
            End Sub)
         Assert.Equal(QC3x.Module1.q(258) & " - [&Date]: Date", UI(Function() f.Label66.Text))
-        UI(Sub() f.SpinEdit4.Value = 1)
+        UI(Sub() f.SpinEdit4.Controls(0).Text = "1") ' typed, no Enter
+        Leave(f, f.SpinEdit4, f.TextEdit26)
         Assert.Equal(QC3x.Module1.q(261), UI(Function() f.Label66.Text))
         Ok(f)
         Assert.Equal("[&Date];[&Quote]", Config.importformat1)

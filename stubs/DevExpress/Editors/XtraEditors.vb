@@ -131,6 +131,7 @@ Namespace DevExpress.XtraEditors
                                                   OnTextChanged(e)
                                               End Sub
                 AddHandler inner.GotFocus, AddressOf InnerGotFocus
+                AddHandler inner.Leave, Sub() TakeText()
                 AddHandler inner.LostFocus, AddressOf InnerLostFocus
             End If
             AddHandler props.Changed, AddressOf PropsChanged
@@ -179,6 +180,7 @@ Namespace DevExpress.XtraEditors
         ' Contract used by grid cells and bar items: the value the editor shows and edits.
         Public Overridable Property EditValue As Object
             Get
+                If Not Pushing Then TakeText()
                 Return _value
             End Get
             Set(value As Object)
@@ -205,6 +207,9 @@ Namespace DevExpress.XtraEditors
         End Sub
         ' The hosted control's text changed; EditValue follows before TextChanged handlers run.
         Protected Friend Overridable Sub ViewTextChanged()
+        End Sub
+        ' Takes a value typed but not yet taken (a number, a date): when the editor is left or its value read.
+        Protected Friend Overridable Sub TakeText()
         End Sub
         ' Shows EditValue in the hosted control.
         Protected Friend Overridable Sub PushValue()
@@ -873,6 +878,11 @@ Namespace DevExpress.XtraEditors
         End Property
         Protected Friend Overrides Sub PushValue()
             Spin.Value = Math.Min(Math.Max(Value, Spin.Minimum), Spin.Maximum)
+        End Sub
+        ' Mono's NumericUpDown takes typed digits only on Enter.
+        Protected Friend Overrides Sub TakeText()
+            Dim d As Decimal
+            If Decimal.TryParse(Spin.Text, d) AndAlso d <> Spin.Value Then Spin.Value = Math.Min(Math.Max(d, Spin.Minimum), Spin.Maximum)
         End Sub
         Protected Friend Overrides Sub Sync()
             Spin.ReadOnly = Props.ReadOnly
