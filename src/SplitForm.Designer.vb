@@ -45,6 +45,7 @@ Partial Class SplitForm
         '
         Me.DateEdit1.Location = New System.Drawing.Point(155, 15)
         Me.DateEdit1.Name = "DateEdit1"
+        Me.DateEdit1.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.DateEdit1.Size = New System.Drawing.Size(120, 20)
         Me.DateEdit1.TabIndex = 1
         '

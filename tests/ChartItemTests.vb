@@ -121,6 +121,12 @@ Public Class ChartItemTests
         WaitFor(Function() Config.Chart_Range = 4, "range 3 months")
         Assert.Equal(Today.AddMonths(-3), UI(Function() CDate(f.BarEditItem1.EditValue).Date))
         Assert.Contains("chart_range=4", File.ReadAllText(Data & "QC.ini"))
+        ' A start typed into From (keys, then Return) redraws from it.
+        MouseClick(UI(Function() Controls(BarEditor(f, f.BarEditItem1)).OfType(Of TextBox).First()))
+        Xdotool("key ctrl+a")
+        Xdotool("type " & Today.AddMonths(-2).ToString("d"))
+        Xdotool("key Return")
+        WaitFor(Function() Config.Chart_Range = 0 AndAlso Config.Chart_Start = Today.AddMonths(-2), "typed start")
         CloseForm(f)
     End Sub
 
@@ -305,11 +311,19 @@ Public Class ChartItemTests
         Sql("DELETE FROM Servers WHERE ServerID=" & sid)
     End Sub
 
+    ' A transaction row: the user clicks the new row's Date cell and types the date (3 days ago).
     Private Sub AddTrans(f As QC3x.Item, type As Integer, shares As Double, price As Double, fee As Double)
         UI(Sub()
+               f.XtraTabControl1.SelectedTabPage = f.XtraTabPage3
+               Application.DoEvents() ' drawn, as the user sees it before the click
+           End Sub)
+        MouseClick(f.GridControl2, New Drawing.Point(60, 30))
+        Dim typed = Today.AddDays(-3).ToString("d")
+        WaitFor(Function() f.GridView3.IsEditing, "date cell editor")
+        Xdotool("type " & typed)
+        WaitFor(Function() Controls(f.GridControl2).OfType(Of TextBox).Any(Function(b) b.Text = typed), "date typed")
+        UI(Sub()
                Dim v = f.GridView3
-               v.FocusedColumn = v.Columns("Type") ' the user starts in the Type cell; the date defaults to now
-               v.AddNewRow()
                v.SetRowCellValue(v.FocusedRowHandle, "Type", type)
                v.SetRowCellValue(v.FocusedRowHandle, "Shares", shares)
                v.SetRowCellValue(v.FocusedRowHandle, "Price", price)
@@ -325,6 +339,7 @@ Public Class ChartItemTests
         Dim f = OpenItem()
         AddTrans(f, enumTrans.Sell, 10, 5, 1)
         Assert.Equal(-10.0, CDbl(Sql("SELECT Shares FROM Trans WHERE ID=" & id)))
+        Assert.Equal(Today.AddDays(-3), CDate(Sql("SELECT TransDate FROM Trans WHERE ID=" & id)))
         UI(Sub()
                f.XtraTabControl1.SelectedTabPage = f.XtraTabPage3
                f.GridView3.FocusedRowHandle = 0
@@ -422,11 +437,14 @@ Public Class ChartItemTests
         Assert.Equal(11.0, CDbl(Sql("SELECT SUM(Quote) FROM Hist WHERE ID=" & id)))
     End Sub
 
-    ' I10: a 1:2 split halves the earlier quotes and doubles the earlier shares at half the price.
+    ' I10: a 1:2 split on a day picked in the calendar (the month before, its top row) halves the
+    ' earlier quotes and doubles the earlier shares at half the price; later ones stay.
     <Fact>
     Public Sub Split_halves_quotes_and_doubles_shares()
         Dim id = NewItem("I10 item", 1)
-        Sql("INSERT INTO Trans (ID, TransDate, Type, Shares, Price) VALUES (" & id & ",'" & Today.AddDays(-2).ToString("yyyyMMdd") & " 12:00:00',1,10,20)")
+        Sql("INSERT INTO Hist (ID, QuoteDate, Quote) VALUES (" & id & ",'" & Today.AddDays(-100).ToString("yyyyMMdd") & " 17:30:00',30)")
+        Sql("INSERT INTO Trans (ID, TransDate, Type, Shares, Price) VALUES (" & id & ",'" & Today.AddDays(-100).ToString("yyyyMMdd") & " 12:00:00',1,10,20)")
+        Sql("INSERT INTO Trans (ID, TransDate, Type, Shares, Price) VALUES (" & id & ",'" & Today.AddDays(-2).ToString("yyyyMMdd") & " 12:00:00',1,7,20)")
         Dim f = OpenItem()
         UI(Sub() f.XtraTabControl1.SelectedTabPage = f.XtraTabPage4)
         Post(Sub() f.SimpleButton7.PerformClick())
@@ -434,12 +452,22 @@ Public Class ChartItemTests
         UI(Sub()
                s.TextEdit1.Text = "1"
                s.TextEdit2.Text = "2"
-               s.SimpleButton1.PerformClick()
            End Sub)
+        MouseClick(UI(Function() s.DateEdit1.Controls.OfType(Of Button).First()))
+        Dim cal As Control = Nothing
+        WaitFor(Function()
+                    cal = Application.OpenForms.OfType(Of Form).SelectMany(Function(x) x.Controls.OfType(Of Control)).FirstOrDefault(Function(c) c.GetType().Name = "DayPicker")
+                    Return cal IsNot Nothing
+                End Function, "calendar")
+        Dim size = UI(Function() cal.Size)
+        MouseClick(cal, New Drawing.Point(size.Width \ 14, size.Height \ 16))
+        MouseClick(cal, New Drawing.Point(size.Width \ 14, size.Height * 5 \ 16))
+        WaitFor(Function() cal.IsDisposed, "day picked")
+        MouseClick(s.SimpleButton1)
         WaitFor(Function() Not s.Visible, "split closed")
         CloseItem(f)
-        Assert.Equal(5.5, CDbl(Sql("SELECT Quote FROM Hist WHERE ID=" & id)))
-        Assert.Equal("20/10", Sql("SELECT CAST(Shares AS INT) || '/' || CAST(Price AS INT) FROM Trans WHERE ID=" & id))
+        Assert.Equal("15/11", Sql("SELECT GROUP_CONCAT(CAST(Quote AS INT), '/') FROM (SELECT Quote FROM Hist WHERE ID=" & id & " ORDER BY QuoteDate)"))
+        Assert.Equal("20/10 7/20", Sql("SELECT GROUP_CONCAT(CAST(Shares AS INT) || '/' || CAST(Price AS INT), ' ') FROM (SELECT Shares, Price FROM Trans WHERE ID=" & id & " ORDER BY TransDate)"))
     End Sub
 
     ' I12: the item window's Chart button opens the chart of this security.

@@ -774,18 +774,52 @@ Namespace DevExpress.XtraEditors
         End Property
     End Class
 
-    ' A date picker; EditValue is a Date, or Nothing/DBNull shown empty.
+    ' A date box; EditValue is a Date, or Nothing/DBNull shown empty. A typed date is taken on Enter,
+    ' when the editor is left or its value read; the Combo button opens a calendar, where a click on
+    ' a day sets the date once the mouse button is released.
     Public Class DateEdit
         Inherits PopupBaseEdit
-        Friend ReadOnly Picker As DateTimePicker
+        Private Typed As Boolean, Picked As Date?, Calendar As DayPicker
         Public Sub New()
             Me.New(New RepositoryItemDateEdit)
         End Sub
         Friend Sub New(p As RepositoryItemDateEdit)
-            MyBase.New(p, New DateTimePicker With {.Format = DateTimePickerFormat.Custom})
-            Picker = DirectCast(Inner, DateTimePicker)
-            AddHandler Picker.ValueChanged, Sub() If Not Pushing Then Picker.CustomFormat = Pattern(Properties) : ViewEdited(Picker.Value)
+            MyBase.New(p, New TextBox)
+            AddHandler Box.KeyDown, Sub(s, e)
+                                        If e.KeyCode <> Keys.Enter Then Return
+                                        TakeText()
+                                        ShowValue()
+                                    End Sub
         End Sub
+        Protected Friend Overrides Sub ViewTextChanged()
+            Typed = Not Pushing
+        End Sub
+        Protected Friend Overrides Sub TakeText()
+            If Not Typed Then Return
+            Typed = False
+            Dim d As Date, t = Box.Text.Trim
+            If t = "" Then
+                ViewEdited(Nothing)
+            ElseIf Date.TryParseExact(t, Pattern(Properties), Nothing, Globalization.DateTimeStyles.None, d) OrElse Date.TryParse(t, d) Then
+                ViewEdited(d)
+            End If
+        End Sub
+        Protected Friend Overrides Function PopupContent() As Control
+            If Props.ReadOnly Then Return Nothing
+            Calendar = New DayPicker(EditValue)
+            AddHandler Calendar.Picked, Sub(d)
+                                            Picked = d
+                                            BeginInvoke(New MethodInvoker(AddressOf ClosePopup))
+                                        End Sub
+            Return Calendar
+        End Function
+        Protected Friend Overrides Function PopupResult() As Object
+            Dim v = EditValue
+            If Picked.HasValue Then v = Picked.Value.Add(If(TypeOf v Is Date, CDate(v).TimeOfDay, TimeSpan.Zero))
+            Picked = Nothing
+            Calendar.Dispose()
+            Return v
+        End Function
         Public Shadows ReadOnly Property Properties As RepositoryItemDateEdit
             Get
                 Return DirectCast(Props, RepositoryItemDateEdit)
@@ -814,16 +848,66 @@ Namespace DevExpress.XtraEditors
             End Select
         End Function
         Protected Friend Overrides Sub PushValue()
-            If TypeOf EditValue Is Date Then
-                Picker.CustomFormat = Pattern(Properties)
-                Picker.Value = New Date(Math.Min(Math.Max(CDate(EditValue).Ticks, Picker.MinDate.Ticks), Picker.MaxDate.Ticks))
-            Else
-                Picker.CustomFormat = " "
-            End If
+            Box.Text = If(TypeOf EditValue Is Date, CDate(EditValue).ToString(Pattern(Properties)), "")
         End Sub
-        Protected Friend Overrides Sub Sync()
-            Picker.Enabled = Not Props.ReadOnly
-            MyBase.Sync()
+    End Class
+
+    ' The drop-down calendar of a DateEdit (Mono's MonthCalendar draws no day numbers): a month of
+    ' days, with arrows to the month before and after. A day is picked when the button is released.
+    Friend Class DayPicker
+        Inherits Control
+        Private Month As Date
+        Private ReadOnly Selected As Date?
+        Friend Event Picked(d As Date)
+        Friend Sub New(value As Object)
+            If TypeOf value Is Date Then Selected = CDate(value).Date
+            Month = If(Selected, Date.Today)
+            Month = New Date(Month.Year, Month.Month, 1)
+            Size = New Size(7 * 28, 8 * 20)
+            BackColor = SystemColors.Window
+            SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw, True)
+        End Sub
+        Private ReadOnly Property W As Integer
+            Get
+                Return Width \ 7
+            End Get
+        End Property
+        Private ReadOnly Property H As Integer
+            Get
+                Return Height \ 8
+            End Get
+        End Property
+        ' The day in row r (0-5) and column c of the month shown.
+        Private Function DayAt(r As Integer, c As Integer) As Date
+            Dim first = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.FirstDayOfWeek
+            Return Month.AddDays(r * 7 + c - (7 + Month.DayOfWeek - first) Mod 7)
+        End Function
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            Dim g = e.Graphics, f = Globalization.CultureInfo.CurrentCulture.DateTimeFormat
+            Dim mid = TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter
+            g.FillRectangle(SystemBrushes.ActiveCaption, 0, 0, Width, H)
+            TextRenderer.DrawText(g, "◀", Font, New Rectangle(0, 0, W, H), SystemColors.ActiveCaptionText, mid)
+            TextRenderer.DrawText(g, Month.ToString("MMMM yyyy"), Font, New Rectangle(W, 0, 5 * W, H), SystemColors.ActiveCaptionText, mid)
+            TextRenderer.DrawText(g, "▶", Font, New Rectangle(6 * W, 0, W, H), SystemColors.ActiveCaptionText, mid)
+            For c = 0 To 6
+                TextRenderer.DrawText(g, f.ShortestDayNames((c + f.FirstDayOfWeek) Mod 7), Font, New Rectangle(c * W, H, W, H), SystemColors.GrayText, mid)
+                For r = 0 To 5
+                    Dim d = DayAt(r, c), box As New Rectangle(c * W, (r + 2) * H, W, H)
+                    If d = Selected Then g.FillRectangle(SystemBrushes.Highlight, box)
+                    If d = Date.Today Then g.DrawRectangle(Pens.Red, box.X, box.Y, W - 1, H - 1)
+                    TextRenderer.DrawText(g, CStr(d.Day), Font, box, If(d = Selected, SystemColors.HighlightText, If(d.Month = Month.Month, ForeColor, SystemColors.GrayText)), mid)
+                Next
+            Next
+        End Sub
+        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+            MyBase.OnMouseUp(e)
+            Dim c = Math.Min(6, e.X \ W), r = e.Y \ H
+            If r = 0 AndAlso (c = 0 OrElse c = 6) Then
+                Month = Month.AddMonths(If(c = 0, -1, 1))
+                Invalidate()
+            ElseIf r >= 2 AndAlso r < 8 Then
+                RaiseEvent Picked(DayAt(r - 2, c))
+            End If
         End Sub
     End Class
 
