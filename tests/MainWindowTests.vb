@@ -289,13 +289,11 @@ Public Class MainWindowTests
         Focus("J25 other")
         Focus("J25 item")
         Assert.Equal(1, UI(Function() Start().GridView6.RowCount))
-        Dim g = UI(Function()
-                       Start().colDocs1.Visible = True
-                       Start().GridView1.FocusedColumn = Start().colDocs1
-                       Start().GridControl1.Focus()
-                       Return Start().GridControl1.PointToScreen(New Drawing.Point(Start().GridControl1.Width \ 2, Start().GridControl1.Height \ 2))
-                   End Function)
-        Xdotool("mousemove " & g.X & " " & g.Y & " key F2")
+        UI(Sub()
+               Start().colDocs1.Visible = True
+               Start().GridView1.FocusedColumn = Start().colDocs1
+           End Sub)
+        Raise(UI(Function() Start().GridControl1.Controls.OfType(Of Control).First()), "OnKeyDown", New KeyEventArgs(Keys.F2))
         Dim b As Button = Nothing
         WaitFor(Function()
                     b = Start().GridControl1.Controls.OfType(Of Control).SelectMany(Function(c) c.Controls.OfType(Of DevExpress.XtraEditors.PopupContainerEdit)).SelectMany(Function(c) c.Controls.OfType(Of Button)).FirstOrDefault()
