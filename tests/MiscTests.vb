@@ -59,7 +59,7 @@ Public Class MiscTests
         ImportFile("M36A1;12;2026-01-15", "M36A2;7;2026-01-15", "M36A1;x1;2026-01-16", "M36A1;13;2026-01-17")
         Click(UI(Function() Start().BarButtonItem29))
         WaitFor(Function() LogText().Contains("[&Quote]: x1"), "parse failure logged")
-        Assert.Equal(25, CInt(Sql("SELECT SUM(Quote) FROM Hist WHERE ID=" & ItemID("M36A1"))))
+        WaitFor(Function() CInt(Sql("SELECT SUM(Quote) FROM Hist WHERE ID=" & ItemID("M36A1"))) = 25, "the line after it imported")
         Assert.Equal(7, CInt(Sql("SELECT Quote FROM Hist WHERE ID=" & ItemID("M36A2"))))
     End Sub
 
