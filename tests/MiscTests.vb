@@ -44,16 +44,6 @@ Public Class MiscTests
         Return f
     End Function
 
-    ' Fills the open file dialog (Mono's) with a path and confirms it.
-    Private Sub FileDialog(file As String)
-        Dim f = WaitForm(Of Form)("DialogForm")
-        UI(Sub()
-               Dim l = f.Controls.OfType(Of Label).First(Function(x) x.Text = "File name:")
-               f.Controls.OfType(Of ComboBox).Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) Math.Abs(c.Top - l.Top)).First().Text = file
-               f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
-           End Sub)
-    End Sub
-
     Private Function Splash() As Boolean
         Return Application.OpenForms.OfType(Of SplashScreen1).Any(Function(x) x.Visible)
     End Function
@@ -69,7 +59,7 @@ Public Class MiscTests
         ImportFile("M36A1;12;2026-01-15", "M36A2;7;2026-01-15", "M36A1;x1;2026-01-16", "M36A1;13;2026-01-17")
         Click(UI(Function() Start().BarButtonItem29))
         WaitFor(Function() LogText().Contains("[&Quote]: x1"), "parse failure logged")
-        Assert.Equal(25, CInt(Sql("SELECT SUM(Quote) FROM Hist WHERE ID=" & ItemID("M36A1"))))
+        WaitFor(Function() CInt(Sql("SELECT SUM(Quote) FROM Hist WHERE ID=" & ItemID("M36A1"))) = 25, "the line after it imported")
         Assert.Equal(7, CInt(Sql("SELECT Quote FROM Hist WHERE ID=" & ItemID("M36A2"))))
     End Sub
 
