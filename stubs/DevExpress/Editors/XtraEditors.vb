@@ -31,6 +31,22 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
             MyBase.OnControlAdded(e)
             AddHandler e.Control.DockChanged, AddressOf ChildDockChanged
+            KeepFonts(e.Control)
+        End Sub
+        ' The fonts of the form's controls (the designer's, and those the program sets later) are held by
+        ' the font keeper, so a replaced one is freed on the UI thread and none is left to the finalizer.
+        Private Shared Sub KeepFonts(c As Control)
+            AddHandler c.FontChanged, AddressOf ChildFontChanged
+            AddHandler c.ControlAdded, Sub(s, e) KeepFonts(e.Control)
+            ChildFontChanged(c, EventArgs.Empty)
+            For Each child As Control In c.Controls
+                KeepFonts(child)
+            Next
+        End Sub
+        ' A control that shows its parent's font holds none of its own.
+        Private Shared Sub ChildFontChanged(sender As Object, e As EventArgs)
+            Dim c = CType(sender, Control)
+            Fonts.Hold(c, If(c.Parent Is Nothing OrElse c.Font IsNot c.Parent.Font, c.Font, Nothing))
         End Sub
         Private Shared Sub ChildDockChanged(sender As Object, e As EventArgs)
             Dim c = CType(sender, Control)

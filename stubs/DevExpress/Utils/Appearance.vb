@@ -102,6 +102,12 @@ Namespace DevExpress.Utils
                 End If
             End SyncLock
         End Sub
+        ' holder now holds value (Nothing: none) in place of the font it held.
+        Friend Sub Hold(holder As Object, value As Font)
+            SyncLock Held
+                Replace(holder, Held.FirstOrDefault(Function(x) x.Key.Target Is holder).Value, value)
+            End SyncLock
+        End Sub
         ' A bold font of f, which holder keeps in made until f changes.
         Friend Function Bold(holder As Object, f As Font, ByRef madeOf As Font, ByRef made As Font) As Font
             If f IsNot madeOf Then
