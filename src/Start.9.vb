@@ -37,6 +37,7 @@ Partial Public Class Start
         SaveFileDialog1.Filter = "QC Serverdefinition (*.txt)|*.txt"
         SaveFileDialog1.ShowDialog()
         f = SaveFileDialog1.FileName
+        Err.Clear()
         Dim fn = FreeFile()
         FileOpen(fn, f, OpenMode.Output)
         ' Error 53 (file not found) is let through; any other error aborts and logs the path.

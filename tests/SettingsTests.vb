@@ -241,7 +241,7 @@ Public Class SettingsTests
         Answer("OK")
         Assert.Contains("ERR - " & QC3x.Module1.q(304), File.ReadAllText(Data & "QC.log"))
         Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM CategoryCustom WHERE CatID=" & id)))
-        Assert.True(UI(Function() Row(f.GridView5, "CatID", id)) >= 0)
+        WaitFor(Function() Row(f.GridView5, "CatID", id) >= 0, "categories refilled")
         Ok(f)
     End Sub
 
