@@ -129,17 +129,6 @@ Namespace DevExpress.XtraEditors
                 Tips.SetToolTip(Me, value)
             End Set
         End Property
-        ' A font set on the label itself (the designer's New Font) is held as its appearance's are.
-        Public Overrides Property Font As Font
-            Get
-                Return MyBase.Font
-            End Get
-            Set(value As Font)
-                Dim old = MyBase.Font
-                MyBase.Font = value
-                Fonts.Replace(Me, old, value)
-            End Set
-        End Property
     End Class
 
     Public Class BaseEdit
