@@ -78,6 +78,17 @@ Public Class ChartItemTests
              End Sub)
     End Sub
 
+    ' Clicks a bar item of a window with the real mouse in its bar's overflow drop-down, where the
+    ' window's default size leaves it.
+    Private Sub OverflowClick(f As Form, item As DevExpress.XtraBars.BarItem)
+        Dim s = UI(Function() Entry(f, item).Owner)
+        Assert.Equal(ToolStripItemPlacement.Overflow, UI(Function() Entry(f, item).Placement))
+        MouseClick(s, UI(Function() New Drawing.Point(s.OverflowButton.Bounds.X + 5, s.OverflowButton.Bounds.Y + 5)))
+        WaitFor(Function() s.OverflowButton.DropDown.Visible, "overflow drop-down")
+        Dim v = UI(Function() s.OverflowButton.DropDown.Items.Cast(Of ToolStripItem).First(Function(i) TypeOf i.Tag Is DevExpress.XtraBars.BarItemLink AndAlso CType(i.Tag, DevExpress.XtraBars.BarItemLink).Item Is item))
+        MouseClick(s.OverflowButton.DropDown, UI(Function() New Drawing.Point(v.Bounds.X + v.Width \ 2, v.Bounds.Y + v.Height \ 2)))
+    End Sub
+
     Private Function Controls(c As Control) As IEnumerable(Of Control)
         Return {c}.Concat(c.Controls.OfType(Of Control).SelectMany(Function(x) Controls(x)))
     End Function
@@ -122,8 +133,10 @@ Public Class ChartItemTests
         WaitFor(Function() Config.Chart_Range = 4, "range 3 months")
         Assert.Equal(Today.AddMonths(-3), UI(Function() CDate(f.BarEditItem1.EditValue).Date))
         Assert.Contains("chart_range=4", File.ReadAllText(Data & "QC.ini"))
-        ' A start typed into From (keys, then Return) redraws from it.
-        MouseClick(UI(Function() Controls(BarEditor(f, f.BarEditItem1)).OfType(Of TextBox).First()))
+        ' A start typed into From (keys, then Return) redraws from it; the box shows the date whole.
+        Dim box = UI(Function() Controls(BarEditor(f, f.BarEditItem1)).OfType(Of TextBox).First())
+        Assert.True(UI(Function() TextRenderer.MeasureText(box.Text, box.Font).Width <= box.ClientSize.Width), "date cut off")
+        MouseClick(box)
         Xdotool("key ctrl+a")
         Xdotool("type " & Today.AddMonths(-2).ToString("d"))
         Xdotool("key Return")
@@ -131,24 +144,27 @@ Public Class ChartItemTests
         CloseForm(f)
     End Sub
 
-    ' C4: choosing candlesticks draws the price as a candlestick series of low/high/open/close.
+    ' C4: choosing candlesticks (in the toolbar's overflow at the window's default size) draws the
+    ' price as a candlestick series of low/high/open/close.
     <Fact>
     Public Sub Candlestick_chart_type_is_drawn_and_saved()
         NewItem("C4 item")
         Dim f = OpenChart()
-        ClickIn(f, f.BarCheckItem4)
+        OverflowClick(f, f.BarCheckItem4)
         WaitFor(Function() TypeOf f.ChartControl1.Series(0).View Is CandleStickSeriesView, "candlestick view")
         Assert.Equal(1, UI(Function() Config.Chart_Type))
+        Assert.Contains("chart_type=1", File.ReadAllText(Data & "QC.ini"))
         CloseForm(f)
     End Sub
 
-    ' C5: the weekly time frame aggregates the year by weeks.
+    ' C5: the weekly time frame (in the toolbar's overflow) aggregates the year by weeks.
     <Fact>
     Public Sub Weekly_time_frame_aggregates_by_week()
         NewItem("C5 item")
         Dim f = OpenChart()
-        ClickIn(f, f.BarCheckItem10)
+        OverflowClick(f, f.BarCheckItem10)
         WaitFor(Function() Diagram(f).AxisX.DateTimeScaleOptions.MeasureUnit = DateTimeMeasureUnit.Week AndAlso Config.Chart_Timeframe = 3, "weekly")
+        Assert.Contains("chart_timeframe=3", File.ReadAllText(Data & "QC.ini"))
         CloseForm(f)
     End Sub
 
@@ -326,14 +342,17 @@ Public Class ChartItemTests
         WaitFor(Function() f.GridView3.IsEditing, "date cell editor")
         Xdotool("type " & typed)
         WaitFor(Function() Controls(f.GridControl2).OfType(Of TextBox).Any(Function(b) b.Text = typed), "date typed")
-        UI(Sub()
-               Dim v = f.GridView3
-               v.SetRowCellValue(v.FocusedRowHandle, "Type", type)
-               v.SetRowCellValue(v.FocusedRowHandle, "Shares", shares)
-               v.SetRowCellValue(v.FocusedRowHandle, "Price", price)
-               v.SetRowCellValue(v.FocusedRowHandle, "Fee", fee)
-               v.UpdateCurrentRow()
-           End Sub)
+        ' Tab goes from cell to cell of the row; Tab from its last cell stores it.
+        Dim n = UI(Function() f.GridView3.RowCount)
+        Xdotool("key Tab")
+        WaitFor(Function() f.GridView3.FocusedColumn.FieldName = "Type" AndAlso Not f.GridView3.IsEditing, "Tab to the type")
+        UI(Sub() f.GridView3.SetRowCellValue(f.GridView3.FocusedRowHandle, "Type", type))
+        For Each v In {shares, price, fee}
+            Xdotool("key Tab")
+            Xdotool("type " & v)
+        Next
+        Xdotool("key Tab Tab Tab Tab")
+        WaitFor(Function() f.GridView3.RowCount = n + 1, "row stored")
     End Sub
 
     ' I4: a sell entered in the transactions grid is stored with negative shares; Delete removes it.

@@ -118,6 +118,8 @@ Public Module App
         For Each d In items.OfType(Of ToolStripDropDownItem)()
             HideMenus(d.DropDownItems)
             d.HideDropDown()
+            ' Mono may leave a menu opened this way in keyboard mode once hidden, taking every key press.
+            GetType(ToolStrip).GetProperty("KeyboardActive", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(d.DropDown, False)
         Next
     End Sub
 
@@ -143,7 +145,7 @@ Public Module App
         Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdotool", args) With {.UseShellExecute = False}).WaitForExit()
     End Sub
 
-    Private Function Descendants(c As Control) As IEnumerable(Of Control)
+    Function Descendants(c As Control) As IEnumerable(Of Control)
         Return {c}.Concat(c.Controls.OfType(Of Control).SelectMany(Function(x) Descendants(x)))
     End Function
 

@@ -310,15 +310,23 @@ Public Class MainWindowTests
         UI(Sub() Start().colDocs1.Visible = False)
     End Sub
 
-    ' J26: copy cell with Ctrl+C in the grid (the window previews its keys) and from the menu.
+    ' J26: copy cell with Ctrl+C in the grid (the window previews its keys) and from the menu. The
+    ' grid is scrolled to its right end: a click on the Security cell goes to that fixed column, not
+    ' to one scrolled under it.
     <Fact>
     Public Sub Copy_cell_puts_text_on_clipboard()
         NewDepot("J26")
         AddItem("J26 item")
-        Focus("J26 item")
-        UI(Sub() Start().GridView1.FocusedColumn = Start().colItem)
-        UI(Sub() Start().GridControl1.Focus())
-        Raise(UI(Function() Start()), "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.C))
+        Dim at = UI(Function()
+                        Dim v = Start().GridView1, c = Start().colItem
+                        Dim hs = Descendants(Start().GridControl1).OfType(Of HScrollBar).First()
+                        hs.Value = hs.Maximum - hs.LargeChange + 1
+                        Dim x = 14 + v.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn).Where(Function(k) k.Visible AndAlso k.Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left AndAlso k.VisibleIndex < c.VisibleIndex).Sum(Function(k) k.Width) + c.Width \ 2
+                        Return New Drawing.Point(x, If(v.OptionsView.ShowGroupPanel, 30, 0) + v.Appearance.HeaderPanel.Font.Height + 8 + (v.Appearance.Row.Font.Height + 6) \ 2)
+                    End Function)
+        MouseClick(UI(Function() Start().GridControl1), at)
+        WaitFor(Function() Start().GridView1.FocusedColumn Is Start().colItem, "Security cell clicked")
+        Xdotool("key ctrl+c")
         WaitFor(Function() Clipboard.GetText() = "J26 item", "clipboard (Ctrl+C)")
         UI(Sub() Clipboard.SetText("-"))
         Click(UI(Function() Start().BarButtonItem51))

@@ -489,6 +489,7 @@ Namespace DevExpress.XtraBars
     Public Class BarItem
         Inherits ComponentModel.Component
         Friend Views As New List(Of ToolStripItem)
+        Private Shared ReadOnly Blank As New Bitmap(16, 16)
         Private _caption As String = "", _hint As String = "", _enabled As Boolean = True
         Private _vis As BarItemVisibility, _paint As BarItemPaintStyle, _pressed As Boolean
         Public Property Name As String = ""
@@ -608,6 +609,8 @@ Namespace DevExpress.XtraBars
             v.Enabled = _enabled
             v.Available = (_vis = BarItemVisibility.Always OrElse _vis = BarItemVisibility.OnlyInRuntime) AndAlso (link Is Nothing OrElse link.Visible)
             Dim img = GetImage()
+            ' A button's missing glyph (no caption beside it) is a blank placeholder, so the link keeps its size.
+            If img Is Nothing AndAlso v.Text = "" AndAlso TypeOf Me Is BarBaseButtonItem Then img = Blank
             v.Image = img
             Dim ps = If(link IsNot Nothing AndAlso link.UserPaint, link.PaintStyle, _paint)
             If TypeOf v.Owner Is ToolStripDropDown Then
@@ -852,7 +855,8 @@ Namespace DevExpress.XtraBars
         Friend Overrides Sub AddViews(target As ToolStripItemCollection, link As BarItemLink, kind As StripKind)
             Dim ps = If(link.UserPaint, link.PaintStyle, PaintStyle)
             Dim caption = kind = StripKind.Menu OrElse ps = BarItemPaintStyle.Caption OrElse ps = BarItemPaintStyle.CaptionGlyph
-            Dim w = If(link.Width > 0, link.Width, If(EditWidth > 0, EditWidth, 100))
+            ' A link's own width is kept in a bar; in a menu the editor is as wide as the item's EditWidth or the default.
+            Dim w = If(link.Width > 0 AndAlso kind <> StripKind.Menu, link.Width, If(EditWidth > 0, EditWidth, 100))
             Dim h As New BarEditHost(Me, link, caption, w)
             Dim v As New ToolStripControlHost(h) With {.Tag = link, .AutoSize = False, .Size = h.Size}
             GC.SuppressFinalize(v) ' Mono's host finalizer disposes the editor on the finalizer thread and crashes
@@ -888,6 +892,7 @@ Namespace DevExpress.XtraBars
             If showCaption Then
                 _lbl = New Label With {.AutoSize = True}
                 Controls.Add(_lbl)
+                AddHandler _lbl.SizeChanged, Sub() Arrange() ' the caption takes the bar's font once it is shown there
             End If
             SetEditor()
         End Sub
@@ -921,6 +926,7 @@ Namespace DevExpress.XtraBars
             End If
             If _item.Edit IsNot Nothing Then
                 _editor = _item.Edit.CreateEditor()
+                _editor.Font = Control.DefaultFont ' an editor draws with its own font, not the bar's menu font
                 Controls.Add(_editor)
                 ShowValue()
                 AddHandler _editor.EditValueChanged, AddressOf EditorChanged
@@ -1065,6 +1071,19 @@ Namespace DevExpress.XtraBars
         ' may take the first).
         Private Shared Sub Overflow(s As ToolStrip, w As Integer, fits As Boolean)
             If Not fits Then s.CanOverflow = True
+            If Not fits AndAlso Not TypeOf s.OverflowButton.DropDown Is ToolStripDropDownMenu Then
+                ' Mono's own overflow drop-down leaves out image-only links and clicks one link off: the
+                ' links that do not fit are shown as a sub menu shows its links.
+                Dim m As New ToolStripDropDownMenu
+                s.OverflowButton.DropDown = m
+                BarBuild.KeepOpen(m)
+                AddHandler m.ItemClicked, Sub(o, e) m.Close(ToolStripDropDownCloseReason.ItemClicked)
+                AddHandler s.OverflowButton.DropDownOpening,
+                    Sub()
+                        BarBuild.Fill(m.Items, s.Items.Cast(Of ToolStripItem).Where(Function(i) i.Placement = ToolStripItemPlacement.Overflow AndAlso TypeOf i.Tag Is BarItemLink).Select(Function(i) CType(i.Tag, BarItemLink)).ToList(), StripKind.Menu)
+                        m.PerformLayout()
+                    End Sub
+            End If
             Dim used = If(s.GripStyle = ToolStripGripStyle.Visible, 10, 0) + s.Padding.Horizontal + If(fits, 0, s.OverflowButton.GetPreferredSize(Size.Empty).Width)
             For Each i As ToolStripItem In s.Items
                 If Not i.Available Then Continue For

@@ -189,6 +189,7 @@ Namespace DevExpress.XtraGrid
                 Return HitArea.GroupPanel
             End If
             For Each t In _cols
+                If t.Item1.Fixed <> FixedStyle.Left AndAlso p.X < _x0 + _fixedW Then Continue For ' under the fixed columns
                 If p.X >= t.Item2 AndAlso p.X < t.Item2 + t.Item3 Then col = t.Item1
             Next
             If p.Y < RowsTop Then
@@ -795,6 +796,19 @@ Namespace DevExpress.XtraGrid
         End Function
 
         Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+            If _view IsNot Nothing AndAlso (keyData = Keys.Tab OrElse keyData = (Keys.Shift Or Keys.Tab)) Then
+                ' Tab moves to the next cell of the row (Shift+Tab to the one before), on to the next row at its end.
+                If Editor IsNot Nothing AndAlso Not CloseEditor(True) Then Return True
+                Dim shown = _view.ShownColumns, d = If(keyData = Keys.Tab, 1, -1), i = shown.IndexOf(_view.FocusedColumn) + d
+                If shown.Count = 0 Then Return True
+                If i < 0 OrElse i >= shown.Count Then
+                    If d > 0 AndAlso _view.FocusedRowHandle = GridControl.NewItemRowHandle Then _view.UpdateCurrentRow() Else MoveFocus(d)
+                    i = If(d > 0, 0, shown.Count - 1)
+                End If
+                _view.FocusedColumn = shown(i)
+                MakeColumnVisible(shown(i))
+                Return True
+            End If
             If Editor IsNot Nothing Then
                 Select Case keyData
                     Case Keys.Enter
