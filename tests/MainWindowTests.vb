@@ -321,6 +321,7 @@ Public Class MainWindowTests
                         Dim v = Start().GridView1, c = Start().colItem
                         Dim hs = Descendants(Start().GridControl1).OfType(Of HScrollBar).First()
                         hs.Value = hs.Maximum - hs.LargeChange + 1
+                        Application.DoEvents() ' drawn, as the user sees it before the click
                         Dim x = 14 + v.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn).Where(Function(k) k.Visible AndAlso k.Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left AndAlso k.VisibleIndex < c.VisibleIndex).Sum(Function(k) k.Width) + c.Width \ 2
                         Return New Drawing.Point(x, If(v.OptionsView.ShowGroupPanel, 30, 0) + v.Appearance.HeaderPanel.Font.Height + 8 + (v.Appearance.Row.Font.Height + 6) \ 2)
                     End Function)
