@@ -47,7 +47,7 @@ Public Class ChartItemTests
 
     ' The toolbar or menu entry of a bar item in a window; the menus on its way are opened (they fill when they open).
     Private Function Entry(f As Form, item As DevExpress.XtraBars.BarItem) As ToolStripItem
-        Return Find(Controls(f).OfType(Of ToolStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)), item)
+        Return Find(Descendants(f).OfType(Of ToolStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)), item)
     End Function
 
     Private Function Find(items As IEnumerable(Of ToolStripItem), item As DevExpress.XtraBars.BarItem) As ToolStripItem
@@ -65,7 +65,7 @@ Public Class ChartItemTests
     End Function
 
     Private Sub HideMenus(f As Form)
-        For Each d In Controls(f).OfType(Of ToolStrip).SelectMany(Function(s) s.Items.OfType(Of ToolStripDropDownItem))
+        For Each d In Descendants(f).OfType(Of ToolStrip).SelectMany(Function(s) s.Items.OfType(Of ToolStripDropDownItem))
             d.HideDropDown()
         Next
     End Sub
@@ -89,13 +89,9 @@ Public Class ChartItemTests
         MouseClick(s.OverflowButton.DropDown, UI(Function() New Drawing.Point(v.Bounds.X + v.Width \ 2, v.Bounds.Y + v.Height \ 2)))
     End Sub
 
-    Private Function Controls(c As Control) As IEnumerable(Of Control)
-        Return {c}.Concat(c.Controls.OfType(Of Control).SelectMany(Function(x) Controls(x)))
-    End Function
-
     ' The editor a bar edit item shows in a window's toolbar or menu (the menu is left open).
     Private Function BarEditor(f As Form, item As DevExpress.XtraBars.BarEditItem) As DevExpress.XtraEditors.BaseEdit
-        Return UI(Function() Controls(CType(Entry(f, item), ToolStripControlHost).Control).OfType(Of DevExpress.XtraEditors.BaseEdit).First())
+        Return UI(Function() Descendants(CType(Entry(f, item), ToolStripControlHost).Control).OfType(Of DevExpress.XtraEditors.BaseEdit).First())
     End Function
 
     Private Function Diagram(f As QC3x.Chart) As XYDiagram
@@ -134,7 +130,7 @@ Public Class ChartItemTests
         Assert.Equal(Today.AddMonths(-3), UI(Function() CDate(f.BarEditItem1.EditValue).Date))
         Assert.Contains("chart_range=4", File.ReadAllText(Data & "QC.ini"))
         ' A start typed into From (keys, then Return) redraws from it; the box shows the date whole.
-        Dim box = UI(Function() Controls(BarEditor(f, f.BarEditItem1)).OfType(Of TextBox).First())
+        Dim box = UI(Function() Descendants(BarEditor(f, f.BarEditItem1)).OfType(Of TextBox).First())
         Assert.True(UI(Function() TextRenderer.MeasureText(box.Text, box.Font).Width <= box.ClientSize.Width), "date cut off")
         MouseClick(box)
         Xdotool("key ctrl+a")
@@ -341,7 +337,7 @@ Public Class ChartItemTests
         Dim typed = Today.AddDays(-3).ToString("d")
         WaitFor(Function() f.GridView3.IsEditing, "date cell editor")
         Xdotool("type " & typed)
-        WaitFor(Function() Controls(f.GridControl2).OfType(Of TextBox).Any(Function(b) b.Text = typed), "date typed")
+        WaitFor(Function() Descendants(f.GridControl2).OfType(Of TextBox).Any(Function(b) b.Text = typed), "date typed")
         ' Tab goes from cell to cell of the row; Tab from its last cell stores it.
         Dim n = UI(Function() f.GridView3.RowCount)
         Xdotool("key Tab")
@@ -539,7 +535,7 @@ Public Class ChartItemTests
                f.XtraTabControl1.SelectedTabPage = f.XtraTabPage5
                f.TextEdit2.Text = "I13 doc"
            End Sub)
-        MouseClick(UI(Function() Controls(f.ButtonEdit1).OfType(Of Button).First()))
+        MouseClick(UI(Function() Descendants(f.ButtonEdit1).OfType(Of Button).First()))
         FileDialog(Data & "I13.txt")
         WaitFor(Function() f.SimpleButton18.Enabled, "file chosen")
         MouseClick(f.SimpleButton18) ' right after the file dialog closed

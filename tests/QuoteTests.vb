@@ -281,14 +281,11 @@ Public Class QuoteTests
         Assert.InRange(ids.Sum(Function(id) Quotes(id)), 1, 19)
     End Sub
 
-    ' A click of the mouse's left button at that point of the screen.
+    ' A click of the mouse's left button at that point of the screen, at once (MouseClick would wait
+    ' for the running update to end).
     Private Shared Sub Mouse(p As Drawing.Point)
-        Process.Start("xdotool", "mousemove --sync " & p.X & " " & p.Y & " click 1").WaitForExit()
+        Xdotool("mousemove --sync " & p.X & " " & p.Y & " click 1")
     End Sub
-
-    Private Shared Function Descendants(c As Control) As IEnumerable(Of Control)
-        Return {c}.Concat(c.Controls.OfType(Of Control).SelectMany(Function(x) Descendants(x)))
-    End Function
 
     ' J6: loading the history of a portfolio reads Yahoo's CSV for each of its items.
     <Fact>

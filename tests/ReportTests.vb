@@ -5,10 +5,6 @@ Imports QC3x
 Public Class ReportTests
     Private Shared ReportDepot As Integer
 
-    Private Shared Function All(c As Control) As IEnumerable(Of Control)
-        Return {c}.Concat(c.Controls.OfType(Of Control).SelectMany(Function(x) All(x)))
-    End Function
-
     ' A portfolio made through the program (J9) with its tab selected: the stock <isin>1 bought 10 at
     ' 30 twenty days ago and the hidden ETF <isin>2 bought 5 at 30, both quoted 40 ten days ago, in EUR.
     Private Shared Function Depot(name As String, isin As String) As Integer
@@ -46,8 +42,8 @@ Public Class ReportTests
     Private Shared Sub PickFile(file As String)
         Dim d = WaitForm(Of Form)("DialogForm")
         Dim ok = UI(Function()
-                        All(d).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                        Return All(d).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save")
+                        Descendants(d).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                        Return Descendants(d).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save")
                     End Function)
         Post(Sub() ok.PerformClick())
     End Sub
@@ -68,7 +64,7 @@ Public Class ReportTests
     ' Clicks the nav bar link of a report item.
     Private Shared Sub Nav(f As report, item As DevExpress.XtraNavBar.NavBarItem)
         UI(Sub()
-               Dim l = All(f).OfType(Of LinkLabel).First(Function(x) x.Text = item.Caption)
+               Dim l = Descendants(f).OfType(Of LinkLabel).First(Function(x) x.Text = item.Caption)
                GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {New LinkLabelLinkClickedEventArgs(l.Links(0))})
            End Sub)
     End Sub
