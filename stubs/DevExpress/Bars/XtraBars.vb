@@ -1073,7 +1073,8 @@ Namespace DevExpress.XtraBars
             If Not fits Then s.CanOverflow = True
             If Not fits AndAlso Not TypeOf s.OverflowButton.DropDown Is ToolStripDropDownMenu Then
                 ' Mono's own overflow drop-down leaves out image-only links and clicks one link off: the
-                ' links that do not fit are shown as a sub menu shows its links.
+                ' links that do not fit are shown as a sub menu shows its links. A click closes it
+                ' itself, as Mono closes only the drop-downs of the strip's items.
                 Dim m As New ToolStripDropDownMenu
                 s.OverflowButton.DropDown = m
                 BarBuild.KeepOpen(m)
