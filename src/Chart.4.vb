@@ -163,11 +163,11 @@ Partial Public Class Chart
 
         cmd.CommandText = "SELECT  Min(QuoteDate) frOM Hist WHERE ID=@ID"
         cmd.Parameters.AddWithValue("@ID", ID)
-        con.Open()
         Try
             ' The 20-year default is set first so it stays if the query fails. With no rows the
             ' scalar is DBNull, the cast to Date throws, and the catch keeps the default.
             datefromSQL = DateAdd(DateInterval.Year, -20, Now)
+            con.Open()
             datefromSQL = cmd.ExecuteScalar
         Catch ex As Exception
 
@@ -560,19 +560,25 @@ Partial Public Class Chart
 
         Dim Max_MA5_MA38_MA90_MA200 As Double
         Dim Min_MA5_MA38_MA90_MA200 As Double
-        con.Open()
-        cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("@ID", ID)
-        cmd.Parameters.AddWithValue("@From", datefrom)
-        cmd.Parameters.AddWithValue("@To", dateto)
-        ' Y extremes for the visible period only (datefrom, not datefrom2), taken as the larger of
-        ' MAX(Quote) and MAX(High). Coalesce makes the result 0 when there are no rows. Because of
-        ' QuoteDate>@From, a row stamped exactly at datefrom is not counted.
-        cmd.CommandText = "SELECT (SELECT Coalesce(MAX(MyMaxName),0) FROM ( VALUES (MAX(Quote)),(MAX(High))) MyAlias(MyMaxName)) FROM Hist WHERE ID=@ID AND QuoteDate>@From AND QuoteDate<=@To"
-        Max_MA5_MA38_MA90_MA200 = cmd.ExecuteScalar
-        cmd.CommandText = "SELECT (SELECT Coalesce(MIN(MyMaxName),0) FROM ( VALUES (MIN(Quote)),(MIN(Low))) MyAlias(MyMaxName)) FROM Hist WHERE ID=@ID AND QuoteDate>@From AND QuoteDate<=@To"
-        Min_MA5_MA38_MA90_MA200 = cmd.ExecuteScalar
-        con.Close()
+        Try
+            con.Open()
+            cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("@ID", ID)
+            cmd.Parameters.AddWithValue("@From", datefrom)
+            cmd.Parameters.AddWithValue("@To", dateto)
+            ' Y extremes for the visible period only (datefrom, not datefrom2), taken as the larger of
+            ' MAX(Quote) and MAX(High). Coalesce makes the result 0 when there are no rows. Because of
+            ' QuoteDate>@From, a row stamped exactly at datefrom is not counted.
+            cmd.CommandText = "SELECT (SELECT Coalesce(MAX(MyMaxName),0) FROM ( VALUES (MAX(Quote)),(MAX(High))) MyAlias(MyMaxName)) FROM Hist WHERE ID=@ID AND QuoteDate>@From AND QuoteDate<=@To"
+            Max_MA5_MA38_MA90_MA200 = cmd.ExecuteScalar
+            cmd.CommandText = "SELECT (SELECT Coalesce(MIN(MyMaxName),0) FROM ( VALUES (MIN(Quote)),(MIN(Low))) MyAlias(MyMaxName)) FROM Hist WHERE ID=@ID AND QuoteDate>@From AND QuoteDate<=@To"
+            Min_MA5_MA38_MA90_MA200 = cmd.ExecuteScalar
+            con.Close()
+        Catch ex As Exception
+            If con.State = ConnectionState.Open Then con.Close()
+            DrawingChart = False
+            Throw
+        End Try
 
         SqlDataAdapter1.SelectCommand.Parameters.Clear()
         SqlDataAdapter1.SelectCommand.Parameters.AddWithValue("@ID", ID)
@@ -726,6 +732,7 @@ Partial Public Class Chart
                     Min_MA5_MA38_MA90_MA200 = Math.Min(Min_MA5_MA38_MA90_MA200, cmd.ExecuteScalar)
                     con.Close()
                 Catch ex As Exception
+                    If con.State = ConnectionState.Open Then con.Close()
                     LogExc(ex)
                 End Try
 
