@@ -151,7 +151,7 @@ Partial Public Class Chart
                     Charty.Series("MiddleBand").Points.Add(New SeriesPoint(spm.Argument, New Double() {AverageValue}))
                     ' Population standard deviation from the running sums: sqrt(N*Σx² − (Σx)²)/N.
                     ' For N=2 and prices 10 and 12, Σx=22 and Σx²=244, so sqrt(488−484)/2 = 1.
-                    Dim BetragAbw As Double = (Math.Sqrt((Config.Chart_BB_Days * Standarddev) - (MeanValue * MeanValue))) / Config.Chart_BB_Days
+                    Dim BetragAbw As Double = (Math.Sqrt(Math.Max(0, (Config.Chart_BB_Days * Standarddev) - (MeanValue * MeanValue)))) / Config.Chart_BB_Days
                     ' Bands are the average ± factor × deviation. With an average of 11, a
                     ' deviation of 1 and a factor of 2, they are 13 and 9.
                     Charty.Series("UpperBand").Points.Add(New SeriesPoint(spm.Argument, New Double() {AverageValue + (BetragAbw * Config.Chart_BB_Factor)}))
@@ -270,9 +270,11 @@ Partial Public Class Chart
                 End Select
             End While
         Catch E As Exception
+            LogExc(E)
         Finally
             If READER1 IsNot Nothing Then READER1.Close()
             con.Close()
+            con2.Close()
         End Try
     End Sub
     Private Sub Chart_Resize(sender As Object, e As EventArgs) Handles Me.Resize
