@@ -377,10 +377,9 @@ Partial Public Class Chart
                         view.LineMarkerOptions.BorderVisible = False
                     End If
 
-                    ' In modes 1 and 2 this statement can fail on a series that is missing or left
-                    ' over. On Error Resume Next then skips to the next statement, so the drag and
-                    ' capture are still released.
-                    cSeries.View = view
+                    ' Modes 1 and 2 draw constant lines and own no series, so the view of an
+                    ' earlier series is left alone there. The drag and capture are still released.
+                    If drawmode <> 1 And drawmode <> 2 Then cSeries.View = view
                     dragging = False
                     ChartControl1.Capture = False
                 Case 1
