@@ -448,7 +448,7 @@ Partial Public Class Chart
                 ' therefore follows what Start shows.
                 Dim fid As Int64 = Start.GridView1.GetRowCellValue(i, Start.colID)
 
-                If fid <> Index Then
+                If fid <> Index AndAlso bmcount < Config.Chart_BMmax Then
                     IndexBenchmarkList.Add(fid)
                     bmcount += 1
                 End If
