@@ -56,6 +56,8 @@ Partial Public Class Configform
                     LogExc(ex2)
                 End Try
 
+            Else
+                LogExc(ex)
             End If
         Catch ex As Exception
             LogExc(ex)
