@@ -52,6 +52,11 @@ L2:
                 import_counter = import_counter + 1
                 work_part = ""
             End If
+            If InStr(1, work_string, "]") = 0 Then
+                import_array(import_counter) = work_string
+                work_string = ""
+                GoTo L1
+            End If
             import_array(import_counter) = Mid(work_string, 1,
                                                     InStr(1, work_string, "]"))
             work_string = Mid(work_string, InStr(1, work_string, "]") + 1)
