@@ -55,6 +55,7 @@ Partial Public Class Configform
         Dim Month As Byte
         Dim Year As Integer
         Dim datefound As Boolean
+        Dim timefound As Boolean
         Dim item As QCDataSet.ItemsRow
         Dim nocheck As Boolean
         Dim I As Integer
@@ -209,6 +210,7 @@ Partial Public Class Configform
                 Dim Year0 As Integer = 2000
 
                 datefound = False
+                timefound = False
                 errorString = ""
 
 
@@ -435,7 +437,11 @@ Partial Public Class Configform
                                 ' A month is accepted either as a number or as a three-letter
                                 ' English abbreviation. Anything else becomes 0 and is rejected
                                 ' below.
-                                If IsNumeric(fieldValue) Then Month = fieldValue Else Month = 0
+                                Try
+                                    If IsNumeric(fieldValue) Then Month = fieldValue Else Month = 0
+                                Catch ex As Exception
+                                    Month = 0
+                                End Try
                                 Select Case fieldValue
                                     Case "Jan"
                                         Month = 1
@@ -497,6 +503,7 @@ Partial Public Class Configform
                                 Try
                                     test = CByte(fieldValue)
                                     Hour = test
+                                    timefound = True
                                     If test < 0 Or test > 24 Then
                                         errorString = q(258) + " - " + key + ": " + fieldValue
                                         GoTo NextLine
@@ -510,6 +517,7 @@ Partial Public Class Configform
                                 Try
                                     test = CByte(fieldValue)
                                     Minute = test
+                                    timefound = True
                                     If test < 0 Or test >= 60 Then
                                         errorString = q(258) + " - " + key + ": " + fieldValue
                                         GoTo NextLine
@@ -543,7 +551,10 @@ Partial Public Class Configform
                         ' split parts. Any part absent from the template defaults to 1.1.2000. An
                         ' impossible date such as 31.2 is only logged; the quote is still stored
                         ' with Value_date unchanged.
+                        If timefound Then QuoteValue.Value_date = Format(Hour, "00") + ":" + Format(Minute, "00")
                         QuoteValue.Value_date = QuoteValue.Value_date + " " + CDate(CStr(day) + "." + CStr(month0) + "." + CStr(Year0))
+                    ElseIf timefound Then
+                        QuoteValue.Value_date = QuoteValue.Value_date + " " + Format(Hour, "00") + ":" + Format(Minute, "00")
                     End If
 
                 Catch ex As Exception
@@ -594,8 +605,8 @@ Partial Public Class Configform
                             Try
                                 conn.Open()
 
-                                ' The placeholder name 'QCnew' lets the new row's ID be found by
-                                ' the select below. The row is then renamed to the parsed name.
+                                ' The row carries the placeholder name 'QCnew' until the select below has read
+                                ' its ID (@@IDENTITY, this connection's insert). It is then renamed to the parsed name.
                                 sqlcmd.CommandText = "Insert Items (DepotID,Item,WKN, ISIN, TICKER, CurID,Hide,Skip,ExcludeFromExport) Values (" + DepotID.ToString + ", 'QCnew', @WKN, @ISIN, @TICKER,0,0,0,0)"
                                 sqlcmd.Parameters.Clear()
                                 sqlcmd.Parameters.AddWithValue("@WKN", wkn)
@@ -603,7 +614,7 @@ Partial Public Class Configform
                                 sqlcmd.Parameters.AddWithValue("@TICKER", ticker)
                                 test = sqlcmd.ExecuteNonQuery
                                 sqlcmd.Parameters.Clear()
-                                sqlcmd.CommandText = "Select ID FROM Items WHERE ITEM='QCnew'"
+                                sqlcmd.CommandText = "Select ID FROM Items WHERE ID=@@IDENTITY"
                                 newID = sqlcmd.ExecuteScalar
                                 sqlcmd.CommandText = "Update Items SET Item=@Item WHERE ID=" + newID.ToString
                                 sqlcmd.Parameters.AddWithValue("@Item", name)
@@ -611,6 +622,7 @@ Partial Public Class Configform
                                 Start.ItemsTableAdapter.Fill(Start.QCDataSet.Items)
                             Catch ex As Exception
                                 LogExc(ex)
+                                GoTo NextLine
                             Finally
                                 sqlcmd.Parameters.Clear()
                                 conn.Close()
