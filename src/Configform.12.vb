@@ -289,9 +289,9 @@ Partial Public Class Configform
                 Log(q(401))
 
                 cn.Open()
-                ' Deletes everything after midnight that starts tomorrow. Run on 5 March, it
-                ' removes quotes later than 6 March 00:00:00, so today's quotes stay.
-                cmd.CommandText = "DELETE FROM Hist WHERE QuoteDate >'" & Format(DateAdd(DateInterval.Day, 1, Now), "yyyyMMdd 00:00:00") & "'"
+                ' Deletes everything from the midnight that starts tomorrow. Run on 5 March, it
+                ' removes quotes from 6 March 00:00:00 on, so today's quotes stay.
+                cmd.CommandText = "DELETE FROM Hist WHERE QuoteDate >='" & Format(DateAdd(DateInterval.Day, 1, Now), "yyyyMMdd 00:00:00") & "'"
                 Log(cmd.ExecuteNonQuery.ToString & " " & q(130))
 
 
@@ -332,7 +332,7 @@ Partial Public Class Configform
 
         Log(q(423))
 
-        ' A failure to open the connection ends here with no log entry and no ResultClick.
+        ' A failure to open the connection ends here with a log entry and no ResultClick.
         Try
 
             cn.Open()
@@ -398,6 +398,7 @@ Partial Public Class Configform
 
             ResultClick()
         Catch ex As Exception
+            LogExc(ex)
         Finally
             cn.Close()
         End Try
@@ -703,13 +704,13 @@ Partial Public Class Configform
                 cn.Open()
 
                 If d = 0 Then
-                    ' Both bounds are strict. For 1 March to 3 March it deletes quotes after 1
-                    ' March 00:00:00 and before 3 March 23:59:59; rows exactly on those instants
-                    ' stay.
-                    cmd.CommandText = "DELETE FROM Hist WHERE QuoteDate >'" & Format(DateEdit5.DateTime, "yyyyMMdd 00:00:00") & "' AND QuoteDate <'" & Format(DateEdit6.DateTime, "yyyyMMdd 23:59:59") & "'"
+                    ' The lower bound is inclusive and the upper strict. For 1 March to 3 March it
+                    ' deletes quotes from 1 March 00:00:00 and before 3 March 23:59:59; rows exactly
+                    ' on the upper instant stay.
+                    cmd.CommandText = "DELETE FROM Hist WHERE QuoteDate >='" & Format(DateEdit5.DateTime, "yyyyMMdd 00:00:00") & "' AND QuoteDate <'" & Format(DateEdit6.DateTime, "yyyyMMdd 23:59:59") & "'"
                 Else
                     ' Limits the delete to items whose DepotID matches the selected tab.
-                    cmd.CommandText = "DELETE FROM Hist WHERE QuoteDate >'" & Format(DateEdit5.DateTime, "yyyyMMdd 00:00:00") & "' AND QuoteDate <'" & Format(DateEdit6.DateTime, "yyyyMMdd 23:59:59") & "' AND (ID IN (SELECT ID FROM Items WHERE DepotID = " & d & "))"
+                    cmd.CommandText = "DELETE FROM Hist WHERE QuoteDate >='" & Format(DateEdit5.DateTime, "yyyyMMdd 00:00:00") & "' AND QuoteDate <'" & Format(DateEdit6.DateTime, "yyyyMMdd 23:59:59") & "' AND (ID IN (SELECT ID FROM Items WHERE DepotID = " & d & "))"
                 End If
 
                 result = cmd.ExecuteNonQuery
