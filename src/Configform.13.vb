@@ -129,10 +129,13 @@ Partial Public Class Configform
             NoSaveConfig = True
             ' The backup is written before the original is deleted. A backup with the same name,
             ' from a second click within the same second, makes File.Copy throw.
+            Err.Clear()
             File.Copy(file_Ini, neu)
-            Log(file_Ini & " ---> " & neu)
-            File.Delete(file_Ini)
-            Log(file_Ini & " " & q(468) & ".")
+            If Err.Number = 0 Then
+                Log(file_Ini & " ---> " & neu)
+                File.Delete(file_Ini)
+                Log(file_Ini & " " & q(468) & ".")
+            End If
             ResultClick()
             Application.Exit()
         End If
@@ -194,19 +197,28 @@ Partial Public Class Configform
             NoSaveLayout = True
             ' The files are handled in turn, layout, then panels, then transgrid, each copied
             ' before it is deleted.
+            Err.Clear()
             File.Copy(file_Layout, f)
-            Log(file_Layout & " ---> " & f)
-            File.Delete(file_Layout)
-            Log(file_Layout & " " & q(468) & ".")
+            If Err.Number = 0 Then
+                Log(file_Layout & " ---> " & f)
+                File.Delete(file_Layout)
+                Log(file_Layout & " " & q(468) & ".")
+            End If
+            Err.Clear()
             File.Copy(file_LayoutPanels, neu)
-            Log(file_LayoutPanels & " ---> " & neu)
-            File.Delete(file_LayoutPanels)
-            Log(file_LayoutPanels & " " & q(468) & ".")
+            If Err.Number = 0 Then
+                Log(file_LayoutPanels & " ---> " & neu)
+                File.Delete(file_LayoutPanels)
+                Log(file_LayoutPanels & " " & q(468) & ".")
+            End If
 
+            Err.Clear()
             File.Copy(file_Layout_Transgrid, g)
-            Log(file_Layout_Transgrid & " ---> " & g)
-            File.Delete(file_Layout_Transgrid)
-            Log(file_Layout_Transgrid & " " & q(468) & ".")
+            If Err.Number = 0 Then
+                Log(file_Layout_Transgrid & " ---> " & g)
+                File.Delete(file_Layout_Transgrid)
+                Log(file_Layout_Transgrid & " " & q(468) & ".")
+            End If
 
             ResultClick()
             Application.Exit()
