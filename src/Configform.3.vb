@@ -34,9 +34,10 @@ Partial Public Class Configform
 
         Config.UseProxy = UseProxyCheckEdit.Checked
         Config.ProxyName = Trim(ProxyNameTextEdit.Text)
-        ' The port text must parse as an integer. CInt raises an exception otherwise, and nothing
-        ' after this line is saved or applied.
-        Config.ProxyPort = CInt(ProxyPortTextEdit.Text)
+        ' The port is taken only when the text parses as an integer. Otherwise the previous port
+        ' is kept.
+        Dim proxyPort As Integer
+        If Integer.TryParse(Trim(ProxyPortTextEdit.Text), proxyPort) Then Config.ProxyPort = proxyPort
         Config.ProxyUsername = Trim(ProxyUsernameTextEdit.Text)
         Config.ProxyPassword = Trim(ProxyPasswordTextEdit.Text)
         Config.autoupdate24 = RadioGroup4.EditValue
@@ -225,11 +226,12 @@ Partial Public Class Configform
                     ' Despite its name, oldpath holds the target folder typed by the user, not the
                     ' current QCpath.
                     oldpath = ButtonEdit12.Text
+                    If Not oldpath.EndsWith("\") Then oldpath &= "\"
                     ' All files opened with FileOpen are closed before anything in the data folder
                     ' is copied.
                     FileClose()
-                    ' The folder and file name are joined without a separator, so the target text
-                    ' must end with a backslash. For example, "D:\Data\" plus "QC.ini" gives
+                    ' The folder and file name are joined without a separator, so a backslash is
+                    ' appended to the target above when missing. For example, "D:\Data\" plus "QC.ini" gives
                     ' "D:\Data\QC.ini".
                     If File.Exists(file_Ini) Then File.Copy(file_Ini, oldpath & "QC.ini", True)
                     If File.Exists(file_Layout) Then File.Copy(file_Layout, oldpath & "Layout.xml", True)
