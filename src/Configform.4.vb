@@ -25,6 +25,7 @@ Partial Public Class Configform
         ' True only once SET ONLINE succeeds; a failing path check afterwards does not change the
         ' result.
         moveDB = False
+        Dim isOffline As Boolean = False
         Try
             Log("Start Moving Database...")
             List_DBs()
@@ -35,7 +36,9 @@ Partial Public Class Configform
                 Dim retun = comm.ExecuteNonQuery()
             Catch ex As Exception
                 LogExc(ex)
+                Return False
             End Try
+            isOffline = True
             Log("DB " & DB & " is offline")
             'copy Datafiles
             System.IO.File.Copy(Von & file_DB_short & ".mdf", Nach & file_DB_short & ".mdf", True)
@@ -63,6 +66,23 @@ Partial Public Class Configform
             End Try
         Catch ex As Exception
             LogExc(ex)
+            If isOffline Then
+                Try
+                    comm.CommandText = "ALTER DATABASE " & dbName & " MODIFY FILE ( NAME = " & dbName & " , FILENAME = '" & Replace(Von & file_DB_short & ".mdf", "'", "''") & "' )"
+                    comm.ExecuteNonQuery()
+                    comm.CommandText = "ALTER DATABASE " & dbName & " MODIFY FILE ( NAME = " & dbLogName & " , FILENAME = '" & Replace(Von & file_DB_short & "_log.LDF", "'", "''") & "' )"
+                    comm.ExecuteNonQuery()
+                Catch ex2 As Exception
+                    LogExc(ex2)
+                End Try
+                Try
+                    comm.CommandText = "ALTER DATABASE " & dbName & " SET ONLINE"
+                    comm.ExecuteNonQuery()
+                    Log("DB " & DB & " is online")
+                Catch ex3 As Exception
+                    LogExc(ex3)
+                End Try
+            End If
         Finally
             conn.Close()
         End Try
