@@ -133,7 +133,7 @@ Partial Public Class Configform
 
         Try
             cmd.CommandText = "SELECT Quote, QuoteDate FROM CurHist WHERE (CurID =" + CStr(curid) + " ) AND QuoteDate=(Select Max(QuoteDate) FROM CurHist WHERE (CurID = " + CStr(curid) + " )) Order by QuoteDate Desc"
-            Dim myReader As SqlDataReader
+            Dim myReader As SqlDataReader = Nothing
             Dim quote As Double
             Dim quotedate As Date
             Dim firstdate As Date
@@ -148,9 +148,11 @@ Partial Public Class Configform
                 myReader.Read()
                 quote = myReader.Item(0)
                 quotedate = myReader.Item(1)
+            Catch ex As SqlException
+                Subs.LogExc(ex)
             Catch ex As Exception
             Finally
-                myReader.Close()
+                If myReader IsNot Nothing Then myReader.Close()
                 cn.Close()
             End Try
             cmd.CommandText = "SELECT Quote, QuoteDate FROM CurHist WHERE (CurID =" + CStr(curid) + " ) AND QuoteDate=(Select Min(QuoteDate) FROM CurHist WHERE (CurID = " + CStr(curid) + " )) Order by QuoteDate Desc"
@@ -162,7 +164,7 @@ Partial Public Class Configform
                 firstdate = myReader.Item(1)
             Catch ex As Exception
             Finally
-                myReader.Close()
+                If myReader IsNot Nothing Then myReader.Close()
                 cn.Close()
             End Try
 
@@ -307,10 +309,13 @@ Partial Public Class Configform
             End If
         Catch ex As SqlClient.SqlException
             ' SQL Server error 2601 is a duplicate key in a unique index, here a second quote for
-            ' the same key. Only that number gets a message. Other SQL errors skip logging and the
-            ' reload below.
+            ' the same key. Only that number gets a message. Other SQL errors are logged and the
+            ' table is reloaded.
             If ex.Number = 2601 Then ' violation of unique constraint
                 Subs.LogErr(q(435))
+            Else
+                Subs.LogExc(ex)
+                Me.CurHistTableAdapter.Fill(C_QCDataset.CurHist)
             End If
         Catch ex As Exception
             Subs.LogExc(ex)
@@ -558,6 +563,7 @@ Partial Public Class Configform
             Try
                 ' Inverted sources quote the other direction, so the stored value is the
                 ' reciprocal rounded to 5 places: 1.085 becomes 0.92166.
+                If CurQuote = 0 Then Throw New DivideByZeroException()
                 CurQuote = Math.Round(1 / CurQuote, 5)
             Catch ex As Exception
                 myError = ex.Message
@@ -609,6 +615,10 @@ ErrExit:
         ' and stops at the first other character: Val("1234.56 EUR") gives 1234.56. Text with no
         ' leading number gives 0 rather than an error.
         Quote = Val(sub_str)
+        If Quote = 0 Then
+            myerror = q(163) + " (" + q(185) + "): " + sub_str
+            GoTo ErrExit
+        End If
         myerror = ""
 
 ErrExit:
