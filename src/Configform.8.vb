@@ -64,7 +64,7 @@ Partial Public Class Configform
         ' One row per segment, and each segment uses at least one template character. Column 1
         ' holds the segment's length in the preview, and column 2 is 1 for a filled placeholder
         ' and 0 for a literal character.
-        ReDim Fieldspos(Len(deffile) - 1, 2)
+        ReDim Fieldspos(Len(deffile), 2)
         Dim c As Integer
 
         Dim Ordertext As String = ""
@@ -76,6 +76,7 @@ Partial Public Class Configform
             ' Stays 0 when no tag starts at fs, which marks the character as literal text.
             Dim Changes As Integer = 0
             c = c + 1
+            Ordertext = ""
 
             Dim Fieldpos As Integer = Fieldspos(1, 2)
 
@@ -88,9 +89,9 @@ Partial Public Class Configform
                 ' remaining checks in this pass cannot match again. Every tag includes its closing
                 ' bracket, so [&Open] never matches the start of [&Open.Int].
                 fs = fs + Len(s) - 1
-                ' The recorded length is that of vbCrLf, two characters, to match what was
-                ' appended.
-                Fieldspos(c, 1) = Len(vbCrLf)
+                ' The box stores the line break as a single character, so the recorded length
+                ' is 1 to match what it holds.
+                Fieldspos(c, 1) = 1
                 Fieldspos(c, 2) = 1
                 Changes = 1
             End If
