@@ -416,9 +416,13 @@ Partial Public Class Configform
 
                     Else
                         ' A literal that does not match at position m is skipped without an error,
-                        ' and m stays where it is. A separator that is only spaces trims to "" and
-                        ' always matches with zero length.
-                        If Trim(index_Tmp(i)) = Mid(Header, m, Len(Trim(index_Tmp(i)))) Then
+                        ' and m stays where it is. A separator that is only spaces is compared
+                        ' untrimmed, and m moves past it when it matches.
+                        If Trim(index_Tmp(i)) = "" Then
+                            If index_Tmp(i) = Mid(Header, m, Len(index_Tmp(i))) Then
+                                m = m + Len(index_Tmp(i))
+                            End If
+                        ElseIf Trim(index_Tmp(i)) = Mid(Header, m, Len(Trim(index_Tmp(i)))) Then
                             RichTextBox3.SelectionStart = m - 1
                             RichTextBox3.SelectionLength = Len(Trim(index_Tmp(i)))
                             RichTextBox3.SelectionColor = System.Drawing.Color.Red
