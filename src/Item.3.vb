@@ -122,8 +122,8 @@ Partial Public Class Item
         ' Errors here, e.g. a ServerID not found in Servers, are skipped so a bad lookup never
         ' stops editing.
         On Error Resume Next
-        ' No server chosen: clear the note and reset the colour.
-        If IsDBNull(ServerIDLookUpEdit.EditValue) Then
+        ' No server chosen, or it is not in Servers: clear the note and reset the colour.
+        If IsDBNull(ServerIDLookUpEdit.EditValue) OrElse I_QCDataset.Servers.FindByServerID(ServerIDLookUpEdit.EditValue) Is Nothing Then
             Label18.Text = ""
             ServerIDLookUpEdit.BackColor = Color.White
         Else
