@@ -35,6 +35,7 @@ Partial Public Class Item
         ' form is disabled, so it cannot start a second run.
         Me.Enabled = False
         Me.Cursor = Cursors.WaitCursor
+        Try
 
         Source = Start.QCDataSet.Items.FindByID(rowi.Id).HistSource
         CurS = Start.QCDataSet.Currencies.FindByCurID(rowi.CurID).Currency
@@ -255,6 +256,7 @@ Ariva4:     Do
                 address2 = "https://www.ariva.de/quote/historic.m?a=" & Symb & "&go=1&boerse_id=" & ExchString & "&month=" & Format(DateS, "yyyy-MM-dd") & "&currency=" & CurS & "&clean_split=1&clean_bezug=1"
                 Log("URL=" & address2)
                 S1 = DL2(address2, S3)
+                If S1 <> "" Then LogErr("Ariva Hist Download " & S1) : GoTo StockWorldHist
                 ' Quotes are stripped, so the markers and fixed offsets below (+13, +8) count
                 ' characters in the unquoted markup.
                 S3 = Replace(S3, """", "")
@@ -536,6 +538,10 @@ Fine:
         Me.Cursor = Cursors.Default
         Me.Enabled = True
         Start.Drawchartnow()
+        Finally
+            Me.Cursor = Cursors.Default
+            Me.Enabled = True
+        End Try
     End Sub
 
 End Class
