@@ -94,7 +94,7 @@ Partial Public Class Item
             ' transaction both sums stay 0.
             For i = 1 To I_QCDataset.Trans.Rows.Count - 1
                 shares_sum += I_QCDataset.Trans(i).Total
-                ponderation = (days_diff - DateDiff(DateInterval.Day, now_date, I_QCDataset.Trans(i).TransDate)) / days_diff
+                ponderation = (days_diff - DateDiff(DateInterval.Day, f_date, I_QCDataset.Trans(i).TransDate)) / days_diff
                 returns_sum += I_QCDataset.Trans(i).Total * ponderation
             Next i
             ' The gain over the capital put in, plus 1, raised to 1/years_diff gives a yearly
