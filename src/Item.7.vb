@@ -283,7 +283,7 @@ Partial Public Class Item
         cnt = 0
         Dim Po, po1, Br, e1, cn As Int16
         Dim url, Sym, key As String
-        url = DL2("https://query2.finance.yahoo.com/v1/finance/search?q=" & Symbol _
+        url = DL2("https://query2.finance.yahoo.com/v1/finance/search?q=" & Uri.EscapeDataString(Symbol) _
                   & "&quotesCount=10&newsCount=0&enableFuzzyQuery=false&quotesQueryId=tss_match_phrase_query" _
                   & "&multiQuoteQueryId=multi_quote_single_token_query&newsQueryId=news_ss_symbols&enableCb=false" _
                   & "&enableNavLinks=false&vespaNewsTimeoutMs=600", key)
