@@ -50,7 +50,7 @@ Public Class MergePortfolios
     Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
         Merge2 = 0
         Try
-            Dim Str As String = ComboBoxEdit1.SelectedText
+            Dim Str As String = ComboBoxEdit1.Text
             ' "12: Savings" gives "12". With no colon, InStr returns 0 and the length becomes -1,
             ' so Mid throws and Merge2 stays 0.
             Str = Mid(Str, 1, InStr(Str, ":") - 1)
