@@ -22,6 +22,7 @@ Partial Class report
             Datei = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & Chr(92) & "QC_Export " & elm & " .csv"
             one = FreeFile()
             FileOpen(one, Datei, OpenMode.Output)
+            Try
             Dim abb As String = q(229)
             Dim bcc As String = ""
             Dim AnzahlChart As Integer = ChartControl1.Series.Count
@@ -42,7 +43,9 @@ Partial Class report
                 Next
                 PrintLine(one, bcc)
             Next
-            FileClose(one)
+            Finally
+                FileClose(one)
+            End Try
             Log(q(564) & " " & q(316) & " " & Datei)
             ' Opens the CSV in whatever program is associated with the file type.
             Process.Start(Datei)
