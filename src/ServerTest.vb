@@ -154,7 +154,7 @@ Calc:
                     ProgressBarControl1.Update()
                     Application.DoEvents()
                     If Result(i, 1) = "" Then
-                        If Mid(Result(i, 1), 1, 3) = "N/A" Then
+                        If Mid(Result(i, 0), 1, 3) = "N/A" Then
                             Result(i, 1) = q(191)
                         Else
                             StrText = Result(i, 0)
