@@ -41,8 +41,8 @@ Partial Public Class Start
         lines = Split(Test, vbLf, -1, CompareMethod.Text)
         indx = lines.GetUpperBound(0)
         If lines(0) = Config.LastServerUpdate Then Exit Sub
-        ' The stamp is saved before any entry is applied, so entries that fail below are not
-        ' retried until the header line changes.
+        ' The stamp is saved before any entry is applied. An entry whose UPDATE fails clears it
+        ' again; other entries that fail below are not retried until the header line changes.
         Config.LastServerUpdate = lines(0)
         save_Configfile()
         Dim Gefunden As Integer = 0
@@ -60,7 +60,9 @@ Partial Public Class Start
                 If indx = Nothing Then Continue For
                 ' The ZID is the text between the two colons. For example, ":12:..." gives indx=4
                 ' and Mid(S, 2, 2) = "12".
+                Err.Clear()
                 InxID = CInt(Mid(S, 2, indx - 2))
+                If Err.Number <> 0 Then Continue For
                 ' This is counted before the line is fully parsed, so entries later rejected at
                 ' the "__" check still count towards the three needed below.
                 Gefunden += 1
@@ -82,6 +84,7 @@ Partial Public Class Start
 
                 ' Parameter names come from the current count, so clearing restarts them at @p0
                 ' for each entry's UPDATE.
+                Err.Clear()
                 cmd.Parameters.Clear()
                 cmd.CommandText = "UPDATE Servers SET "
                 ' Positions are Int16, so each line must stay under 32768 characters.
@@ -388,9 +391,17 @@ Partial Public Class Start
                 End If
 
                 cmd.CommandText = cmd.CommandText & " WHERE ZID=" & InxID
-                cn.Open()
-                indx = cmd.ExecuteNonQuery
-                cn.Close()
+                If Err.Number = 0 Then
+                    cn.Open()
+                    indx = cmd.ExecuteNonQuery
+                    cn.Close()
+                End If
+                If Err.Number <> 0 Then
+                    LogErr(q(116))
+                    Config.LastServerUpdate = ""
+                    save_Configfile()
+                    Continue For
+                End If
                 Log(q(77) & " " & StrZ & " " & q(117))
             End If
         Next
@@ -401,6 +412,10 @@ Partial Public Class Start
         cmd.CommandText = "Select ServerId,ZID,Name from Servers WHERE ZID>0"
         cn.Open()
         irs = cmd.ExecuteReader()
+        If irs Is Nothing Then
+            cn.Close()
+            Exit Sub
+        End If
         Dim Gefunden_In_Liste As Integer
         Do While irs.Read()
             Gefunden_In_Liste = 0
