@@ -63,6 +63,8 @@ Partial Public Class Start
             connection.Close()
         Catch exc As Exception
             LogExc(exc)
+        Finally
+            connection.Close()
         End Try
     End Sub
 
@@ -333,6 +335,7 @@ Partial Public Class Start
             Dim f = New Chart
             f.SetData1(BindingContext, QCDataSet)
             f.ShowDialog()
+            f.Dispose()
         End If
     End Sub
 
@@ -482,7 +485,7 @@ Partial Public Class Start
             e.Cancel = False
         Else
             e.Cancel = True
-            System.Diagnostics.Process.Start(browser.StatusText())
+            System.Diagnostics.Process.Start(e.Url.ToString())
         End If
         Navi = False
     End Sub

@@ -105,6 +105,9 @@ Namespace DevExpress.XtraBars
             End Get
             Set(value As Control)
                 _form = value
+                ' A closed window takes the menus left open on its bars with it (a disposed bar item's
+                ' drop-down could not paint any more).
+                If TypeOf value Is Form Then AddHandler CType(value, Form).FormClosed, Sub() Bars.Where(Function(b) b.Strip IsNot Nothing).ToList().ForEach(Sub(b) BarBuild.HideMenus(b.Strip.Items))
                 Build()
             End Set
         End Property
@@ -428,6 +431,13 @@ Namespace DevExpress.XtraBars
                 If TypeOf v Is ToolStripDropDownItem Then Clear(CType(v, ToolStripDropDownItem).DropDownItems)
                 target.Remove(v)
                 v.Dispose()
+            Next
+        End Sub
+
+        Friend Sub HideMenus(items As ToolStripItemCollection)
+            For Each d In items.OfType(Of ToolStripDropDownItem)()
+                HideMenus(d.DropDownItems)
+                d.HideDropDown()
             Next
         End Sub
 
