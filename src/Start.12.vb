@@ -39,7 +39,7 @@ Partial Public Class Start
             Pos = DataCom.ExecuteNonQuery
             ' The new DepotID is fetched by name, so @DestName must still be attached here. That
             ' is why Parameters.Clear comes after this lookup.
-            DataCom.CommandText = "Select DepotID FROM Depots where DepotName=@DestName"
+            DataCom.CommandText = "Select MAX(DepotID) FROM Depots where DepotName=@DestName"
             lNewDepotID = DataCom.ExecuteScalar
             DataCom.Parameters.Clear()
             Log(q(3) & " " & destName & " " & q(27))
@@ -191,6 +191,8 @@ Partial Public Class Start
             Merge2 = 0
         Catch ex As Exception
             LogExc(ex)
+        Finally
+            DataCnMain.Close()
         End Try
         WaitOff()
         ResultClick()
