@@ -496,10 +496,12 @@ Partial Public Class Start
                 Subs.LogExc(sqlEx)
             Catch ex As Exception
                 Subs.LogExc(ex)
+            Finally
+                con.Close()
             End Try
 
             ' These steps run whether or not the create stage succeeded. Any exception from them
-            ' is dropped by the empty outer Catch.
+            ' is logged by the outer Catch.
             Config.LastServerUpdate = ""
 
             Subs.save_Configfile()
@@ -510,6 +512,7 @@ Partial Public Class Start
 
 
         Catch ex As Exception
+            Subs.LogExc(ex)
         End Try
 
 
