@@ -91,7 +91,7 @@ Partial Public Class Start
         Catch ex As Exception
             LogExc(ex)
         Finally
-            Reader.Close()
+            If Reader IsNot Nothing Then Reader.Close()
         End Try
         L_SQLConn.Close()
         ' The APR copied above is recalculated from the transactions, except for holdings with
@@ -219,7 +219,7 @@ Partial Public Class Start
         Catch ex As Exception
             LogExc(ex)
         Finally
-            If Not Reader.IsClosed Then Reader.Close()
+            If Reader IsNot Nothing AndAlso Not Reader.IsClosed Then Reader.Close()
         End Try
         L_SQLConn.Close()
         Return A
@@ -281,7 +281,7 @@ Partial Public Class Start
         Catch ex As Exception
             LogExc(ex)
         Finally
-            If Not Reader.IsClosed Then Reader.Close()
+            If Reader IsNot Nothing AndAlso Not Reader.IsClosed Then Reader.Close()
         End Try
         L_SQLConn.Close()
     End Sub
