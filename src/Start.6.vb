@@ -45,7 +45,7 @@ Partial Public Class Start
         ' With On Error Resume Next active, a failed FileOpen leaves Err set and the whole
         ' language switch is skipped. The splash screen is still closed at the end.
         If Err.Number <> 0 Then
-
+            WaitOff()
         Else
 
             Temp = LineInput(file)
@@ -200,6 +200,8 @@ Partial Public Class Start
             End If
         Catch ex As Exception
             LogExc(ex)
+        Finally
+            cn.Close()
         End Try
 
         ResultClick()
@@ -402,6 +404,7 @@ Partial Public Class Start
             save_Configfile()
             value1 = True
             CheckValue.Checked = True
+            Cursor = Cursors.Default
             Return
         End If
 
