@@ -152,18 +152,18 @@ Partial Public Class Start
         Try
             cn.Open()
 
-            ' The new row gets the marker name 'QCnew' so its identity ID can be read back by
-            ' name. The depot ID comes from the selected tab's Tooltip, which must convert to an
+            ' The new row gets the marker name 'QCnew' and its identity ID is read back. The depot
+            ' ID comes from the selected tab's Tooltip, which must convert to an
             ' integer or CInt throws into the Catch.
             cmd.CommandText = "Insert Items (DepotID,Item,CurID,Hide,Skip,ExcludeFromExport) Values (" & CInt(XtraTabControl1.SelectedTabPage.Tooltip) & ",'QCnew',0,0,0,0)"
             k = cmd.ExecuteNonQuery
 
-            ' This relies on the marker name being unique. If several rows carry 'QCnew',
-            ' ExecuteScalar returns only the first ID.
-            cmd.CommandText = "Select ID FROM Items WHERE ITEM='QCnew'"
+            ' @@IDENTITY is the identity value of this connection's insert, so other rows carrying
+            ' 'QCnew' are not read.
+            cmd.CommandText = "Select ID FROM Items WHERE ID=@@IDENTITY"
             id = cmd.ExecuteScalar
 
-            ' Blanking the marker keeps the next add from finding this row again.
+            ' Blanking the marker leaves the new row with an empty name.
             cmd.CommandText = "Update Items SET Item='' WHERE ID=" & id
             cmd.ExecuteNonQuery()
             cn.Close()
@@ -179,12 +179,13 @@ Partial Public Class Start
 
         Catch ex As Exception
             LogExc(ex)
+            cn.Close()
 
         End Try
 
         ' Looks for the new ID among visible data rows, skipping group rows. If no row matches,
-        ' gRow stays 0 and the first row gets focus.
-        Dim i As Long, gRow As Long
+        ' gRow stays invalid and no item is opened.
+        Dim i As Long, gRow As Long = DevExpress.XtraGrid.GridControl.InvalidRowHandle
         For i = 0 To GridView1.RowCount - 1
             If Not GridView1.IsGroupRow(GridView1.GetVisibleRowHandle(i)) Then
                 If GridView1.GetRowCellValue(GridView1.GetVisibleRowHandle(i), colID) = id Then
@@ -251,6 +252,8 @@ Partial Public Class Start
                     x &= vbNewLine & vbNewLine & q(685) & vbNewLine & bms
                 End If
                 If XtraMessageBox.Show(x, "QuoteCompiler", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.OK Then
+                    Dim tr As SqlTransaction = cn.BeginTransaction()
+                    cmd.Transaction = tr
                     Try
                         ' Benchmark links to this item go before the item itself. Each delete has
                         ' its own Try, so the item delete still runs if this one fails.
@@ -265,8 +268,11 @@ Partial Public Class Start
                     Try
                         cmd.CommandText = "DELETE FROM Items WHERE ID=" & id & ""
                         i = cmd.ExecuteNonQuery
+                        tr.Commit()
                     Catch ex As Exception
                         LogExc(ex)
+                        i = 0
+                        tr.Rollback()
                     End Try
 
                     cn.Close()
@@ -275,6 +281,8 @@ Partial Public Class Start
                     LogSQL(i, cmd.CommandText)
                     Log(i.ToString & " " & q(156))
                     ResultClick()
+                Else
+                    cn.Close()
                 End If
             Catch ex As Exception
                 LogExc(ex)

@@ -453,7 +453,7 @@ Public Module Engine
             If c >= 0 Then
                 i = c + 1
             Else
-                o.Add(If(t.StartsWith("@"), t.ToLowerInvariant(), t)) : i += 1
+                o.Add(If(t.ToUpperInvariant() = "@@IDENTITY", "last_insert_rowid()", If(t.StartsWith("@"), t.ToLowerInvariant(), t))) : i += 1
             End If
         End While
         Return String.Join(" ", o)
