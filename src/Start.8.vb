@@ -88,28 +88,28 @@ Partial Public Class Start
 
                 tmpstring = "[&Time]"
                 If Mid(hf_String, i, Len(tmpstring)) = tmpstring Then
-                    ' "hh" is the 12-hour hour with no AM/PM, so 14:05:09 gives 02:05:09.
-                    ' Time.Hour and Time.Minute cut positions 1-2 and 4-5 of this same format.
-                    strtext = strtext & Format(Now(), "hh:mm:ss")
+                    ' "HH" is the 24-hour hour, so 14:05:09 stays 14:05:09. Time.Hour and
+                    ' Time.Minute cut positions 1-2 and 4-5 of this same format.
+                    strtext = strtext & Format(Now(), "HH:mm:ss")
                     i = i + Len(tmpstring) - 1
                     k = 1
                 End If
                 tmpstring = "[&Time.Hour]"
                 If Mid(hf_String, i, Len(tmpstring)) = tmpstring Then
-                    strtext = strtext & Mid(Format(Now(), "hh:mm:ss"), 1, 2)
+                    strtext = strtext & Mid(Format(Now(), "HH:mm:ss"), 1, 2)
                     i = i + Len(tmpstring) - 1
                     k = 1
                 End If
                 tmpstring = "[&Time.Minute]"
                 If Mid(hf_String, i, Len(tmpstring)) = tmpstring Then
-                    strtext = strtext & Mid(Format(Now(), "hh:mm:ss"), 4, 2)
+                    strtext = strtext & Mid(Format(Now(), "HH:mm:ss"), 4, 2)
                     i = i + Len(tmpstring) - 1
                     k = 1
                 End If
 
                 tmpstring = "[&Timestamp]"
                 If Mid(hf_String, i, Len(tmpstring)) = tmpstring Then
-                    strtext = strtext & Format(Now(), "yyyyMMddhhmmss")
+                    strtext = strtext & Format(Now(), "yyyyMMddHHmmss")
                     i = i + Len(tmpstring) - 1
                     k = 1
                 End If
