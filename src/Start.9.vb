@@ -15,8 +15,8 @@ Partial Public Class Start
         Do
             ' A minus sign counts as a start only when a digit follows it, so a lone dash is
             ' passed over.
-            If (Asc(Mid(nstr, npos, 1)) >= &H30 And Asc(Mid(nstr, npos, 1)) <= &H39) OrElse (Asc(Mid(nstr, npos, 1)) = &H2D And Asc(Mid(nstr, npos + 1, 1)) >= &H30 And Asc(Mid(nstr, npos + 1, 1)) <= &H39) Then Exit Do
-            npos = npos + 1 : If npos >= Len(nstr) Then fail = True : Exit Sub
+            If (Asc(Mid(nstr, npos, 1)) >= &H30 And Asc(Mid(nstr, npos, 1)) <= &H39) OrElse (npos < Len(nstr) AndAlso Asc(Mid(nstr, npos, 1)) = &H2D AndAlso Asc(Mid(nstr, npos + 1, 1)) >= &H30 AndAlso Asc(Mid(nstr, npos + 1, 1)) <= &H39) Then Exit Do
+            npos = npos + 1 : If npos > Len(nstr) Then fail = True : Exit Sub
         Loop
         nlen = 0 : If (Asc(Mid(nstr, npos, 1)) <> &H2D) AndAlso (Asc(Mid(nstr, npos, 1)) < &H30 Or Asc(Mid(nstr, npos, 1)) > &H39) Then fail = True : Exit Sub
         ' Counts digits, the first character of Thou and of Dec, and a minus sign only in first
@@ -35,7 +35,7 @@ Partial Public Class Start
         SaveFileDialog1.FileName = "server.txt"
         Err.Clear()
         SaveFileDialog1.Filter = "QC Serverdefinition (*.txt)|*.txt"
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         f = SaveFileDialog1.FileName
         Err.Clear()
         Dim fn = FreeFile()
