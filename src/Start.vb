@@ -70,9 +70,9 @@ Partial Public Class Start
                 TickerLabel(i).ForeColor = Config.Ticker_Color(TickerType)
 
                 If i = 0 Then html &= "<b><div> "
-                If TickerText(TickerType, i, 2) <> "" Then html &= "  <i><span style=""font-size:9px;"">" & TickerText(TickerType, i, 2) & "</span></i><br>"
-                html &= "<a href=""" & TickerText(TickerType, i, 1) & """ > "
-                html &= "  <b>" & Replace(TickerText(TickerType, i, 0), "<", "") & "</b></a>"
+                If TickerText(TickerType, i, 2) <> "" Then html &= "  <i><span style=""font-size:9px;"">" & System.Net.WebUtility.HtmlEncode(TickerText(TickerType, i, 2)) & "</span></i><br>"
+                html &= "<a href=""" & System.Net.WebUtility.HtmlEncode(TickerText(TickerType, i, 1)) & """ > "
+                html &= "  <b>" & System.Net.WebUtility.HtmlEncode(Replace(TickerText(TickerType, i, 0), "<", "")) & "</b></a>"
                 If i = 0 Then html &= "</div></b><hr size=3 color=" & ColorTranslator.ToHtml(Config.Ticker_Color(TickerType)) & ">" Else html &= "<br><br>"
                 html &= "</a>"
             Next i
@@ -304,6 +304,8 @@ Naechst:
 
         Catch ex As Exception
             LogExc(ex)
+        Finally
+            proc.Dispose()
         End Try
     End Sub
 
