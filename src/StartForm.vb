@@ -126,10 +126,15 @@ Public Class DLclass
             ' A URL that is not HTTP(S) fails this cast, and the error is logged and kept in TMP1.
             DirectCast(Request1, HttpWebRequest).UserAgent = "Mozilla/4.0 (compatible; MSIE 6.0; Windows NT 5.1; SV1; .NET CLR 1.1.4322; .NET CLR 2.0.50727)"
             Response1 = Request1.GetResponse()
-            ' ASCII decoding turns every byte above 127 into '?'.
-            Reader = New StreamReader(Response1.GetResponseStream, System.Text.Encoding.ASCII)
-            ' The body is wrapped in double quotes, so abc becomes "abc".
-            strTexT1 = """" & Reader.ReadToEnd() & """"
+            Try
+                ' ASCII decoding turns every byte above 127 into '?'.
+                Reader = New StreamReader(Response1.GetResponseStream, System.Text.Encoding.ASCII)
+                ' The body is wrapped in double quotes, so abc becomes "abc".
+                strTexT1 = """" & Reader.ReadToEnd() & """"
+            Finally
+                If Reader IsNot Nothing Then Reader.Close()
+                Response1.Close()
+            End Try
             ServicePointManager.ServerCertificateValidationCallback = Nothing
             TMP1 = ""
         Catch ex As Exception
