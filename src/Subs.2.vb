@@ -31,9 +31,9 @@ Partial Module Subs
         On Error Resume Next
         X = FreeFile()
         FileOpen(X, file_Lng, OpenMode.Input)
-        ' Error 53 does not show the message and falls into the Else branch like a successful
-        ' open.
-        If Err.Number <> 0 And Err.Number <> 53 Then
+        ' Any open error, including error 53 for a missing file, shows the message and skips
+        ' the Else branch.
+        If Err.Number <> 0 Then
             ErrStr = Err.Description & ". Please check language file name: " & file_Lng
             MsgBox(ErrStr)
         Else
