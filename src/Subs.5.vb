@@ -170,7 +170,7 @@ Partial Module Subs
             ' overwrites any existing media set in the file.
             cmd.CommandText = "BACKUP DATABASE " & DB & " TO DISK = @BackupFile WITH COPY_ONLY, Format"
             cmd.Parameters.AddWithValue("@BackupFile", BackupFile)
-            Try : cmd.ExecuteNonQuery() : Catch ex As Exception : Log(ex.Message) : End Try
+            Try : cmd.ExecuteNonQuery() : Catch ex As Exception : LogErr(ex.Message) : Exit Sub : End Try
             Log(q(406) & ": " & BackupFile)
             Config.Backup_Last = Datum
             save_Configfile()
@@ -212,6 +212,7 @@ Partial Module Subs
 
         If XtraMessageBox.Show(q(417), "QuoteCompiler", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.OK Then
             Log("Restoring.")
+            Dim restoreOK As Boolean = False
             My.Application.DoEvents()
             Try
                 DBConnMaster.Open()
@@ -232,8 +233,9 @@ Partial Module Subs
                 cmd.CommandText = "Restore DATABASE " & DB & "  From DISK = @BackupFile WITH REPLACE, MOVE 'QC' TO @DBFile, MOVE 'QC_log' TO @DBLogFile"
                 Try
                     cmd.ExecuteNonQuery()
+                    restoreOK = True
                 Catch ex As Exception
-                    Log(ex.Message)
+                    LogExc(ex)
                 End Try
                 ' The parameters are cleared before reusing the command for SET ONLINE. SET ONLINE
                 ' runs whether or not the restore succeeded.
@@ -246,8 +248,9 @@ Partial Module Subs
             Finally
                 DBConnMaster.Close()
             End Try
-            ' The schema update and grid reload run only after a restore attempt in which no outer
-            ' exception occurred.
+            ' The schema update and grid reload run only after a successful restore in which no
+            ' outer exception occurred.
+            If Not restoreOK Then Exit Sub
             ALTERDB()
             Start.Fill_Tables()
             Start.GridView1.RefreshData()
@@ -273,6 +276,8 @@ Partial Module Subs
             strText = WB.DocumentText
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            WB.Dispose()
         End Try
     End Sub
 
@@ -291,8 +296,8 @@ Partial Module Subs
             strText = ""
             Request.UserAgent = "Mozilla/4.0 (compatible; MSIE 6.0; Windows NT 5.1; SV1; .NET CLR 1.1.4322; .NET CLR 2.0.50727)"
             Request.Timeout = 60000
-            Dim Response As WebResponse
-            Dim loSR As StreamReader
+            Dim Response As WebResponse = Nothing
+            Dim loSR As StreamReader = Nothing
             Try
                 Response = Request.GetResponse()
                 loSR = New StreamReader(Response.GetResponseStream, System.Text.Encoding.Default)
@@ -301,6 +306,9 @@ Partial Module Subs
             Catch ex As Exception
                 Log("URL: " & Urlink)
                 LogExc(ex)
+            Finally
+                If loSR IsNot Nothing Then loSR.Close()
+                If Response IsNot Nothing Then Response.Close()
             End Try
             My.Application.DoEvents()
             ' The return value stays empty on success and on download errors. Only failures
@@ -315,13 +323,15 @@ Partial Module Subs
     Public Sub Get_DLversion()
         Dim fehler As Boolean
         fehler = False
+        Dim before = DLversion
         Get_DLversion_1("https://updates-primary.example/version.txt", fehler)
+        If DLversion = before Then fehler = True
         If fehler Then Get_DLversion_1("https://updates-mirror.example/version.txt", fehler)
     End Sub
 
     Public Sub Get_DLversion_1(Urli As String, fehler As Boolean)
-        Dim response As WebResponse
-        Dim read As StreamReader
+        Dim response As WebResponse = Nothing
+        Dim read As StreamReader = Nothing
         Dim pLines As Integer = 0
         ' The server is contacted at most once per 8 hours. DLversion is updated only after a
         ' successful response.
@@ -371,6 +381,9 @@ Partial Module Subs
                 My.Application.DoEvents()
                 DLversion = Now
             Catch
+            Finally
+                If read IsNot Nothing Then read.Close()
+                If response IsNot Nothing Then response.Close()
             End Try
         End If
     End Sub
