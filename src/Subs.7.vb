@@ -1486,6 +1486,11 @@ Partial Module Subs
 
 
                     myCommand.CommandText = "IF EXISTS (SELECT * FROM syscolumns WHERE id = object_id('Items') AND name = 'Error') ALTER TABLE Items DROP COLUMN Error"
+                    Try
+                        myCommand.ExecuteNonQuery()
+                    Catch ex As Exception
+                        LogExc(ex)
+                    End Try
                     ' Drops Items.Updated, which the view created just above no longer selects.
                     myCommand.CommandText = "IF EXISTS (SELECT * FROM syscolumns WHERE id = object_id('Items') AND name = 'Updated') ALTER TABLE Items DROP COLUMN Updated"
                     Try
@@ -1512,7 +1517,7 @@ Partial Module Subs
                         "AND (HistID < " &
                         " (SELECT MAX(HistID) AS Expr1 FROM  " &
                         " Hist AS Hist_3 " &
-                        " WHERE (HistID IN " &
+                        " WHERE (Hist_3.ID = Hist.ID) AND (Hist_3.QuoteDate = Hist.QuoteDate) AND (HistID IN " &
                         " (SELECT HistID AS Expr1 FROM  " &
                         " Hist AS Hist_2 " &
                         " WHERE (HistID IN " &
@@ -1962,7 +1967,7 @@ Partial Module Subs
                         ' index, and the error is logged.
                         For i = 0 To 4
                             If Config.Ticker_url(i) = "http://www.finanzkasper.de/index.php?id=32&type=334&feed_id=147&no_cache=1" Then
-                                Config.Ticker_url(i) = "https://www.finanzkasper.de/index.php?id=66&type=100"
+                                Config.Ticker_url(i) = "http://www.finanzkasper.de/index.php?id=66&type=100"
                                 save_Configfile()
                             End If
                         Next
