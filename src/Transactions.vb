@@ -617,15 +617,14 @@ Public Class Transactions
                                     Newcur = CInt(CID)
                                 End If
                                 ' Follows the same pattern with the placeholder name 'QCnew':
-                                ' insert, read the ID back by that name, then rename to the
-                                ' record's Name. No other Items row may be named 'QCnew', or the
-                                ' Select returns whichever comes first.
+                                ' insert, read the ID back (@@IDENTITY, this connection's insert),
+                                ' then rename to the record's Name.
                                 com.CommandText = "Insert Items (Item, Depotid,ISIN,WKN,CurID) Values ('QCnew'," & DepotID & ",@ISIN,@WKN,'" & Newcur & "')"
                                 com.Parameters.Clear()
                                 com.Parameters.AddWithValue("@ISIN", row("ISIN"))
                                 com.Parameters.AddWithValue("@WKN", row("WKN"))
                                 I = com.ExecuteNonQuery
-                                com.CommandText = "Select ID FROM Items WHERE ITEM='QCnew'"
+                                com.CommandText = "Select ID FROM Items WHERE ID=@@IDENTITY"
                                 Transid = com.ExecuteScalar
                                 com.CommandText = "Update Items SET Item=@Name WHERE ID=" & Transid
                                 com.Parameters.Clear()
