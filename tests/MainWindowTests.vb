@@ -160,10 +160,13 @@ Public Class MainWindowTests
         CloseForm(f)
     End Sub
 
-    ' J19: add security opens the item dialog on a new row of the selected portfolio.
+    ' J19: add security opens the item dialog on a new row of the selected portfolio, also when
+    ' an earlier add left a row with the marker name behind.
     <Fact>
     Public Sub Add_security_opens_item_dialog_for_new_row()
         Dim depot = NewDepot("J19")
+        Sql("INSERT Items (DepotID,Item,CurID,Hide,Skip,ExcludeFromExport) VALUES (" & depot & ",'QCnew',0,0,0,0)")
+        Dim stray = CLng(Sql("SELECT MAX(ID) FROM Items WHERE Item='QCnew'"))
         Click(UI(Function() Start().BarButtonItem12))
         Dim f = WaitForm(Of QC3x.Item)()
         Assert.Equal("", UI(Function() f.ItemTextBox.Text))
@@ -174,6 +177,8 @@ Public Class MainWindowTests
            End Sub)
         WaitFor(Function() Rows().Contains("J19 item"), "row J19 item")
         Assert.Equal(depot, CInt(Sql("SELECT DepotID FROM Items WHERE Item='J19 item'")))
+        Assert.Equal("QCnew", Sql("SELECT Item FROM Items WHERE ID=" & stray))
+        Sql("DELETE FROM Items WHERE ID=" & stray)
     End Sub
 
     ' J20: edit security opens the item dialog of the focused row.

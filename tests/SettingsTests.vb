@@ -308,6 +308,11 @@ Public Class SettingsTests
         UI(Sub() f.SpinEdit4.Controls(0).Text = "1") ' typed, no Enter
         Leave(f, f.SpinEdit4, f.TextEdit26)
         Assert.Equal(QC3x.Module1.q(261), UI(Function() f.Label66.Text))
+        ' Fields separated by spaces: each space is stepped over.
+        File.WriteAllText(target, "Date Close Volume" & vbLf & "05/04/2020 101 300" & vbLf)
+        UI(Sub() f.TextEdit26.Text = "[&Date] [&Quote] [&Volume]")
+        Assert.Equal(QC3x.Module1.q(261), UI(Function() f.Label66.Text))
+        UI(Sub() f.TextEdit26.Text = "[&Date];[&Quote]")
         Ok(f)
         Assert.Equal("[&Date];[&Quote]", Config.importformat1)
         Assert.Equal(target, Config.importfile2)
@@ -454,10 +459,11 @@ Public Class SettingsTests
         WaitFor(Function() Not f.Visible, "settings closed")
     End Sub
 
-    ' A20: quotes in a date range are deleted (all portfolios).
+    ' A20: quotes in a date range, its first midnight included, are deleted (all portfolios).
     <Fact>
     Public Sub Quotes_in_a_date_range_are_deleted()
         Dim item = NewItem("Item A20")
+        Quote(item, #1991-03-01#)
         Quote(item, #1991-03-02 12:00:00#)
         Quote(item, #1991-03-05 12:00:00#)
         UI(Sub() Start().XtraTabControl1.SelectedTabPageIndex = 0)
