@@ -98,7 +98,7 @@ Public Class ChartItemTests
         Return CType(f.ChartControl1.Diagram, XYDiagram)
     End Function
 
-    ' C1: the Chart item opens the chart of the focused security and draws its quotes.
+    ' The Chart item opens the chart of the focused security and draws its quotes.
     <Fact>
     Public Sub Chart_item_opens_and_draws_the_focused_security()
         NewItem("C1 item")
@@ -109,7 +109,7 @@ Public Class ChartItemTests
         CloseForm(f)
     End Sub
 
-    ' C2: the main window's chart panel is drawn by the chart engine for the focused security.
+    ' The main window's chart panel is drawn by the chart engine for the focused security.
     <Fact>
     Public Sub Main_window_panel_chart_draws_the_focused_security()
         NewItem("C2 item", 10)
@@ -118,7 +118,7 @@ Public Class ChartItemTests
         Assert.True(UI(Function() Start().Dataset11.ChartHist.Rows.Count) >= 1)
     End Sub
 
-    ' C3: a preset range redraws from that start and is saved; its combo shows at the window's default size.
+    ' A preset range redraws from that start and is saved; its combo shows at the window's default size.
     <Fact>
     Public Sub Time_range_preset_is_drawn_and_saved()
         NewItem("C3 item", 120)
@@ -140,7 +140,7 @@ Public Class ChartItemTests
         CloseForm(f)
     End Sub
 
-    ' C4: choosing candlesticks (in the toolbar's overflow at the window's default size) draws the
+    ' Choosing candlesticks (in the toolbar's overflow at the window's default size) draws the
     ' price as a candlestick series of low/high/open/close.
     <Fact>
     Public Sub Candlestick_chart_type_is_drawn_and_saved()
@@ -153,7 +153,7 @@ Public Class ChartItemTests
         CloseForm(f)
     End Sub
 
-    ' C5: the weekly time frame (in the toolbar's overflow) aggregates the year by weeks.
+    ' The weekly time frame (in the toolbar's overflow) aggregates the year by weeks.
     <Fact>
     Public Sub Weekly_time_frame_aggregates_by_week()
         NewItem("C5 item")
@@ -164,7 +164,7 @@ Public Class ChartItemTests
         CloseForm(f)
     End Sub
 
-    ' C6: switching the volume on shows the volume pane and saves the switch; switching it off hides it.
+    ' Switching the volume on shows the volume pane and saves the switch; switching it off hides it.
     <Fact>
     Public Sub Volume_switch_shows_the_volume_pane()
         NewItem("C6 item")
@@ -178,7 +178,7 @@ Public Class ChartItemTests
         CloseForm(f)
     End Sub
 
-    ' C7: "trading days only" is saved and leaves out weekends: Friday to Monday is as wide as Thursday to Friday.
+    ' "trading days only" is saved and leaves out weekends: Friday to Monday is as wide as Thursday to Friday.
     <Fact>
     Public Sub Trading_days_only_is_saved_and_applied()
         NewItem("C7 item")
@@ -195,7 +195,7 @@ Public Class ChartItemTests
         CloseForm(f)
     End Sub
 
-    ' C8: a security picked in the benchmark popup is stored for this security and drawn in percent.
+    ' A security picked in the benchmark popup is stored for this security and drawn in percent.
     <Fact>
     Public Sub Picked_benchmark_is_stored_and_drawn_in_percent()
         Dim bm = NewItem("C8 benchmark")
@@ -220,7 +220,7 @@ Public Class ChartItemTests
         CloseForm(f)
     End Sub
 
-    ' C9: a horizontal line is drawn where the chart is clicked; clearing removes the drawings.
+    ' A horizontal line is drawn where the chart is clicked; clearing removes the drawings.
     <Fact>
     Public Sub Horizontal_line_is_drawn_and_cleared()
         NewItem("C9 item")
@@ -239,7 +239,7 @@ Public Class ChartItemTests
         CloseForm(f)
     End Sub
 
-    ' C10: "export as image" writes QC_Chart.png into the documents folder (the shell open then fails here).
+    ' "export as image" writes QC_Chart.png into the documents folder (the shell open then fails here).
     <Fact>
     Public Sub Export_as_image_writes_the_png()
         NewItem("C10 item")
@@ -252,7 +252,7 @@ Public Class ChartItemTests
         Assert.Equal(&H89, File.ReadAllBytes(png)(0))
     End Sub
 
-    ' C11: the window opens at the saved size, saves a new size and closes on Escape.
+    ' The window opens at the saved size, saves a new size and closes on Escape.
     <Fact>
     Public Sub Chart_window_keeps_its_size_and_closes_on_escape()
         NewItem("C11 item")
@@ -284,7 +284,7 @@ Public Class ChartItemTests
         Return File.ReadAllText(Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "/QC_Export.txt")
     End Function
 
-    ' I1: fields typed into the item window, one after the other, reach the Items row.
+    ' Fields typed into the item window, one after the other, reach the Items row.
     <Fact>
     Public Sub Item_master_data_is_saved()
         Dim id = NewItem("I1 item", 1)
@@ -300,7 +300,7 @@ Public Class ChartItemTests
         Assert.Equal(2.5, CDbl(Sql("SELECT QuoteFactor FROM Items WHERE ID=" & id)))
     End Sub
 
-    ' I2: the server form opened from the item window saves an edited server; the item keeps the
+    ' The server form opened from the item window saves an edited server; the item keeps the
     ' server chosen and names it with its ZID.
     <Fact>
     Public Sub Server_form_edits_and_item_takes_the_chosen_server()
@@ -351,7 +351,7 @@ Public Class ChartItemTests
         WaitFor(Function() f.GridView3.RowCount = n + 1, "row stored")
     End Sub
 
-    ' I4: a sell entered in the transactions grid is stored with negative shares; Delete removes it.
+    ' A sell entered in the transactions grid is stored with negative shares; Delete removes it.
     <Fact>
     Public Sub Sell_is_stored_negative_and_deleted()
         Dim id = NewItem("I4 item", 1)
@@ -368,7 +368,7 @@ Public Class ChartItemTests
         CloseItem(f)
     End Sub
 
-    ' I4: a dividend keeps only its amount: shares and fee are stored as 0.
+    ' A dividend keeps only its amount: shares and fee are stored as 0.
     <Fact>
     Public Sub Dividend_is_stored_without_shares_and_fee()
         Dim id = NewItem("I4 div item", 1)
@@ -378,7 +378,7 @@ Public Class ChartItemTests
         Assert.Equal("0/0/30", Sql("SELECT CAST(Shares AS INT) || '/' || CAST(Fee AS INT) || '/' || CAST(Price AS INT) FROM Trans WHERE ID=" & id))
     End Sub
 
-    ' I5: the transactions grid is exported as text.
+    ' The transactions grid is exported as text.
     <Fact>
     Public Sub Transactions_grid_is_exported_as_text()
         NewItem("I5 item", 1)
@@ -392,7 +392,7 @@ Public Class ChartItemTests
         Assert.Contains("7.25", Export())
     End Sub
 
-    ' I6: a quote edited in the history grid is saved; a deleted quote is removed.
+    ' A quote edited in the history grid is saved; a deleted quote is removed.
     <Fact>
     Public Sub History_quote_is_edited_and_deleted()
         Dim id = NewItem("I6 item", 3)
@@ -412,7 +412,7 @@ Public Class ChartItemTests
         CloseItem(f)
     End Sub
 
-    ' I6: a quote of 0 is refused; when the user does not correct it, the stored quotes stay (the
+    ' A quote of 0 is refused; when the user does not correct it, the stored quotes stay (the
     ' second row: the first is also the binding source's current row, which is in an edit already).
     <Fact>
     Public Sub Zero_quote_is_refused()
@@ -429,7 +429,7 @@ Public Class ChartItemTests
         Assert.Equal(23.0, CDbl(Sql("SELECT SUM(Quote) FROM Hist WHERE ID=" & id)))
     End Sub
 
-    ' I7: the history grid is exported as text.
+    ' The history grid is exported as text.
     <Fact>
     Public Sub History_grid_is_exported_as_text()
         NewItem("I7 item", 3)
@@ -442,7 +442,7 @@ Public Class ChartItemTests
         Assert.Contains("13.00", Export())
     End Sub
 
-    ' I9: only the last quote of a day is kept.
+    ' Only the last quote of a day is kept.
     <Fact>
     Public Sub Intraday_quotes_are_reduced_to_the_last_of_the_day()
         Dim id = NewItem("I9 item", 1)
@@ -457,7 +457,7 @@ Public Class ChartItemTests
         Assert.Equal(11.0, CDbl(Sql("SELECT SUM(Quote) FROM Hist WHERE ID=" & id)))
     End Sub
 
-    ' I10: a 1:2 split on a day picked in the calendar (the month before, its top row) halves the
+    ' A 1:2 split on a day picked in the calendar (the month before, its top row) halves the
     ' earlier quotes and doubles the earlier shares at half the price; later ones stay.
     <Fact>
     Public Sub Split_halves_quotes_and_doubles_shares()
@@ -490,7 +490,7 @@ Public Class ChartItemTests
         Assert.Equal("20/10 7/20", Sql("SELECT GROUP_CONCAT(CAST(Shares AS INT) || '/' || CAST(Price AS INT), ' ') FROM (SELECT Shares, Price FROM Trans WHERE ID=" & id & " ORDER BY TransDate)"))
     End Sub
 
-    ' I11: "Check" tries the three history sources: Yahoo (a CSV served for the ticker) works,
+    ' "Check" tries the three history sources: Yahoo (a CSV served for the ticker) works,
     ' Ariva and stock-world (nothing served) fail; no quote is stored.
     <Fact>
     Public Sub Check_reports_each_history_source()
@@ -511,7 +511,7 @@ Public Class ChartItemTests
         CloseItem(f)
     End Sub
 
-    ' I12: the item window's Chart button opens the chart of this security.
+    ' The item window's Chart button opens the chart of this security.
     <Fact>
     Public Sub Item_chart_button_opens_its_chart()
         Dim id = NewItem("I12 item")
@@ -524,7 +524,7 @@ Public Class ChartItemTests
         CloseItem(f)
     End Sub
 
-    ' I13: a text file is uploaded into Docs, opened (written back to the cache folder; the shell
+    ' A text file is uploaded into Docs, opened (written back to the cache folder; the shell
     ' open then fails here) and deleted.
     <Fact>
     Public Sub Document_is_uploaded_opened_and_deleted()
@@ -553,7 +553,7 @@ Public Class ChartItemTests
         CloseItem(f)
     End Sub
 
-    ' I16: the main window's document grid offers the document types the item window builds.
+    ' The main window's document grid offers the document types the item window builds.
     <Fact>
     Public Sub Main_window_document_types_come_from_the_item_window()
         Assert.Equal({8, 6, 7, 1, 2, 3, 4, 5, 9}, UI(Function() Start().RepositoryItemImageComboBox1.Items.Cast(Of DevExpress.XtraEditors.Controls.ImageComboBoxItem).Select(Function(i) CInt(i.Value)).ToArray()))

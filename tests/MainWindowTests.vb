@@ -40,7 +40,7 @@ Public Class MainWindowTests
         UI(Sub() Start().GridView1.FocusedRowHandle = Enumerable.Range(0, Start().GridView1.RowCount).Select(Function(i) Start().GridView1.GetVisibleRowHandle(i)).First(Function(h) CStr(Start().GridView1.GetRowCellValue(h, "Item")) = item))
     End Sub
 
-    ' J8: a portfolio tab shows only that portfolio's securities, "all portfolios" shows all.
+    ' A portfolio tab shows only that portfolio's securities, "all portfolios" shows all.
     <Fact>
     Public Sub Portfolio_tab_filters_the_grid_by_depot()
         NewDepot("J8 A") : AddItem("J8 item A")
@@ -52,7 +52,7 @@ Public Class MainWindowTests
         Assert.Contains("J8 item B", Rows())
     End Sub
 
-    ' J10: rename the selected portfolio.
+    ' Rename the selected portfolio.
     <Fact>
     Public Sub Rename_portfolio_changes_name_and_tab()
         Dim id = NewDepot("J10 old")
@@ -67,7 +67,7 @@ Public Class MainWindowTests
         Assert.Equal("J10 new", Sql("SELECT DepotName FROM Depots WHERE DepotID=" & id))
     End Sub
 
-    ' J11: deleting a portfolio names the benchmark links of its securities, removes them and
+    ' Deleting a portfolio names the benchmark links of its securities, removes them and
     ' cascades to its securities and their quotes.
     <Fact>
     Public Sub Delete_portfolio_removes_benchmarks_items_and_tab()
@@ -90,7 +90,7 @@ Public Class MainWindowTests
         Return AddItem(item)
     End Function
 
-    ' J12: move a portfolio tab left and back right.
+    ' Move a portfolio tab left and back right.
     <Fact>
     Public Sub Move_portfolio_tab_left_and_right()
         Dim a = NewDepot("J12 A")
@@ -105,7 +105,7 @@ Public Class MainWindowTests
         Assert.Equal(pa + 1, UI(Function() Start().XtraTabControl1.SelectedTabPageIndex))
     End Sub
 
-    ' J13: a portfolio colour is stored and shown as the tab's image.
+    ' A portfolio colour is stored and shown as the tab's image.
     <Fact>
     Public Sub Portfolio_colour_sets_color_and_tab_image()
         Dim id = NewDepot("J13")
@@ -114,7 +114,7 @@ Public Class MainWindowTests
         Assert.Equal(5, CInt(Sql("SELECT Color FROM Depots WHERE DepotID=" & id)))
     End Sub
 
-    ' J15: copying a portfolio copies its securities with quotes and transactions.
+    ' Copying a portfolio copies its securities with quotes and transactions.
     <Fact>
     Public Sub Copy_portfolio_copies_items_quotes_and_transactions()
         NewDepot("J15")
@@ -129,7 +129,7 @@ Public Class MainWindowTests
         Assert.Equal(New List(Of String) From {"J15 item"}, Rows())
     End Sub
 
-    ' J16: merging moves the selected portfolio's securities to the one chosen in the dialog.
+    ' Merging moves the selected portfolio's securities to the one chosen in the dialog.
     <Fact>
     Public Sub Merge_portfolios_moves_items()
         Dim target = NewDepot("J16 to")
@@ -147,7 +147,7 @@ Public Class MainWindowTests
         Assert.Contains("J16 item", Rows())
     End Sub
 
-    ' J17: the transactions window opens for the focused security and the portfolio.
+    ' The transactions window opens for the focused security and the portfolio.
     <Fact>
     Public Sub Transactions_open_for_item_and_portfolio()
         NewDepot("J17")
@@ -160,7 +160,7 @@ Public Class MainWindowTests
         CloseForm(f)
     End Sub
 
-    ' J19: add security opens the item dialog on a new row of the selected portfolio, also when
+    ' Add security opens the item dialog on a new row of the selected portfolio, also when
     ' an earlier add left a row with the marker name behind.
     <Fact>
     Public Sub Add_security_opens_item_dialog_for_new_row()
@@ -181,7 +181,7 @@ Public Class MainWindowTests
         Sql("DELETE FROM Items WHERE ID=" & stray)
     End Sub
 
-    ' J20: edit security opens the item dialog of the focused row.
+    ' Edit security opens the item dialog of the focused row.
     <Fact>
     Public Sub Edit_security_opens_item_dialog_of_focused_row()
         NewDepot("J20")
@@ -199,7 +199,7 @@ Public Class MainWindowTests
         CloseForm(f)
     End Sub
 
-    ' J21: delete security after confirmation, with its benchmark links.
+    ' Delete security after confirmation, with its benchmark links.
     <Fact>
     Public Sub Delete_security_removes_row()
         NewDepot("J21")
@@ -211,7 +211,7 @@ Public Class MainWindowTests
         Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM Items WHERE ID=" & id)))
     End Sub
 
-    ' J22: clone security copies the row with its quotes.
+    ' Clone security copies the row with its quotes.
     <Fact>
     Public Sub Clone_security_copies_item_and_quotes()
         NewDepot("J22")
@@ -223,7 +223,7 @@ Public Class MainWindowTests
         Assert.Equal(2, CInt(Sql("SELECT COUNT(*) FROM Hist JOIN Items ON Items.ID=Hist.ID WHERE Item='J22 item'")))
     End Sub
 
-    ' J14: a right click on a portfolio tab opens the portfolio menu, its colour entry enabled there only.
+    ' A right click on a portfolio tab opens the portfolio menu, its colour entry enabled there only.
     <Fact>
     Public Sub Tab_context_menu_opens_for_portfolio_tab()
         NewDepot("J14")
@@ -236,7 +236,7 @@ Public Class MainWindowTests
         ClosePopup(UI(Function() Start().PopupMenu2))
     End Sub
 
-    ' J18: the value chart shows value, invested and profit of the portfolio.
+    ' The value chart shows value, invested and profit of the portfolio.
     <Fact>
     Public Sub Value_chart_shows_value_invest_and_profit()
         NewDepot("J18")
@@ -252,7 +252,7 @@ Public Class MainWindowTests
         Assert.Equal({120.0, 100.0, 20.0}, {last(0), last(1), last(2)})
     End Sub
 
-    ' J23: hidden securities are left out unless "show hidden" is on (also right after the start).
+    ' Hidden securities are left out unless "show hidden" is on (also right after the start).
     <Fact>
     Public Sub Show_hidden_toggles_hidden_items()
         NewDepot("J23")
@@ -267,7 +267,7 @@ Public Class MainWindowTests
         WaitFor(Function() Not Rows().Contains("J23 hidden"), "hidden row hidden")
     End Sub
 
-    ' J24: a click on a link cell hands the item's URL to the shell (which Mono cannot start here,
+    ' A click on a link cell hands the item's URL to the shell (which Mono cannot start here,
     ' so the program logs it as not opened).
     <Fact>
     Public Sub Link_cell_opens_url()
@@ -282,7 +282,7 @@ Public Class MainWindowTests
         Assert.Contains(UI(Function() QC3x.Module1.q(477)) & ": https://quotes.example/j24", File.ReadAllText(Data & "QC.log"))
     End Sub
 
-    ' J25: the drop-down button of the Documents cell (shown from the column chooser) opens the popup
+    ' The drop-down button of the Documents cell (shown from the column chooser) opens the popup
     ' of the focused item's documents; a double click writes one out for the shell to open.
     <Fact>
     Public Sub Documents_of_focused_item_open()
@@ -315,7 +315,7 @@ Public Class MainWindowTests
         UI(Sub() Start().colDocs1.Visible = False)
     End Sub
 
-    ' J26: copy cell with Ctrl+C in the grid (the window previews its keys) and from the menu. The
+    ' Copy cell with Ctrl+C in the grid (the window previews its keys) and from the menu. The
     ' grid is scrolled to its right end: a click on the Security cell goes to that fixed column, not
     ' to one scrolled under it.
     <Fact>
@@ -339,7 +339,7 @@ Public Class MainWindowTests
         WaitFor(Function() Clipboard.GetText() = "J26 item", "clipboard")
     End Sub
 
-    ' J27: the grid's context menu opens on the grid's menu event.
+    ' The grid's context menu opens on the grid's menu event.
     <Fact>
     Public Sub Grid_context_menu_shows()
         Dim shown = False
@@ -351,7 +351,7 @@ Public Class MainWindowTests
         Assert.True(shown)
     End Sub
 
-    ' J28: reset layout shows the columns again in their defined order.
+    ' Reset layout shows the columns again in their defined order.
     <Fact>
     Public Sub Reset_layout_restores_columns()
         UI(Sub() Start().colWKN.Visible = False)
@@ -359,7 +359,7 @@ Public Class MainWindowTests
         WaitFor(Function() Start().colWKN.Visible, "WKN shown")
     End Sub
 
-    ' J29/J30: save the layout to a file, load it from the layout menu, delete it there; the
+    ' Save the layout to a file, load it from the layout menu, delete it there; the
     ' Watchlist layout loads from the menu.
     <Fact>
     Public Sub Layouts_save_load_and_delete()
@@ -389,7 +389,7 @@ Public Class MainWindowTests
         Return UI(Function() Enumerable.Range(0, menu.ItemLinks.Count).Select(Function(i) menu.ItemLinks(i).Item).First(Function(i) i.Caption = caption))
     End Function
 
-    ' J31: export the grid to Excel, text and HTML in the documents folder (then handed to the shell).
+    ' Export the grid to Excel, text and HTML in the documents folder (then handed to the shell).
     <Fact>
     Public Sub Export_grid_to_files()
         NewDepot("J31")
@@ -411,7 +411,7 @@ Public Class MainWindowTests
         Settle()
     End Sub
 
-    ' J32: a stop loss at or above the quote colours the cell; Share is the row's part of the tab's value.
+    ' A stop loss at or above the quote colours the cell; Share is the row's part of the tab's value.
     <Fact>
     Public Sub Stop_loss_hit_and_share_are_shown()
         NewDepot("J32")
@@ -425,7 +425,7 @@ Public Class MainWindowTests
         Assert.Equal(100.0, CDbl(UI(Function() Start().GridView1.GetFocusedRowCellValue(Start().colShare))))
     End Sub
 
-    ' J33: the quote chart follows the focused row.
+    ' The quote chart follows the focused row.
     <Fact>
     Public Sub Quote_chart_follows_focused_row()
         NewDepot("J33")
@@ -437,7 +437,7 @@ Public Class MainWindowTests
         WaitFor(Function() Start().ChartControl2.Titles.Count > 0 AndAlso Start().ChartControl2.Titles(0).Text.Contains("J33 b"), "chart of b")
     End Sub
 
-    ' J34: chart type and scale are kept in the settings and drawn.
+    ' Chart type and scale are kept in the settings and drawn.
     <Fact>
     Public Sub Chart_options_are_saved_and_drawn()
         Click(UI(Function() Start().BarCheckItem4))
@@ -452,7 +452,7 @@ Public Class MainWindowTests
         Assert.Contains("chart_linear=False", ini)
     End Sub
 
-    ' J35: the chart window opens for the focused item.
+    ' The chart window opens for the focused item.
     <Fact>
     Public Sub Chart_window_opens()
         NewDepot("J35")

@@ -52,7 +52,7 @@ Public Class MiscTests
         Return File.ReadAllText(file_Log)
     End Function
 
-    ' J36 (mode 1): each line goes to the items with its WKN; a line whose quote does not parse is left out and logged.
+    ' Mode 1: each line goes to the items with its WKN; a line whose quote does not parse is left out and logged.
     <Fact>
     Public Sub Import_into_all_matching_items()
         NewDepot("Misc J36a", "M36A1", "M36A2")
@@ -63,7 +63,7 @@ Public Class MiscTests
         Assert.Equal(7, CInt(Sql("SELECT Quote FROM Hist WHERE ID=" & ItemID("M36A2"))))
     End Sub
 
-    ' J36 (mode 0): every line goes to the item selected in the grid, whatever its WKN.
+    ' Mode 0: every line goes to the item selected in the grid, whatever its WKN.
     <Fact>
     Public Sub Import_into_the_selected_item()
         ShowDepot(NewDepot("Misc J36b", "M36B1"))
@@ -72,7 +72,7 @@ Public Class MiscTests
         WaitFor(Function() CInt(Sql("SELECT COUNT(*) FROM Hist WHERE ID=" & ItemID("M36B1"))) = 2, "two quotes")
     End Sub
 
-    ' J36 (mode 2): a new portfolio "Import"; lines of one WKN make one new item with all their quotes.
+    ' Mode 2: a new portfolio "Import"; lines of one WKN make one new item with all their quotes.
     <Fact>
     Public Sub Import_as_new_portfolio_makes_one_item_per_code()
         ImportFile("M36C1;5;2026-03-02", "M36C1;6;2026-03-03", "M36C2;9;2026-03-02")
@@ -83,7 +83,7 @@ Public Class MiscTests
         Assert.Equal("Import", CStr(Sql("SELECT DepotName FROM Depots INNER JOIN Items ON Items.DepotID=Depots.DepotID WHERE WKN='M36C1'")))
     End Sub
 
-    ' J37: header, the last quote of each day of the period (no intraday), footer.
+    ' Header, the last quote of each day of the period (no intraday), footer.
     <Fact>
     Public Sub Export_quotes_of_the_period()
         Dim id = NewDepot("Misc J37", "M37A1")
@@ -104,7 +104,7 @@ Public Class MiscTests
         Assert.Equal({"H", "M37A1;2", "M37A1;3", "F"}, File.ReadAllLines(f))
     End Sub
 
-    ' J38: one line per quote source in the servers.txt layout (7 fields, 11 groups of 6, "__").
+    ' One line per quote source in the servers.txt layout (7 fields, 11 groups of 6, "__").
     <Fact>
     Public Sub Export_quote_sources()
         Sql("INSERT Servers (ZID, Name, URL, String1) VALUES (9038, 'Misc J38', 'https://q.example/[&wkn]', 'Kurs')")
@@ -119,7 +119,7 @@ Public Class MiscTests
         Assert.Equal(74, Split(l, "||").Length)
     End Sub
 
-    ' J39: the reports window opens from its menu item.
+    ' The reports window opens from its menu item.
     <Fact>
     Public Sub Reports_window_opens()
         Click(UI(Function() Start().BarButtonItem53))
@@ -127,7 +127,7 @@ Public Class MiscTests
         UI(Sub() f.Close())
     End Sub
 
-    ' J42 (manual): a backup file in the backup folder, and the date of the last backup.
+    ' Manual: a backup file in the backup folder, and the date of the last backup.
     <Fact>
     Public Sub Backup_writes_a_bak_file()
         Dim d = Tmp & "bak1"
@@ -138,7 +138,7 @@ Public Class MiscTests
         Assert.True(UI(Function() Config.Backup_Last) > Now.AddMinutes(-1))
     End Sub
 
-    ' J42 (on start): weekly backups run once 7 days have passed, not before.
+    ' On start: weekly backups run once 7 days have passed, not before.
     <Fact>
     Public Sub Automatic_backup_follows_its_frequency()
         Dim d = Tmp & "bak2"
@@ -155,7 +155,7 @@ Public Class MiscTests
         Assert.Single(Directory.GetFiles(d, "QC_*.bak"))
     End Sub
 
-    ' J43: a restore brings the database back to the backup (a portfolio made after it is gone).
+    ' A restore brings the database back to the backup (a portfolio made after it is gone).
     <Fact>
     Public Sub Restore_returns_to_the_backup()
         Dim d = Tmp & "bak3"
@@ -171,7 +171,7 @@ Public Class MiscTests
         WaitFor(Function() Start().QCDataSet.Depots.Select("DepotName='Misc J43'").Length = 0, "tables refilled")
     End Sub
 
-    ' J46: the language button switches English <-> German: captions, culture, QC.ini.
+    ' The language button switches English <-> German: captions, culture, QC.ini.
     <Fact>
     Public Sub Language_button_switches_the_language()
         Dim before = UI(Function() Start().BarSubItem1.Caption)
@@ -266,13 +266,13 @@ Public Class MiscTests
         End Try
     End Sub
 
-    ' J47: the settings window opens from its menu item and shows the current settings.
+    ' The settings window opens from its menu item and shows the current settings.
     <Fact>
     Public Sub Settings_window_opens()
         InSettings(Sub(f) Assert.Equal(UI(Function() Config.Sparkdays), UI(Function() CInt(f.SpinEdit16.EditValue))))
     End Sub
 
-    ' A23: reset settings ends the program (Application.Exit), so only its cancelled confirmation
+    ' Reset settings ends the program (Application.Exit), so only its cancelled confirmation
     ' runs here: the settings file stays and no copy is made.
     <Fact>
     Public Sub Reset_settings_cancelled_keeps_the_file()
@@ -284,7 +284,7 @@ Public Class MiscTests
         Assert.Equal(n, Directory.GetFiles(Data, "QC.ini*").Length)
     End Sub
 
-    ' A26: importing a QCI file also ends the program, so only the cancelled confirmation runs:
+    ' Importing a QCI file also ends the program, so only the cancelled confirmation runs:
     ' QC.ini stays as it is.
     <Fact>
     Public Sub Import_QCI_cancelled_keeps_the_file()
@@ -298,13 +298,13 @@ Public Class MiscTests
         Assert.Contains("[Download]", File.ReadAllText(file_Ini))
     End Sub
 
-    ' J50: the manual the Help menu opens lies next to the program.
+    ' The manual the Help menu opens lies next to the program.
     <Fact>
     Public Sub Manual_lies_next_to_the_program()
         Assert.True(File.Exists(Path.Combine(Application.StartupPath, "QuoteCompilerManual_deu.pdf")))
     End Sub
 
-    ' J51: the update dialog shows the version in version.txt and offers the download when newer.
+    ' The update dialog shows the version in version.txt and offers the download when newer.
     <Fact>
     Public Sub Update_dialog_shows_the_available_version()
         Serve("https://updates-primary.example/version.txt", "99.1.2" & vbLf)
@@ -318,7 +318,7 @@ Public Class MiscTests
         End Try
     End Sub
 
-    ' J54: closing the main window saves its size to QC.ini and the layouts (the close is cancelled here).
+    ' Closing the main window saves its size to QC.ini and the layouts (the close is cancelled here).
     <Fact>
     Public Sub Closing_saves_window_and_layouts()
         File.Delete(file_Layout)
@@ -334,7 +334,7 @@ Public Class MiscTests
         Assert.True(UI(Function() Start().Visible))
     End Sub
 
-    ' J55: the status bar counts the rows of the portfolio shown.
+    ' The status bar counts the rows of the portfolio shown.
     <Fact>
     Public Sub Status_bar_counts_the_items()
         ShowDepot(NewDepot("Misc J55", "M55A1", "M55A2"))

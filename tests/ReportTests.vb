@@ -1,11 +1,11 @@
 Imports QC3x
 
-' Transactions (T1-T3), merge dialog (M1) and report window (R1-R6).
+' Transactions, merge dialog and report window.
 <Collection("QC"), Tidy>
 Public Class ReportTests
     Private Shared ReportDepot As Integer
 
-    ' A portfolio made through the program (J9) with its tab selected: the stock <isin>1 bought 10 at
+    ' A portfolio made through the program with its tab selected: the stock <isin>1 bought 10 at
     ' 30 twenty days ago and the hidden ETF <isin>2 bought 5 at 30, both quoted 40 ten days ago, in EUR.
     Private Shared Function Depot(name As String, isin As String) As Integer
         Dim f = Open(Of Depotname)(UI(Function() Start().BarButtonItem9))
@@ -127,9 +127,9 @@ Public Class ReportTests
         WaitFor(Function() Finished, "import finished")
     End Sub
 
-    ' T1: a purchase for a security of the portfolio, and one for a missing security in a new currency.
+    ' A purchase for a security of the portfolio, and one for a missing security in a new currency.
     <Fact>
-    Public Sub T1_QIF_import_stores_records_and_creates_missing_security_and_currency()
+    Public Sub QIF_import_stores_records_and_creates_missing_security_and_currency()
         Dim id = Depot("QIF import", "XT100000000")
         Dim file = Qif(Rec(#3/5/2026#, "Kauf", "XT1000000001", "EUR", "I71.25", "Q10.5", "U748.13"),
                        Rec(#6/1/2026#, "Kauf", "XT1NEW000001", "ZAR", "I2.5", "Q100", "U250"))
@@ -143,9 +143,9 @@ Public Class ReportTests
                                  "WHERE i.ISIN = 'XT1NEW000001' AND i.Item = 'XT1NEW000001' AND c.Currency = 'ZAR' AND i.DepotID = " & id & " AND t.Shares = 100")))
     End Sub
 
-    ' T1: a record already stored is asked about (Trans_Multi) and skipped; a price below 1 compares exactly.
+    ' A record already stored is asked about (Trans_Multi) and skipped; a price below 1 compares exactly.
     <Fact>
-    Public Sub T1_duplicate_record_is_asked_for_and_skipped()
+    Public Sub Duplicate_record_is_asked_for_and_skipped()
         Depot("QIF twice", "XT200000000")
         Dim file = Qif(Rec(#3/5/2026#, "Kauf", "XT2000000001", "EUR", "I0.75", "Q100", "U75"))
         Dim f = OpenTransactions()
@@ -160,9 +160,9 @@ Public Class ReportTests
         Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM Trans t JOIN Items i ON i.ID = t.ID WHERE i.ISIN = 'XT2000000001' AND Price = 0.75")))
     End Sub
 
-    ' T1: a split record, once confirmed, splits the earlier transactions and quotes.
+    ' A split record, once confirmed, splits the earlier transactions and quotes.
     <Fact>
-    Public Sub T1_split_record_splits_transactions_and_quotes_when_confirmed()
+    Public Sub Split_record_splits_transactions_and_quotes_when_confirmed()
         Depot("QIF split", "XT300000000")
         Dim f = OpenTransactions()
         Import(f, Qif(Rec(Today.AddDays(-5), "WP-Splitt", "XT3000000001", "EUR", "Q1|2")))
@@ -173,9 +173,9 @@ Public Class ReportTests
         Assert.Equal(20.0, CDbl(Sql("SELECT Quote FROM Hist h JOIN Items i ON i.ID = h.ID WHERE i.ISIN = 'XT3000000001'")))
     End Sub
 
-    ' T2: the transactions of the current portfolio are written as QIF.
+    ' The transactions of the current portfolio are written as QIF.
     <Fact>
-    Public Sub T2_QIF_export_writes_the_portfolio_transactions()
+    Public Sub QIF_export_writes_the_portfolio_transactions()
         Depot("QIF export", "XT400000000")
         Dim file = Path.GetTempFileName() & ".qif"
         Dim f = OpenTransactions()
@@ -191,17 +191,17 @@ Public Class ReportTests
         Assert.Contains("@XT4000000002", lines)
     End Sub
 
-    ' T3: the close button of the export tab closes the window.
+    ' The close button of the export tab closes the window.
     <Fact>
-    Public Sub T3_close_button_closes_the_transactions_window()
+    Public Sub Close_button_closes_the_transactions_window()
         Dim f = OpenTransactions()
         UI(Sub() f.XtraTabControl1.SelectedTabPage = f.XtraTabPage2)
         Close(f, f.SimpleButton3)
     End Sub
 
-    ' M1: OK hands the picked portfolio to the caller, which moves the items there.
+    ' OK hands the picked portfolio to the caller, which moves the items there.
     <Fact>
-    Public Sub M1_merge_dialog_hands_on_the_picked_portfolio()
+    Public Sub Merge_dialog_hands_on_the_picked_portfolio()
         Dim b = Depot("Merge target", "XM200000000")
         Depot("Merge source", "XM100000000")
         Dim f = Open(Of MergePortfolios)(UI(Function() Start().BarButtonItem57))
@@ -210,9 +210,9 @@ Public Class ReportTests
         WaitFor(Function() Start().BarButtonItem9.Enabled AndAlso CInt(Sql("SELECT COUNT(*) FROM Items WHERE DepotID=" & b)) = 4, "merge")
     End Sub
 
-    ' M1: OK without a pick keeps the dialog open; Cancel then closes it with no merge.
+    ' OK without a pick keeps the dialog open; Cancel then closes it with no merge.
     <Fact>
-    Public Sub M1_merge_without_pick_stays_open_and_cancel_merges_nothing()
+    Public Sub Merge_without_pick_stays_open_and_cancel_merges_nothing()
         Dim f = Open(Of MergePortfolios)(UI(Function() Start().BarButtonItem57))
         ' The window is the one of an earlier merge: its pick is taken back.
         UI(Sub() f.ComboBoxEdit1.EditValue = Nothing)
@@ -222,9 +222,9 @@ Public Class ReportTests
         Assert.Equal(0L, UI(Function() Module1.Merge2))
     End Sub
 
-    ' R1: the overview lists the transactions found by the search text, hidden items left out.
+    ' The overview lists the transactions found by the search text, hidden items left out.
     <Fact>
-    Public Sub R1_overview_lists_the_found_transactions()
+    Public Sub Overview_lists_the_found_transactions()
         Dim f = OpenReport()
         Nav(f, f.NavBarItem1)
         UI(Sub() f.ButtonEdit1.EditValue = "XR000000000")
@@ -245,9 +245,9 @@ Public Class ReportTests
         Assert.Equal(1 + CInt(Sql("SELECT COUNT(*) FROM Depots")), n)
     End Sub
 
-    ' R2: value, invested capital and profit of the chosen portfolio over one month.
+    ' Value, invested capital and profit of the chosen portfolio over one month.
     <Fact>
-    Public Sub R2_value_chart_draws_value_invest_and_profit_of_the_portfolio()
+    Public Sub Value_chart_draws_value_invest_and_profit_of_the_portfolio()
         Dim f = OpenReport()
         Nav(f, f.NavBarItem2)
         UI(Sub()
@@ -260,9 +260,9 @@ Public Class ReportTests
         Assert.Equal({400.0, 300.0, 100.0}, last)
     End Sub
 
-    ' R3: the report tab shows the printable report of the chosen portfolio.
+    ' The report tab shows the printable report of the chosen portfolio.
     <Fact>
-    Public Sub R3_report_builds_the_print_preview()
+    Public Sub Report_builds_the_print_preview()
         Dim f = OpenReport()
         Pick(f.ComboBoxEdit3, "Report depot")
         Nav(f, f.NavBarItem5)
@@ -270,9 +270,9 @@ Public Class ReportTests
         Close(f, f.SimpleButton1)
     End Sub
 
-    ' R4: the four category pies of the chosen portfolio.
+    ' The four category pies of the chosen portfolio.
     <Fact>
-    Public Sub R4_pie_charts_share_the_value_by_category()
+    Public Sub Pie_charts_share_the_value_by_category()
         Dim f = OpenReport()
         Pick(f.ComboBoxEdit4, "Report depot")
         Dim items = UI(Function() {f.NavBarItem6, f.NavBarItem7, f.NavBarItem8, f.NavBarItem9})
@@ -284,9 +284,9 @@ Public Class ReportTests
         Close(f, f.SimpleButton1)
     End Sub
 
-    ' R5: the hidden-items button adds the hidden ETF to the pie.
+    ' The hidden-items button adds the hidden ETF to the pie.
     <Fact>
-    Public Sub R5_hidden_items_button_includes_hidden_items()
+    Public Sub Hidden_items_button_includes_hidden_items()
         Dim f = OpenReport()
         Pick(f.ComboBoxEdit4, "Report depot")
         Nav(f, f.NavBarItem6)
@@ -296,9 +296,9 @@ Public Class ReportTests
         Assert.Equal({"ETF: 33.3 %", "Stock: 66.7 %"}, args)
     End Sub
 
-    ' R6: the chart data goes to Documents\QC_Export <portfolio> .csv, latest point first.
+    ' The chart data goes to Documents\QC_Export <portfolio> .csv, latest point first.
     <Fact>
-    Public Sub R6_csv_export_writes_the_chart_data()
+    Public Sub Csv_export_writes_the_chart_data()
         Dim file = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "/QC_Export Report depot .csv"
         IO.File.Delete(file)
         Dim f = OpenReport()

@@ -58,7 +58,7 @@ Public Class SettingsTests
                   End Function)
     End Function
 
-    ' A1: the menu item opens the window showing the current settings and the database's lists.
+    ' The menu item opens the window showing the current settings and the database's lists.
     <Fact>
     Public Sub Settings_menu_shows_the_current_settings()
         Dim f = Open()
@@ -72,7 +72,7 @@ Public Class SettingsTests
         End Try
     End Sub
 
-    ' A2: OK copies the editors into Config, writes QC.ini and applies them to the main window.
+    ' OK copies the editors into Config, writes QC.ini and applies them to the main window.
     <Fact>
     Public Sub Ok_saves_the_settings_file_and_applies_them()
         Dim f = Open()
@@ -87,7 +87,7 @@ Public Class SettingsTests
            End Sub)
     End Sub
 
-    ' A3: a new data folder gets the database and settings, and is kept in QC.instance for the next start.
+    ' A new data folder gets the database and settings, and is kept in QC.instance for the next start.
     <Fact>
     Public Sub Data_folder_moves_with_the_database_and_is_remembered()
         Dim old = QCpath, moved = Path.Combine(Path.GetTempPath(), "qc-moved-" & Guid.NewGuid.ToString("N")) & "\"
@@ -109,7 +109,7 @@ Public Class SettingsTests
         Assert.Equal(old, File.ReadAllText(file_instance))
     End Sub
 
-    ' A4: the proxy fields are enabled with the check box, the port must be a number, and OK saves them.
+    ' The proxy fields are enabled with the check box, the port must be a number, and OK saves them.
     <Fact>
     Public Sub Proxy_port_must_be_a_number()
         Dim f = Open()
@@ -128,7 +128,7 @@ Public Class SettingsTests
         Assert.Contains("proxyport=" & port, File.ReadAllText(file_Ini))
     End Sub
 
-    ' A5: the click sounds are saved (the key click is kernel32 Beep, Windows only: switched off again here).
+    ' The click sounds are saved (the key click is kernel32 Beep, Windows only: switched off again here).
     <Fact>
     Public Sub Click_sounds_are_saved()
         Dim f = Open()
@@ -139,7 +139,7 @@ Public Class SettingsTests
         UI(Sub() Config.KeyClick = False)
     End Sub
 
-    ' A6: a currency added in the grid, a rate added in its detail, a rate deleted; the base currency renamed.
+    ' A currency added in the grid, a rate added in its detail, a rate deleted; the base currency renamed.
     <Fact>
     Public Sub Currencies_and_rates_are_edited_in_the_grids()
         Dim f = Open()
@@ -181,7 +181,7 @@ Public Class SettingsTests
         Assert.Equal(base, CStr(Sql("SELECT Currency FROM Currencies WHERE CurID=0")))
     End Sub
 
-    ' A6 fault: a second rate of a currency on the same day is refused by the unique index (2601).
+    ' A second rate of a currency on the same day is refused by the unique index (2601).
     <Fact>
     Public Sub Second_rate_on_the_same_day_is_refused()
         Dim f = Open()
@@ -201,7 +201,7 @@ Public Class SettingsTests
         Sql("DELETE FROM CurHist WHERE CurID=1 AND QuoteDate='19900102 00:00:00'")
     End Sub
 
-    ' A8: a category added, renamed and deleted in its grid.
+    ' A category added, renamed and deleted in its grid.
     <Fact>
     Public Sub Category_is_added_renamed_and_deleted()
         Dim f = Open()
@@ -224,7 +224,7 @@ Public Class SettingsTests
         Ok(f)
     End Sub
 
-    ' A8 fault: a category still used by a security is not deleted (foreign key): message q(304), row kept.
+    ' A category still used by a security is not deleted (foreign key): message q(304), row kept.
     <Fact>
     Public Sub Category_in_use_is_not_deleted()
         Dim item = NewItem("Item A8")
@@ -245,7 +245,7 @@ Public Class SettingsTests
         Ok(f)
     End Sub
 
-    ' A9: the export template of the focused security is previewed, with a placeholder from the list.
+    ' The export template of the focused security is previewed, with a placeholder from the list.
     <Fact>
     Public Sub Export_template_is_previewed_for_the_focused_security()
         Dim item = NewItem("Item A9")
@@ -270,7 +270,7 @@ Public Class SettingsTests
         Return UI(Function() CStr(DT1.Rows(i)(0)))
     End Function
 
-    ' A9: "export now", clicked right after its file was chosen, writes the focused portfolio's
+    ' "export now", clicked right after its file was chosen, writes the focused portfolio's
     ' securities in the active template to that file.
     <Fact>
     Public Sub Export_now_writes_the_template_file()
@@ -292,7 +292,7 @@ Public Class SettingsTests
         Assert.Contains("Item A9x|W", File.ReadAllText(target))
     End Sub
 
-    ' A10: the import template is checked against the sample line of its file.
+    ' The import template is checked against the sample line of its file.
     <Fact>
     Public Sub Import_template_is_checked_against_the_sample_line()
         Dim target = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".csv")
@@ -318,7 +318,7 @@ Public Class SettingsTests
         Assert.Equal(target, Config.importfile2)
     End Sub
 
-    ' A11: automatic updates switched on start the main window's timer.
+    ' Automatic updates switched on start the main window's timer.
     <Fact>
     Public Sub Automatic_update_starts_the_timer()
         Dim f = Open()
@@ -336,7 +336,7 @@ Public Class SettingsTests
         Assert.False(UI(Function() Start().Timer2.Enabled))
     End Sub
 
-    ' A12: text colours switched on give the main grid its format rules.
+    ' Text colours switched on give the main grid its format rules.
     <Fact>
     Public Sub Grid_colours_rebuild_the_format_rules()
         Dim f = Open()
@@ -353,7 +353,7 @@ Public Class SettingsTests
         Assert.Equal(0, UI(Function() Start().GridView1.FormatRules.Count))
     End Sub
 
-    ' A13: moving-average days must be a whole number above 2; a valid one is saved.
+    ' Moving-average days must be a whole number above 2; a valid one is saved.
     <Fact>
     Public Sub Moving_average_days_must_be_above_two()
         Dim f = Open()
@@ -368,7 +368,7 @@ Public Class SettingsTests
         Assert.Equal(21, Config.Chart_MA38_Days)
     End Sub
 
-    ' A14: "default feeds" puts the default news feeds back into the editors.
+    ' "default feeds" puts the default news feeds back into the editors.
     <Fact>
     Public Sub Default_feeds_are_restored()
         Dim f = Open()
@@ -382,7 +382,7 @@ Public Class SettingsTests
         Ok(f)
     End Sub
 
-    ' A15: a skin chosen in the list is applied at once and saved on OK.
+    ' A skin chosen in the list is applied at once and saved on OK.
     <Fact>
     Public Sub Skin_is_applied_and_saved()
         Dim old = UI(Function() Start().DefaultLookAndFeel1.LookAndFeel.SkinName)
@@ -394,7 +394,7 @@ Public Class SettingsTests
         UI(Sub() Start().DefaultLookAndFeel1.LookAndFeel.SkinName = old)
     End Sub
 
-    ' A16: decimals of the list and the bank address are saved and applied.
+    ' Decimals of the list and the bank address are saved and applied.
     <Fact>
     Public Sub Display_options_are_applied()
         Dim f = Open()
@@ -410,7 +410,7 @@ Public Class SettingsTests
         Ok(f)
     End Sub
 
-    ' A17: backup folder and frequency are saved.
+    ' Backup folder and frequency are saved.
     <Fact>
     Public Sub Backup_settings_are_saved()
         Dim f = Open()
@@ -426,7 +426,7 @@ Public Class SettingsTests
         Ok(f)
     End Sub
 
-    ' A18: the Min/Max reference date is written to DBstatus.
+    ' The Min/Max reference date is written to DBstatus.
     <Fact>
     Public Sub Min_max_date_is_written_to_the_database()
         Dim old As Date = Sql("SELECT MinMax FROM DBstatus")
@@ -440,7 +440,7 @@ Public Class SettingsTests
         Ok(f)
     End Sub
 
-    ' A19: quotes dated after today are deleted; cancelled, nothing is.
+    ' Quotes dated after today are deleted; cancelled, nothing is.
     <Fact>
     Public Sub Future_quotes_are_deleted()
         Dim item = NewItem("Item A19")
@@ -459,7 +459,7 @@ Public Class SettingsTests
         WaitFor(Function() Not f.Visible, "settings closed")
     End Sub
 
-    ' A20: quotes in a date range, its first midnight included, are deleted (all portfolios).
+    ' Quotes in a date range, its first midnight included, are deleted (all portfolios).
     <Fact>
     Public Sub Quotes_in_a_date_range_are_deleted()
         Dim item = NewItem("Item A20")
@@ -480,7 +480,7 @@ Public Class SettingsTests
         Ok(f)
     End Sub
 
-    ' A21: historical quotes of the portfolio's securities are loaded (Yahoo's CSV through the web stand-in).
+    ' Historical quotes of the portfolio's securities are loaded (Yahoo's CSV through the web stand-in).
     <Fact>
     Public Sub Historical_quotes_are_loaded_for_the_portfolio()
         Dim item = NewItem("Item A21", "A21.DE")
@@ -499,7 +499,7 @@ Public Class SettingsTests
         Assert.Equal(11.5, CDbl(Sql("SELECT Quote FROM Hist WHERE ID=" & item & " AND QuoteDate='20210601 23:01:00'")))
     End Sub
 
-    ' A22: "optimise database" rebuilds the indexes.
+    ' "optimise database" rebuilds the indexes.
     <Fact>
     Public Sub Indexes_are_rebuilt()
         Dim f = Open()
@@ -513,7 +513,7 @@ Public Class SettingsTests
         Assert.DoesNotContain("EXC", log.Substring(log.LastIndexOf(QC3x.Module1.q(423))))
     End Sub
 
-    ' A24: "restore panel layout" brings a closed panel back.
+    ' "restore panel layout" brings a closed panel back.
     <Fact>
     Public Sub Default_panel_layout_is_restored()
         UI(Sub() Start().DockPanel1.Visibility = DevExpress.XtraBars.Docking.DockVisibility.Hidden)
@@ -526,7 +526,7 @@ Public Class SettingsTests
         Assert.Equal(DevExpress.XtraBars.Docking.DockVisibility.Visible, UI(Function() Start().DockPanel1.Visibility))
     End Sub
 
-    ' A25: all benchmark assignments are deleted after the confirmation.
+    ' All benchmark assignments are deleted after the confirmation.
     <Fact>
     Public Sub Benchmarks_are_deleted()
         Dim a = NewItem("Item A25"), b = NewItem("Item A25b")

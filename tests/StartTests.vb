@@ -1,6 +1,6 @@
 <Collection("QC"), Tidy>
 Public Class StartTests
-    ' J44: the first start creates the database (Ini_DB at the current version) and the main window loads,
+    ' The first start creates the database (Ini_DB at the current version) and the main window loads,
     ' its quotes with the 4 decimals of QC.ini after the saved grid layout was restored.
     <Fact>
     Public Sub First_start_creates_the_database_and_loads_the_main_window()
@@ -10,7 +10,7 @@ Public Class StartTests
         Assert.True(UI(Function() Start().Visible AndAlso Start().XtraTabControl1.TabPages.Count >= 1))
     End Sub
 
-    ' J9: a new portfolio gets its row and its tab.
+    ' A new portfolio gets its row and its tab.
     <Fact>
     Public Sub New_portfolio_adds_a_depot_and_its_tab()
         Click(UI(Function() Start().BarButtonItem9))
