@@ -1,3 +1,5 @@
+Imports DevExpress.XtraBars
+
 Namespace QC3x
 Partial Class Start
     Inherits DevExpress.XtraEditors.XtraForm
@@ -342,5 +344,7 @@ Partial Class Start
     Friend WithEvents DockPanel2 As DevExpress.XtraBars.Docking.DockPanel
     Friend WithEvents DockPanel2_Container As DevExpress.XtraBars.Docking.ControlContainer
     Private components As System.ComponentModel.IContainer
+    Public WithEvents CurrenciesBindingSource As System.Windows.Forms.BindingSource
+    Public WithEvents CurrenciesTableAdapter As QC3x.QCDataSetTableAdapters.CurrenciesTableAdapter
 End Class
 End Namespace

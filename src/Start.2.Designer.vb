@@ -1,6 +1,0 @@
-Namespace QC3x
-Partial Class Start
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
-End Namespace
