@@ -64,7 +64,7 @@ Partial Public Class Chart
             Charty.Series("MA_MiddleBand").Points.Clear()
             Charty.Series("MA_UpperBand").Points.Clear()
             Charty.Series("MA_LowerBand").Points.Clear()
-            Dim MeanValue, Standarddev As Double
+            Dim MeanValue As Double
             MeanValue = 0
             ' Sliding-window sum. The first N points only fill the window, and a band point is
             ' emitted from index N onward, after the oldest point is dropped. For N=3 and prices

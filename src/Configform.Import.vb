@@ -30,7 +30,6 @@ Partial Public Class Configform
 
         Dim rsID As Integer
         Dim newID As Integer
-        Dim returnCode As Boolean
         Dim key As String
         Dim fieldValue As String
         Dim sqlString As String = ""
@@ -53,7 +52,6 @@ Partial Public Class Configform
         Dim Hour As Byte
         Dim Minute As Byte
         Dim Month As Byte
-        Dim Year As Integer
         Dim datefound As Boolean
         Dim timefound As Boolean
         Dim item As QCDataSet.ItemsRow
@@ -202,7 +200,6 @@ Partial Public Class Configform
                 Dim isin As String = ""
                 Dim ticker As String = ""
                 Dim name As String = ""
-                Dim Volume As Long
 
 
                 Dim day As Byte = 1

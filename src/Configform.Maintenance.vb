@@ -587,7 +587,7 @@ Partial Public Class Configform
 
         Cursor = Cursors.WaitCursor
 
-        Dim index, i As Integer
+        Dim i As Integer
         Dim DateFrom, DateTo As Date
 
         Dim itemList As List(Of Integer) = getListofItems()

@@ -33,7 +33,7 @@ Partial Public Class Configform
             'first detach DB
             comm.CommandText = "IF EXISTS (SELECT name FROM sys.master_files WHERE database_id = DB_ID(N'" & dbLiteral & "')) ALTER DATABASE " & dbName & " SET OFFLINE  WITH ROLLBACK IMMEDIATE"
             Try
-                Dim retun = comm.ExecuteNonQuery()
+                comm.ExecuteNonQuery()
             Catch ex As Exception
                 LogExc(ex)
                 Return False

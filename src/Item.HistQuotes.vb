@@ -14,19 +14,19 @@ Partial Public Class Item
     Sub Hist_Quotes(ByVal rowi As QCDataSet.QCviewRow, ByVal Form_ As Boolean, ByVal Dat1 As Date, ByVal Dat2 As Date)
         'global, from form
         Dim DateS As Date, Date1Z As Date, Date2Z As Date
-        Dim S1, S2, S3, URLi, Itemx, Symb, Symbol As String, SymbDate As Long
+        Dim S1, S2, S3, Itemx, Symb, Symbol As String
         Dim address2 As String, ExchString As String
         'local
-        Dim Y1, Y2, Y3, Y5, i, iold, k, l, LastX As Integer
+        Dim Y1, Y2, i, iold, k As Integer
         Dim Y4, Y6 As Short
         Dim Vol, VolX As Long
-        Dim Hi, Lo, Clo, AClo, LastC, LastV As Double
+        Dim Hi, Lo, Clo, AClo As Double
         Dim MM1, MM2, JJ1, JJ2, JJ, LastJJ As Integer
         Dim MM, YY, LastMM, LastYY As String
         Dim IDX, Exch As Integer
         'local
-        Dim iva, R1, R2, E1, E2, R3, Et1, Et2, ii As Integer, iv(), bool, IDTemp As Integer
-        Dim TT, st, SE1, SE2 As String
+        Dim R1, R2, E1, E2, R3, Et1, Et2 As Integer
+        Dim TT As String
         Dim Source As Integer
         Dim CurS As String
 

@@ -432,7 +432,6 @@ Partial Module Subs
         Dim Now1 As DateTimeOffset = Now
         sourcetext = sourcetext
         Dim HTMLout As String = ""
-        Dim source_row$
         Dim Akl As String
         Dim Zkl As String
         Dim i%
