@@ -27,7 +27,7 @@ Partial Public Class Configform
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         Dim MyConnection As SqlConnection = New SqlConnection(connectionString)
         Dim MyCommand As New SqlCommand("", MyConnection)
-        Dim oldpath As String
+        Dim targetpath As String
         KeyClick()
         Config.KeyClick = KeyclickCheckEdit.Checked
         Config.ResultClick = ResultclickCheckEdit.Checked
@@ -223,35 +223,34 @@ Partial Public Class Configform
         If QCpath <> ButtonEdit12.Text Then
             Try
                 If Directory.Exists(ButtonEdit12.Text) Then
-                    ' Despite its name, oldpath holds the target folder typed by the user, not the
-                    ' current QCpath.
-                    oldpath = ButtonEdit12.Text
-                    If Not oldpath.EndsWith("\") Then oldpath &= "\"
+                    ' The target folder typed by the user, not the current QCpath.
+                    targetpath = ButtonEdit12.Text
+                    If Not targetpath.EndsWith("\") Then targetpath &= "\"
                     ' All files opened with FileOpen are closed before anything in the data folder
                     ' is copied.
                     FileClose()
                     ' The folder and file name are joined without a separator, so a backslash is
                     ' appended to the target above when missing. For example, "D:\Data\" plus "QC.ini" gives
                     ' "D:\Data\QC.ini".
-                    If File.Exists(file_Ini) Then File.Copy(file_Ini, oldpath & "QC.ini", True)
-                    If File.Exists(file_Layout) Then File.Copy(file_Layout, oldpath & "Layout.xml", True)
-                    If File.Exists(file_Layout_Transgrid) Then File.Copy(file_Layout_Transgrid, oldpath & "Layout_Transgrid.xml", True)
-                    If File.Exists(file_LayoutPanels) Then File.Copy(file_LayoutPanels, oldpath & "LayoutPanels.xml", True)
-                    If Not Directory.Exists(oldpath & "QC_Layouts\") Then Directory.CreateDirectory(oldpath & "\QC_Layouts\")
+                    If File.Exists(file_Ini) Then File.Copy(file_Ini, targetpath & "QC.ini", True)
+                    If File.Exists(file_Layout) Then File.Copy(file_Layout, targetpath & "Layout.xml", True)
+                    If File.Exists(file_Layout_Transgrid) Then File.Copy(file_Layout_Transgrid, targetpath & "Layout_Transgrid.xml", True)
+                    If File.Exists(file_LayoutPanels) Then File.Copy(file_LayoutPanels, targetpath & "LayoutPanels.xml", True)
+                    If Not Directory.Exists(targetpath & "QC_Layouts\") Then Directory.CreateDirectory(targetpath & "\QC_Layouts\")
                     ' Layout copy errors are caught here so the database move below still runs.
                     Try
                         ' Subfolders are searched but every file lands directly in QC_Layouts.
                         ' Files with the same name overwrite each other.
                         For Each layoutFile As String In Directory.GetFiles(path_Layouts, "*.xml", SearchOption.AllDirectories)
-                            If File.Exists(layoutFile) Then File.Copy(layoutFile, Path.Combine(oldpath & "QC_Layouts", Path.GetFileName(layoutFile)), True)
+                            If File.Exists(layoutFile) Then File.Copy(layoutFile, Path.Combine(targetpath & "QC_Layouts", Path.GetFileName(layoutFile)), True)
                         Next
                     Catch ex As Exception
                         LogExc(ex)
                     End Try
                     ' QCpath switches only when moveDB reports success. Otherwise it stays on the
                     ' old folder, and only the database list is refreshed.
-                    If moveDB(QCpath, oldpath) Then
-                        QCpath = oldpath
+                    If moveDB(QCpath, targetpath) Then
+                        QCpath = targetpath
                         File.WriteAllText(file_instance, QCpath)
                         Start.Set_Path()
                         ' The connection was created at the start of the click. Reassigning it
