@@ -83,7 +83,7 @@ Public Class QuoteTests
 
     ' A new stamp brings new and changed sources; a source no longer listed and not used is removed.
     <Fact>
-    Public Sub Server_list_sync_adds_updates_and_removes_sources()
+    Public Sub J40_server_list_sync_adds_updates_and_removes_sources()
         Sql("INSERT Servers (ZID, Name) VALUES (9199, 'gone')")
         Sync(Std.Concat({Entry(9104, "Test new", "https://new.example/[&isin]", "Price#2")}).ToArray())
         Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM Servers WHERE ZID=9199")))
@@ -95,7 +95,7 @@ Public Class QuoteTests
 
     ' Update Security downloads the item's page, parses it with its source and stores the quote.
     <Fact>
-    Public Sub Update_security_stores_the_parsed_quote()
+    Public Sub J3_update_security_stores_the_parsed_quote()
         Sync(Std)
         Dim id = NewItem("J3 Alpha", "J3WKN", 9101)
         Serve("https://quotes-a.example/quote/J3WKN.html", Page("1.234,56", "14.12.2025"))
@@ -111,7 +111,7 @@ Public Class QuoteTests
 
     ' The server test lists the sources that parse the item's page; the one picked becomes its source.
     <Fact>
-    Public Sub Server_test_sets_the_source_picked()
+    Public Sub C1_server_test_sets_the_source_picked()
         Sync(Std)
         Dim id = NewItem("C1 Gamma", "C1WKN", 9101)
         Serve("https://quotes-b.example/q/XXC1WKN.txt", "Gamma Kurs: 2.000,50 EUR")
@@ -133,7 +133,7 @@ Public Class QuoteTests
 
     ' The ticker search lists the hits for the ISIN; the one taken over becomes the ticker.
     <Fact>
-    Public Sub Ticker_search_takes_over_the_ticker_picked()
+    Public Sub I3_ticker_search_takes_over_the_ticker_picked()
         Dim id = NewItem("I3 Delta", "I3WKN", 9101)
         Serve("https://query2.finance.yahoo.com/v1/finance/search?q=XXI3WKN&quotesCount=10&newsCount=0&enableFuzzyQuery=false&quotesQueryId=tss_match_phrase_query" &
               "&multiQuoteQueryId=multi_quote_single_token_query&newsQueryId=news_ss_symbols&enableCb=false&enableNavLinks=false&vespaNewsTimeoutMs=600",
@@ -153,7 +153,7 @@ Public Class QuoteTests
 
     ' The item window's history download reads Yahoo's CSV for the dates chosen into Hist.
     <Fact>
-    Public Sub Item_history_download_stores_the_csv_rows()
+    Public Sub I8_item_history_download_stores_the_csv_rows()
         Dim id = NewItem("I8 Epsilon", "I8WKN", 9101)
         Serve("https://query1.finance.yahoo.com/v7/finance/download/I8WKN?period1=1733011200&period2=1733616000&interval=1d&events=history",
               "Date,Open,High,Low,Close,Adj Close,Volume" & vbLf & "2024-12-02,10.0,11.0,9.5,10.5,10.5,1000" & vbLf & "2024-12-03,10.5,12.0,10.0,11.75,11.75,2000" & vbLf)
@@ -173,7 +173,7 @@ Public Class QuoteTests
 
     ' With news on, the feed's channel and items become the ticker's texts and links.
     <Fact>
-    Public Sub News_ticker_shows_the_feed_items()
+    Public Sub J45_news_ticker_shows_the_feed_items()
         Serve("https://news-j45.example/feed.rss", "<rss version=""2.0""><channel><title>J45 News</title><link>https://news-j45.example/</link><item>" &
               "<title>First headline</title><link>https://news-j45.example/1</link><pubDate>Mon, 14 Dec 2026 17:40:00 +0100</pubDate></item></channel></rss>")
         UI(Sub() QC3x.Module1.Config.RSS_Enabled = False)
@@ -206,7 +206,7 @@ Public Class QuoteTests
 
     ' Update List updates the rows of the portfolio shown, not those of other portfolios.
     <Fact>
-    Public Sub Update_list_updates_the_rows_shown()
+    Public Sub J2_update_list_updates_the_rows_shown()
         Sync(Std)
         Dim a = NewItem("J2 A", "J2WKNA", 9101, "J2"), b = NewItem("J2 B", "J2WKNB", 9101, "J2"), c = NewItem("J2 other", "J2WKNC", 9101)
         For Each w In {"J2WKNA", "J2WKNB", "J2WKNC"}
@@ -221,7 +221,7 @@ Public Class QuoteTests
 
     ' Update all quotes takes every portfolio, hidden items included.
     <Fact>
-    Public Sub Update_all_quotes_includes_hidden_items()
+    Public Sub J1_update_all_quotes_includes_hidden_items()
         Sync(Std)
         Dim id = NewItem("J1 hidden", "J1WKN", 9101)
         Sql("UPDATE Items SET Hide=1 WHERE ID=" & id)
@@ -235,7 +235,7 @@ Public Class QuoteTests
 
     ' Auto update on (settings window) runs Update all quotes when Timer2 has counted down.
     <Fact>
-    Public Sub Auto_update_updates_on_the_timer()
+    Public Sub J4_auto_update_updates_on_the_timer()
         Sync(Std)
         Dim id = NewItem("J4 Theta", "J4WKN", 9101)
         Serve("https://quotes-a.example/quote/J4WKN.html", Page("30,00", "03.12.2025"))
@@ -264,7 +264,7 @@ Public Class QuoteTests
     ' One click on the stop button of the status bar ends an update started from the toolbar
     ' (both clicked with the mouse, as the user does) after the current item.
     <Fact>
-    Public Sub Stop_button_ends_the_update()
+    Public Sub J5_stop_button_ends_the_update()
         Sync(Std)
         Dim ids = Enumerable.Range(1, 20).Select(Function(i) NewItem("J5 " & i, "J5WKN" & i, 9101, "J5")).ToList()
         For i = 1 To 20
@@ -289,7 +289,7 @@ Public Class QuoteTests
 
     ' Loading the history of a portfolio reads Yahoo's CSV for each of its items.
     <Fact>
-    Public Sub Portfolio_history_download_stores_the_csv_rows()
+    Public Sub J6_portfolio_history_download_stores_the_csv_rows()
         Dim id = NewItem("J6 Iota", "J6WKN", 9101)
         Serve("https://query1.finance.yahoo.com/v7/finance/download/J6WKN", "Date,Open,High,Low,Close,Adj Close,Volume" & vbLf &
               "2025-11-03,5.0,5.5,4.5,5.25,5.25,300" & vbLf & "2025-11-04,5.3,6.0,5.1,5.75,5.75,400" & vbLf)
@@ -301,7 +301,7 @@ Public Class QuoteTests
 
     ' Thinning out keeps the last quote of each day of the item.
     <Fact>
-    Public Sub Thin_out_keeps_the_last_quote_of_each_day()
+    Public Sub J7_thin_out_keeps_the_last_quote_of_each_day()
         Dim id = NewItem("J7 Kappa", "J7WKN", 9101)
         Sql("INSERT Hist (ID, QuoteDate, Quote) VALUES (" & id & ", '20251201 09:00', 1), (" & id & ", '20251201 12:00', 2), (" & id & ", '20251201 17:30', 3), (" & id & ", '20251202 10:00', 4)")
         Focus(id)
@@ -312,7 +312,7 @@ Public Class QuoteTests
 
     ' The settings window's exchange-rate download stores today's rate of each auto-update currency.
     <Fact>
-    Public Sub Currency_download_stores_the_rate()
+    Public Sub A7_currency_download_stores_the_rate()
         Sync(Std)
         Sql("INSERT Currencies (Currency, AutoUpdate, Symbol, ServerID) SELECT 'CHF', 1, 'A7CHF', ServerID FROM Servers WHERE ZID=9103")
         Dim cur = CInt(Sql("SELECT MAX(CurID) FROM Currencies"))
@@ -331,7 +331,7 @@ Public Class QuoteTests
 
     ' A change made in the quote sources window is saved with OK.
     <Fact>
-    Public Sub Quote_sources_window_saves_a_change()
+    Public Sub J41_quote_sources_window_saves_a_change()
         Sync(Std)
         Dim sid = CInt(Sql("SELECT ServerID FROM Servers WHERE ZID=9102"))
         Click(UI(Function() Start().BarButtonItem13))
@@ -346,7 +346,7 @@ Public Class QuoteTests
 
     ' The version check (Timer5) asks the update server.
     <Fact>
-    Public Sub Version_check_asks_the_update_server()
+    Public Sub J52_version_check_asks_the_update_server()
         Serve("https://updates-primary.example/version.txt", "3.0.0")
         UI(Sub() Start().Timer5.Interval = 100)
         WaitFor(Function() File.ReadAllText(Environment.GetEnvironmentVariable("QC_TEST_WEBLOG")).Contains("GET https://updates-primary.example/version.txt 200"), "version request")

@@ -129,7 +129,7 @@ Public Class ReportTests
 
     ' A purchase for a security of the portfolio, and one for a missing security in a new currency.
     <Fact>
-    Public Sub QIF_import_stores_records_and_creates_missing_security_and_currency()
+    Public Sub T1_QIF_import_stores_records_and_creates_missing_security_and_currency()
         Dim id = Depot("QIF import", "XT100000000")
         Dim file = Qif(Rec(#3/5/2026#, "Kauf", "XT1000000001", "EUR", "I71.25", "Q10.5", "U748.13"),
                        Rec(#6/1/2026#, "Kauf", "XT1NEW000001", "ZAR", "I2.5", "Q100", "U250"))
@@ -145,7 +145,7 @@ Public Class ReportTests
 
     ' A record already stored is asked about (Trans_Multi) and skipped; a price below 1 compares exactly.
     <Fact>
-    Public Sub Duplicate_record_is_asked_for_and_skipped()
+    Public Sub T1_duplicate_record_is_asked_for_and_skipped()
         Depot("QIF twice", "XT200000000")
         Dim file = Qif(Rec(#3/5/2026#, "Kauf", "XT2000000001", "EUR", "I0.75", "Q100", "U75"))
         Dim f = OpenTransactions()
@@ -162,7 +162,7 @@ Public Class ReportTests
 
     ' A split record, once confirmed, splits the earlier transactions and quotes.
     <Fact>
-    Public Sub Split_record_splits_transactions_and_quotes_when_confirmed()
+    Public Sub T1_split_record_splits_transactions_and_quotes_when_confirmed()
         Depot("QIF split", "XT300000000")
         Dim f = OpenTransactions()
         Import(f, Qif(Rec(Today.AddDays(-5), "WP-Splitt", "XT3000000001", "EUR", "Q1|2")))
@@ -175,7 +175,7 @@ Public Class ReportTests
 
     ' The transactions of the current portfolio are written as QIF.
     <Fact>
-    Public Sub QIF_export_writes_the_portfolio_transactions()
+    Public Sub T2_QIF_export_writes_the_portfolio_transactions()
         Depot("QIF export", "XT400000000")
         Dim file = Path.GetTempFileName() & ".qif"
         Dim f = OpenTransactions()
@@ -193,7 +193,7 @@ Public Class ReportTests
 
     ' The close button of the export tab closes the window.
     <Fact>
-    Public Sub Close_button_closes_the_transactions_window()
+    Public Sub T3_close_button_closes_the_transactions_window()
         Dim f = OpenTransactions()
         UI(Sub() f.XtraTabControl1.SelectedTabPage = f.XtraTabPage2)
         Close(f, f.SimpleButton3)
@@ -201,7 +201,7 @@ Public Class ReportTests
 
     ' OK hands the picked portfolio to the caller, which moves the items there.
     <Fact>
-    Public Sub Merge_dialog_hands_on_the_picked_portfolio()
+    Public Sub M1_merge_dialog_hands_on_the_picked_portfolio()
         Dim b = Depot("Merge target", "XM200000000")
         Depot("Merge source", "XM100000000")
         Dim f = Open(Of MergePortfolios)(UI(Function() Start().BarButtonItem57))
@@ -212,7 +212,7 @@ Public Class ReportTests
 
     ' OK without a pick keeps the dialog open; Cancel then closes it with no merge.
     <Fact>
-    Public Sub Merge_without_pick_stays_open_and_cancel_merges_nothing()
+    Public Sub M1_merge_without_pick_stays_open_and_cancel_merges_nothing()
         Dim f = Open(Of MergePortfolios)(UI(Function() Start().BarButtonItem57))
         ' The window is the one of an earlier merge: its pick is taken back.
         UI(Sub() f.ComboBoxEdit1.EditValue = Nothing)
@@ -224,7 +224,7 @@ Public Class ReportTests
 
     ' The overview lists the transactions found by the search text, hidden items left out.
     <Fact>
-    Public Sub Overview_lists_the_found_transactions()
+    Public Sub R1_overview_lists_the_found_transactions()
         Dim f = OpenReport()
         Nav(f, f.NavBarItem1)
         UI(Sub() f.ButtonEdit1.EditValue = "XR000000000")
@@ -247,7 +247,7 @@ Public Class ReportTests
 
     ' Value, invested capital and profit of the chosen portfolio over one month.
     <Fact>
-    Public Sub Value_chart_draws_value_invest_and_profit_of_the_portfolio()
+    Public Sub R2_value_chart_draws_value_invest_and_profit_of_the_portfolio()
         Dim f = OpenReport()
         Nav(f, f.NavBarItem2)
         UI(Sub()
@@ -262,7 +262,7 @@ Public Class ReportTests
 
     ' The report tab shows the printable report of the chosen portfolio.
     <Fact>
-    Public Sub Report_builds_the_print_preview()
+    Public Sub R3_report_builds_the_print_preview()
         Dim f = OpenReport()
         Pick(f.ComboBoxEdit3, "Report depot")
         Nav(f, f.NavBarItem5)
@@ -272,7 +272,7 @@ Public Class ReportTests
 
     ' The four category pies of the chosen portfolio.
     <Fact>
-    Public Sub Pie_charts_share_the_value_by_category()
+    Public Sub R4_pie_charts_share_the_value_by_category()
         Dim f = OpenReport()
         Pick(f.ComboBoxEdit4, "Report depot")
         Dim items = UI(Function() {f.NavBarItem6, f.NavBarItem7, f.NavBarItem8, f.NavBarItem9})
@@ -286,7 +286,7 @@ Public Class ReportTests
 
     ' The hidden-items button adds the hidden ETF to the pie.
     <Fact>
-    Public Sub Hidden_items_button_includes_hidden_items()
+    Public Sub R5_hidden_items_button_includes_hidden_items()
         Dim f = OpenReport()
         Pick(f.ComboBoxEdit4, "Report depot")
         Nav(f, f.NavBarItem6)
@@ -298,7 +298,7 @@ Public Class ReportTests
 
     ' The chart data goes to Documents\QC_Export <portfolio> .csv, latest point first.
     <Fact>
-    Public Sub Csv_export_writes_the_chart_data()
+    Public Sub R6_csv_export_writes_the_chart_data()
         Dim file = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "/QC_Export Report depot .csv"
         IO.File.Delete(file)
         Dim f = OpenReport()
