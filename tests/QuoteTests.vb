@@ -252,11 +252,14 @@ Public Class QuoteTests
             Assert.True(UI(Function() Start().Timer2.Enabled))
             WaitFor(Function() Quotes(id) = 1, "auto update", 60)
         Finally
-            UI(Sub()
-                   QC3x.Module1.Config.AutoUpdate = False
-                   Start().Timer2.Enabled = False
-                   Start().Timer2.Interval = 60000
-               End Sub)
+            ' The timer is off once no update it started is under way: such an update switches the
+            ' timer on again when it ends.
+            WaitFor(Function()
+                        QC3x.Module1.Config.AutoUpdate = False
+                        Start().Timer2.Enabled = False
+                        Start().Timer2.Interval = 60000
+                        Return Not New StackTrace().GetFrames().Any(Function(x) x.GetMethod().Name = "Timer2_Tick")
+                    End Function, "end of the timer's update")
             Idle()
         End Try
     End Sub
