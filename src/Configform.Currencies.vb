@@ -563,7 +563,6 @@ Partial Public Class Configform
             Try
                 ' Inverted sources quote the other direction, so the stored value is the
                 ' reciprocal rounded to 5 places: 1.085 becomes 0.92166.
-                If CurQuote = 0 Then Throw New DivideByZeroException()
                 CurQuote = Math.Round(1 / CurQuote, 5)
             Catch ex As Exception
                 myError = ex.Message
